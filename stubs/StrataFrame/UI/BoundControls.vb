@@ -1,0 +1,899 @@
+' Stand-in for the StrataFrame bound controls: standard Windows Forms controls that show a field of
+' a business object (BusinessObject + BindingField) and write the user's value back to it on
+' validation or on change (BindingUpdateMode).
+
+Imports System.ComponentModel
+Imports MicroFour.StrataFrame.Business
+
+Namespace MicroFour.StrataFrame.UI.Windows.Forms
+
+#Region " Textbox "
+
+    Public Class Textbox
+        Inherits System.Windows.Forms.TextBox
+
+        Private ReadOnly _binding As FieldBinding
+        Private _bindingFormat As String = ""
+        Private _bindingEditable As Boolean = True
+        Private _businessObjectEvaluated As Boolean
+        Private _ignoreManageReadOnlyState As Boolean
+        Private _autoAdjustMaxLength As Boolean
+        Private _parentContainer As IContainerControl
+
+        Public Sub New()
+            _binding = New FieldBinding(Me, AddressOf ReadFromBusinessObject)
+        End Sub
+
+        Public Property BusinessObject() As BusinessLayer
+            Get
+                Return _binding.BusinessObject
+            End Get
+            Set(ByVal value As BusinessLayer)
+                _binding.BusinessObject = value
+            End Set
+        End Property
+
+        Public Property BindingField() As String
+            Get
+                Return _binding.BindingField
+            End Get
+            Set(ByVal value As String)
+                _binding.BindingField = value
+            End Set
+        End Property
+
+        Public Property BindingUpdateMode() As System.Windows.Forms.DataSourceUpdateMode
+            Get
+                Return _binding.UpdateMode
+            End Get
+            Set(ByVal value As System.Windows.Forms.DataSourceUpdateMode)
+                _binding.UpdateMode = value
+            End Set
+        End Property
+
+        ''' <summary>Display format of the field ("#,##0.00", "C2", "{0:d-MMM-yyyy}").</summary>
+        Public Property BindingFormat() As String
+            Get
+                Return _bindingFormat
+            End Get
+            Set(ByVal value As String)
+                _bindingFormat = If(value, "")
+                _binding.Refresh()
+            End Set
+        End Property
+
+        Public Property BindingEditable() As Boolean
+            Get
+                Return _bindingEditable
+            End Get
+            Set(ByVal value As Boolean)
+                _bindingEditable = value
+            End Set
+        End Property
+
+        Public Property BusinessObjectEvaluated() As Boolean
+            Get
+                Return _businessObjectEvaluated
+            End Get
+            Set(ByVal value As Boolean)
+                _businessObjectEvaluated = value
+            End Set
+        End Property
+
+        Public Property IgnoreManageReadOnlyState() As Boolean
+            Get
+                Return _ignoreManageReadOnlyState
+            End Get
+            Set(ByVal value As Boolean)
+                _ignoreManageReadOnlyState = value
+            End Set
+        End Property
+
+        ''' <summary>When True, MaxLength follows the length of a text column of the business object.</summary>
+        Public Property AutoAdjustMaxLength() As Boolean
+            Get
+                Return _autoAdjustMaxLength
+            End Get
+            Set(ByVal value As Boolean)
+                _autoAdjustMaxLength = value
+            End Set
+        End Property
+
+        Public Property ParentContainer() As IContainerControl
+            Get
+                Return _parentContainer
+            End Get
+            Set(ByVal value As IContainerControl)
+                _parentContainer = value
+            End Set
+        End Property
+
+        Private Sub ReadFromBusinessObject()
+            If _autoAdjustMaxLength Then AdjustMaxLength()
+            Me.Text = BindingHelper.FormatValue(_binding.GetValue(), _bindingFormat)
+        End Sub
+
+        Private Sub AdjustMaxLength()
+            Try
+                Dim table As DataTable = _binding.BusinessObject.CurrentDataTable
+                If table IsNot Nothing AndAlso table.Columns.Contains(BindingField) Then
+                    Dim col As DataColumn = table.Columns(BindingField)
+                    If col.DataType Is GetType(String) AndAlso col.MaxLength > 0 Then Me.MaxLength = col.MaxLength
+                End If
+            Catch ex As Exception
+            End Try
+        End Sub
+
+        Private Function ValueFromText() As Object
+            Return BindingHelper.ParseText(Me.Text, _binding.GetFieldType())
+        End Function
+
+        Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
+            _binding.NotifyControlChanged(AddressOf ValueFromText)
+            MyBase.OnTextChanged(e)
+        End Sub
+
+        Protected Overrides Sub OnValidated(ByVal e As EventArgs)
+            _binding.NotifyValidated(AddressOf ValueFromText)
+            MyBase.OnValidated(e)
+        End Sub
+
+        Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
+            MyBase.OnHandleCreated(e)
+            _binding.Refresh()
+        End Sub
+
+        Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+            If disposing Then _binding.BusinessObject = Nothing
+            MyBase.Dispose(disposing)
+        End Sub
+
+    End Class
+
+#End Region
+
+#Region " MaskedTextbox "
+
+    Public Class MaskedTextbox
+        Inherits System.Windows.Forms.MaskedTextBox
+
+        Private ReadOnly _binding As FieldBinding
+        Private _businessObjectEvaluated As Boolean
+        Private _ignoreManageReadOnlyState As Boolean
+        Private _disabledBackColor As Color = SystemColors.Control
+        Private _disabledForeColor As Color = SystemColors.GrayText
+        Private _parentContainer As IContainerControl
+
+        Public Sub New()
+            _binding = New FieldBinding(Me, AddressOf ReadFromBusinessObject)
+        End Sub
+
+        Public Property BusinessObject() As BusinessLayer
+            Get
+                Return _binding.BusinessObject
+            End Get
+            Set(ByVal value As BusinessLayer)
+                _binding.BusinessObject = value
+            End Set
+        End Property
+
+        Public Property BindingField() As String
+            Get
+                Return _binding.BindingField
+            End Get
+            Set(ByVal value As String)
+                _binding.BindingField = value
+            End Set
+        End Property
+
+        Public Property BindingUpdateMode() As System.Windows.Forms.DataSourceUpdateMode
+            Get
+                Return _binding.UpdateMode
+            End Get
+            Set(ByVal value As System.Windows.Forms.DataSourceUpdateMode)
+                _binding.UpdateMode = value
+            End Set
+        End Property
+
+        Public Property BusinessObjectEvaluated() As Boolean
+            Get
+                Return _businessObjectEvaluated
+            End Get
+            Set(ByVal value As Boolean)
+                _businessObjectEvaluated = value
+            End Set
+        End Property
+
+        Public Property IgnoreManageReadOnlyState() As Boolean
+            Get
+                Return _ignoreManageReadOnlyState
+            End Get
+            Set(ByVal value As Boolean)
+                _ignoreManageReadOnlyState = value
+            End Set
+        End Property
+
+        Public Property DisabledBackColor() As Color
+            Get
+                Return _disabledBackColor
+            End Get
+            Set(ByVal value As Color)
+                _disabledBackColor = value
+            End Set
+        End Property
+
+        Public Property DisabledForeColor() As Color
+            Get
+                Return _disabledForeColor
+            End Get
+            Set(ByVal value As Color)
+                _disabledForeColor = value
+            End Set
+        End Property
+
+        Public Property ParentContainer() As IContainerControl
+            Get
+                Return _parentContainer
+            End Get
+            Set(ByVal value As IContainerControl)
+                _parentContainer = value
+            End Set
+        End Property
+
+        Private Sub ReadFromBusinessObject()
+            Me.Text = BindingHelper.FormatValue(_binding.GetValue(), "")
+        End Sub
+
+        ''' <summary>The text as the TextMaskFormat gives it (e.g. without literals).</summary>
+        Private Function ValueFromText() As Object
+            Return BindingHelper.ParseText(Me.Text, _binding.GetFieldType())
+        End Function
+
+        Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
+            _binding.NotifyControlChanged(AddressOf ValueFromText)
+            MyBase.OnTextChanged(e)
+        End Sub
+
+        Protected Overrides Sub OnValidated(ByVal e As EventArgs)
+            _binding.NotifyValidated(AddressOf ValueFromText)
+            MyBase.OnValidated(e)
+        End Sub
+
+        Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
+            MyBase.OnHandleCreated(e)
+            _binding.Refresh()
+        End Sub
+
+        Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+            If disposing Then _binding.BusinessObject = Nothing
+            MyBase.Dispose(disposing)
+        End Sub
+
+    End Class
+
+#End Region
+
+#Region " DateTimePicker "
+
+    Public Class DateTimePicker
+        Inherits System.Windows.Forms.DateTimePicker
+
+        Private ReadOnly _binding As FieldBinding
+        Private _businessObjectEvaluated As Boolean
+        Private _ignoreManageReadOnlyState As Boolean
+        Private _parentContainer As IContainerControl
+
+        Public Sub New()
+            _binding = New FieldBinding(Me, AddressOf ReadFromBusinessObject)
+        End Sub
+
+        Public Property BusinessObject() As BusinessLayer
+            Get
+                Return _binding.BusinessObject
+            End Get
+            Set(ByVal value As BusinessLayer)
+                _binding.BusinessObject = value
+            End Set
+        End Property
+
+        Public Property BindingField() As String
+            Get
+                Return _binding.BindingField
+            End Get
+            Set(ByVal value As String)
+                _binding.BindingField = value
+            End Set
+        End Property
+
+        Public Property BindingUpdateMode() As System.Windows.Forms.DataSourceUpdateMode
+            Get
+                Return _binding.UpdateMode
+            End Get
+            Set(ByVal value As System.Windows.Forms.DataSourceUpdateMode)
+                _binding.UpdateMode = value
+            End Set
+        End Property
+
+        Public Property BusinessObjectEvaluated() As Boolean
+            Get
+                Return _businessObjectEvaluated
+            End Get
+            Set(ByVal value As Boolean)
+                _businessObjectEvaluated = value
+            End Set
+        End Property
+
+        Public Property IgnoreManageReadOnlyState() As Boolean
+            Get
+                Return _ignoreManageReadOnlyState
+            End Get
+            Set(ByVal value As Boolean)
+                _ignoreManageReadOnlyState = value
+            End Set
+        End Property
+
+        Public Property ParentContainer() As IContainerControl
+            Get
+                Return _parentContainer
+            End Get
+            Set(ByVal value As IContainerControl)
+                _parentContainer = value
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' The value as the business object sees it. Setting it shows the date and writes it to the
+        ''' bound field at once.
+        ''' </summary>
+        Public Property BindableValue() As Object
+            Get
+                Return Me.Value
+            End Get
+            Set(ByVal value As Object)
+                value = BindingHelper.NullToNothing(value)
+                If TypeOf value Is DateTime Then
+                    _binding.WriteNow(value)
+                    ShowDate(CDate(value))
+                End If
+            End Set
+        End Property
+
+        Private Sub ShowDate(ByVal d As DateTime)
+            If d < Me.MinDate Then d = Me.MinDate
+            If d > Me.MaxDate Then d = Me.MaxDate
+            Me.Value = d
+        End Sub
+
+        Private Sub ReadFromBusinessObject()
+            Dim value As Object = _binding.GetValue()
+            If TypeOf value Is DateTime Then ShowDate(CDate(value))
+        End Sub
+
+        Private Function ValueFromControl() As Object
+            Return Me.Value
+        End Function
+
+        Protected Overrides Sub OnValueChanged(ByVal eventargs As EventArgs)
+            _binding.NotifyControlChanged(AddressOf ValueFromControl)
+            MyBase.OnValueChanged(eventargs)
+        End Sub
+
+        Protected Overrides Sub OnValidated(ByVal e As EventArgs)
+            _binding.NotifyValidated(AddressOf ValueFromControl)
+            MyBase.OnValidated(e)
+        End Sub
+
+        Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
+            MyBase.OnHandleCreated(e)
+            _binding.Refresh()
+        End Sub
+
+        Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+            If disposing Then _binding.BusinessObject = Nothing
+            MyBase.Dispose(disposing)
+        End Sub
+
+    End Class
+
+#End Region
+
+#Region " CheckBox "
+
+    Public Class CheckBox
+        Inherits System.Windows.Forms.CheckBox
+
+        Private ReadOnly _binding As FieldBinding
+        Private _businessObjectEvaluated As Boolean
+        Private _ignoreManageReadOnlyState As Boolean
+        Private _parentContainer As IContainerControl
+
+        Public Sub New()
+            _binding = New FieldBinding(Me, AddressOf ReadFromBusinessObject)
+            ' A click is written at once, so the Click handlers already see the new value.
+            _binding.UpdateMode = System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged
+        End Sub
+
+        Public Property BusinessObject() As BusinessLayer
+            Get
+                Return _binding.BusinessObject
+            End Get
+            Set(ByVal value As BusinessLayer)
+                _binding.BusinessObject = value
+            End Set
+        End Property
+
+        Public Property BindingField() As String
+            Get
+                Return _binding.BindingField
+            End Get
+            Set(ByVal value As String)
+                _binding.BindingField = value
+            End Set
+        End Property
+
+        Public Property BindingUpdateMode() As System.Windows.Forms.DataSourceUpdateMode
+            Get
+                Return _binding.UpdateMode
+            End Get
+            Set(ByVal value As System.Windows.Forms.DataSourceUpdateMode)
+                _binding.UpdateMode = value
+            End Set
+        End Property
+
+        Public Property BusinessObjectEvaluated() As Boolean
+            Get
+                Return _businessObjectEvaluated
+            End Get
+            Set(ByVal value As Boolean)
+                _businessObjectEvaluated = value
+            End Set
+        End Property
+
+        Public Property IgnoreManageReadOnlyState() As Boolean
+            Get
+                Return _ignoreManageReadOnlyState
+            End Get
+            Set(ByVal value As Boolean)
+                _ignoreManageReadOnlyState = value
+            End Set
+        End Property
+
+        Public Property ParentContainer() As IContainerControl
+            Get
+                Return _parentContainer
+            End Get
+            Set(ByVal value As IContainerControl)
+                _parentContainer = value
+            End Set
+        End Property
+
+        Private Sub ReadFromBusinessObject()
+            Dim value As Object = _binding.GetValue()
+            Dim isChecked As Boolean = False
+            If value IsNot Nothing Then
+                Try
+                    isChecked = Convert.ToBoolean(value)
+                Catch ex As Exception
+                    isChecked = False
+                End Try
+            End If
+            Me.Checked = isChecked
+        End Sub
+
+        Private Function ValueFromControl() As Object
+            Return BindingHelper.ConvertTo(Me.Checked, _binding.GetFieldType())
+        End Function
+
+        Protected Overrides Sub OnCheckedChanged(ByVal e As EventArgs)
+            _binding.NotifyControlChanged(AddressOf ValueFromControl)
+            MyBase.OnCheckedChanged(e)
+        End Sub
+
+        Protected Overrides Sub OnValidated(ByVal e As EventArgs)
+            _binding.NotifyValidated(AddressOf ValueFromControl)
+            MyBase.OnValidated(e)
+        End Sub
+
+        Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
+            MyBase.OnHandleCreated(e)
+            _binding.Refresh()
+        End Sub
+
+        Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+            If disposing Then _binding.BusinessObject = Nothing
+            MyBase.Dispose(disposing)
+        End Sub
+
+    End Class
+
+#End Region
+
+#Region " RadioButton "
+
+    ''' <summary>A radio button of a RadioButtonGroup; MyValue is the group's Value when it is checked.</summary>
+    Public Class RadioButton
+        Inherits System.Windows.Forms.RadioButton
+
+        Private _myValue As Integer
+        Private _myValueInitialized As Boolean
+        Private _parentContainer As IContainerControl
+
+        Public Property MyValue() As Integer
+            Get
+                Return _myValue
+            End Get
+            Set(ByVal value As Integer)
+                _myValue = value
+                _myValueInitialized = True
+            End Set
+        End Property
+
+        Public Property MyValueInitialized() As Boolean
+            Get
+                Return _myValueInitialized
+            End Get
+            Set(ByVal value As Boolean)
+                _myValueInitialized = value
+            End Set
+        End Property
+
+        Public Property ParentContainer() As IContainerControl
+            Get
+                Return _parentContainer
+            End Get
+            Set(ByVal value As IContainerControl)
+                _parentContainer = value
+            End Set
+        End Property
+
+    End Class
+
+#End Region
+
+#Region " RadioButtonGroup "
+
+    ''' <summary>
+    ''' A container of radio buttons whose Value is the MyValue of the checked button; bound to an
+    ''' integer field.
+    ''' </summary>
+    Public Class RadioButtonGroup
+        Inherits System.Windows.Forms.Panel
+        Implements INotifyPropertyChanged
+
+        Private ReadOnly _binding As FieldBinding
+        Private _value As Integer
+        Private _settingValue As Boolean
+        Private _businessObjectEvaluated As Boolean
+        Private _ignoreManageReadOnlyState As Boolean
+        Private _parentContainer As IContainerControl
+
+        ''' <summary>Raised when Value changes.</summary>
+        Public Event PropertyChanged As PropertyChangedEventHandler Implements INotifyPropertyChanged.PropertyChanged
+
+        Public Sub New()
+            _binding = New FieldBinding(Me, AddressOf ReadFromBusinessObject)
+            _binding.UpdateMode = System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged
+        End Sub
+
+        Public Property BusinessObject() As BusinessLayer
+            Get
+                Return _binding.BusinessObject
+            End Get
+            Set(ByVal value As BusinessLayer)
+                _binding.BusinessObject = value
+            End Set
+        End Property
+
+        Public Property BindingField() As String
+            Get
+                Return _binding.BindingField
+            End Get
+            Set(ByVal value As String)
+                _binding.BindingField = value
+            End Set
+        End Property
+
+        Public Property BindingUpdateMode() As System.Windows.Forms.DataSourceUpdateMode
+            Get
+                Return _binding.UpdateMode
+            End Get
+            Set(ByVal value As System.Windows.Forms.DataSourceUpdateMode)
+                _binding.UpdateMode = value
+            End Set
+        End Property
+
+        Public Property BusinessObjectEvaluated() As Boolean
+            Get
+                Return _businessObjectEvaluated
+            End Get
+            Set(ByVal value As Boolean)
+                _businessObjectEvaluated = value
+            End Set
+        End Property
+
+        Public Property IgnoreManageReadOnlyState() As Boolean
+            Get
+                Return _ignoreManageReadOnlyState
+            End Get
+            Set(ByVal value As Boolean)
+                _ignoreManageReadOnlyState = value
+            End Set
+        End Property
+
+        Public Property ParentContainer() As IContainerControl
+            Get
+                Return _parentContainer
+            End Get
+            Set(ByVal value As IContainerControl)
+                _parentContainer = value
+            End Set
+        End Property
+
+        ''' <summary>The MyValue of the checked radio button; setting it checks that button.</summary>
+        Public Property Value() As Integer
+            Get
+                Return _value
+            End Get
+            Set(ByVal value As Integer)
+                _settingValue = True
+                Try
+                    For Each ctl As System.Windows.Forms.Control In Me.Controls
+                        Dim rb As RadioButton = TryCast(ctl, RadioButton)
+                        If rb IsNot Nothing Then rb.Checked = (rb.MyValue = value)
+                    Next
+                Finally
+                    _settingValue = False
+                End Try
+                SetValue(value)
+            End Set
+        End Property
+
+        Private Sub SetValue(ByVal newValue As Integer)
+            If newValue = _value Then Return
+            _value = newValue
+            _binding.NotifyControlChanged(AddressOf ValueFromControl)
+            RaiseEvent PropertyChanged(Me, New PropertyChangedEventArgs("Value"))
+        End Sub
+
+        Private Function ValueFromControl() As Object
+            Return BindingHelper.ConvertTo(_value, _binding.GetFieldType())
+        End Function
+
+        Private Sub ReadFromBusinessObject()
+            Dim v As Object = _binding.GetValue()
+            Dim n As Integer = 0
+            If v IsNot Nothing Then
+                Try
+                    n = Convert.ToInt32(v)
+                Catch ex As Exception
+                    n = 0
+                End Try
+            End If
+            Me.Value = n
+        End Sub
+
+        Protected Overrides Sub OnControlAdded(ByVal e As System.Windows.Forms.ControlEventArgs)
+            MyBase.OnControlAdded(e)
+            Dim rb As RadioButton = TryCast(e.Control, RadioButton)
+            If rb IsNot Nothing Then AddHandler rb.CheckedChanged, AddressOf OnRadioCheckedChanged
+        End Sub
+
+        Protected Overrides Sub OnControlRemoved(ByVal e As System.Windows.Forms.ControlEventArgs)
+            Dim rb As RadioButton = TryCast(e.Control, RadioButton)
+            If rb IsNot Nothing Then RemoveHandler rb.CheckedChanged, AddressOf OnRadioCheckedChanged
+            MyBase.OnControlRemoved(e)
+        End Sub
+
+        Private Sub OnRadioCheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+            If _settingValue Then Return
+            Dim rb As RadioButton = CType(sender, RadioButton)
+            If rb.Checked Then SetValue(rb.MyValue)
+        End Sub
+
+        Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
+            MyBase.OnHandleCreated(e)
+            _binding.Refresh()
+        End Sub
+
+        Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+            If disposing Then _binding.BusinessObject = Nothing
+            MyBase.Dispose(disposing)
+        End Sub
+
+    End Class
+
+#End Region
+
+#Region " Label "
+
+    ''' <summary>A label that can show a business object field (read only).</summary>
+    Public Class Label
+        Inherits System.Windows.Forms.Label
+
+        Private ReadOnly _binding As FieldBinding
+        Private _bindingFormat As String = ""
+        Private _ignoreManageReadOnlyState As Boolean
+        Private _parentContainer As IContainerControl
+
+        Public Sub New()
+            _binding = New FieldBinding(Me, AddressOf ReadFromBusinessObject)
+        End Sub
+
+        Public Property BusinessObject() As BusinessLayer
+            Get
+                Return _binding.BusinessObject
+            End Get
+            Set(ByVal value As BusinessLayer)
+                _binding.BusinessObject = value
+            End Set
+        End Property
+
+        Public Property BindingField() As String
+            Get
+                Return _binding.BindingField
+            End Get
+            Set(ByVal value As String)
+                _binding.BindingField = value
+            End Set
+        End Property
+
+        Public Property BindingUpdateMode() As System.Windows.Forms.DataSourceUpdateMode
+            Get
+                Return _binding.UpdateMode
+            End Get
+            Set(ByVal value As System.Windows.Forms.DataSourceUpdateMode)
+                _binding.UpdateMode = value
+            End Set
+        End Property
+
+        Public Property BindingFormat() As String
+            Get
+                Return _bindingFormat
+            End Get
+            Set(ByVal value As String)
+                _bindingFormat = If(value, "")
+                _binding.Refresh()
+            End Set
+        End Property
+
+        Public Property IgnoreManageReadOnlyState() As Boolean
+            Get
+                Return _ignoreManageReadOnlyState
+            End Get
+            Set(ByVal value As Boolean)
+                _ignoreManageReadOnlyState = value
+            End Set
+        End Property
+
+        Public Property ParentContainer() As IContainerControl
+            Get
+                Return _parentContainer
+            End Get
+            Set(ByVal value As IContainerControl)
+                _parentContainer = value
+            End Set
+        End Property
+
+        Private Sub ReadFromBusinessObject()
+            Me.Text = BindingHelper.FormatValue(_binding.GetValue(), _bindingFormat)
+        End Sub
+
+        Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
+            MyBase.OnHandleCreated(e)
+            _binding.Refresh()
+        End Sub
+
+        Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+            If disposing Then _binding.BusinessObject = Nothing
+            MyBase.Dispose(disposing)
+        End Sub
+
+    End Class
+
+#End Region
+
+#Region " Button, TabPage "
+
+    Public Class Button
+        Inherits System.Windows.Forms.Button
+
+        Private _parentContainer As IContainerControl
+
+        Public Property ParentContainer() As IContainerControl
+            Get
+                Return _parentContainer
+            End Get
+            Set(ByVal value As IContainerControl)
+                _parentContainer = value
+            End Set
+        End Property
+
+    End Class
+
+    Public Class TabPage
+        Inherits System.Windows.Forms.TabPage
+
+        Private _parentContainer As IContainerControl
+
+        Public Property ParentContainer() As IContainerControl
+            Get
+                Return _parentContainer
+            End Get
+            Set(ByVal value As IContainerControl)
+                _parentContainer = value
+            End Set
+        End Property
+
+    End Class
+
+#End Region
+
+#Region " TabOrderController "
+
+    ''' <summary>
+    ''' Gives controls a tab order by number: among the controls of one parent, those with a number
+    ''' of 0 or more get TabIndex in the order of their numbers; -1 leaves a control as it is.
+    ''' </summary>
+    Public Class TabOrderController
+        Inherits Component
+
+        Private ReadOnly _orders As New Dictionary(Of System.Windows.Forms.Control, Double)
+
+        Public Sub New()
+        End Sub
+
+        Public Sub New(ByVal container As IContainer)
+            If container IsNot Nothing Then container.Add(Me)
+        End Sub
+
+        Public Sub SetTabOrder(ByVal ctl As System.Windows.Forms.Control, ByVal order As Double)
+            If ctl Is Nothing Then Return
+            Dim known As Boolean = _orders.ContainsKey(ctl)
+            _orders(ctl) = order
+            If Not known Then AddHandler ctl.HandleCreated, AddressOf OnControlHandleCreated
+        End Sub
+
+        Public Function GetTabOrder(ByVal ctl As System.Windows.Forms.Control) As Double
+            Dim order As Double = -1
+            If ctl IsNot Nothing AndAlso _orders.TryGetValue(ctl, order) Then Return order
+            Return -1
+        End Function
+
+        Private Sub OnControlHandleCreated(ByVal sender As Object, ByVal e As EventArgs)
+            Dim parent As System.Windows.Forms.Control = CType(sender, System.Windows.Forms.Control).Parent
+            If parent Is Nothing Then Return
+            Dim ordered As New List(Of System.Windows.Forms.Control)
+            For Each child As System.Windows.Forms.Control In parent.Controls
+                If GetTabOrder(child) >= 0 Then ordered.Add(child)
+            Next
+            ordered.Sort(Function(a, b)
+                             Dim c As Integer = GetTabOrder(a).CompareTo(GetTabOrder(b))
+                             If c <> 0 Then Return c
+                             Return a.TabIndex.CompareTo(b.TabIndex)
+                         End Function)
+            ' The ordered controls take the lowest of the TabIndex values they already hold.
+            Dim indexes As New List(Of Integer)
+            For Each ctl As System.Windows.Forms.Control In ordered
+                indexes.Add(ctl.TabIndex)
+            Next
+            indexes.Sort()
+            For i As Integer = 0 To ordered.Count - 1
+                ordered(i).TabIndex = indexes(i)
+            Next
+        End Sub
+
+        Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+            If disposing Then
+                For Each ctl As System.Windows.Forms.Control In _orders.Keys
+                    RemoveHandler ctl.HandleCreated, AddressOf OnControlHandleCreated
+                Next
+                _orders.Clear()
+            End If
+            MyBase.Dispose(disposing)
+        End Sub
+
+    End Class
+
+#End Region
+
+End Namespace
