@@ -1,2 +1,0 @@
-Namespace Placeholder
-End Namespace
