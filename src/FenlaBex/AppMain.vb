@@ -121,7 +121,7 @@ Public NotInheritable Class AppMain
         Dim AppDirectory As String = System.IO.Path.GetDirectoryName(Application.ExecutablePath)
 
         Select Case True
-            Case TypeOf e.UnhandledException Is OleDb.OleDbException
+            Case TypeOf e.UnhandledException Is Jet.OleDb.OleDbException
                 MessageForm.ShowMessageByKey(GetEnumDisplayValue(ErrorCodes.DatabaseUnauthorized))
             Case TypeOf e.UnhandledException Is ApplicationException
                 ' With no "ErrorCode" entry, CInt(Nothing) gives 0.

@@ -1,7 +1,7 @@
 Imports GARDENOR.Library
 Imports FenlaBex.Base
 Imports System.IO
-Imports System.Data.OleDb
+Imports Jet.OleDb
 Imports MicroFour.StrataFrame.Messaging
 
 Namespace FenlaBex

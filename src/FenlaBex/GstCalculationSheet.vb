@@ -13,9 +13,6 @@ Partial Public Class GstCalculationSheet
 
 #Region "Form Events"
 
-    Private Sub InitializeComponent() Handles ActivityStatementBO1.ParentFormLoading
-
-    End Sub
 
     Private Sub OnFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 

@@ -37,7 +37,7 @@ Partial Public Class MainForm
                     state = BusinessEditingState.Adding
                 End If
 
-                Me._activeChildForm = New FenlaBex.TransactionEditExpense(state, transactionType, Me)
+                Me._activeChildForm = New FenlaBex.TransactionEditExpenseStd(state, transactionType, Me)
 
             Case Me.uxTabPageIncome.Name
                 transactionType = TransactionBO.FenlaBexTransactionTypes.Income

@@ -17,7 +17,7 @@ Public Class ResourceHelper
    Public Shared Function WriteEmbeddedResourceFile(ByVal resourceName As String, ByVal destinationFilePath As String) As Boolean
 
       Try
-         Dim assembly = Assembly.GetAssembly(GetType(ResourceHelper))
+         Dim assembly = System.Reflection.Assembly.GetAssembly(GetType(ResourceHelper))
          ' Manifest names carry the assembly name as prefix, e.g. "Reports.a.xml" in assembly
          ' "App" is looked up as "App.Reports.a.xml".
          Dim objInput = assembly.GetManifestResourceStream(assembly.GetName().Name & "." & resourceName)
@@ -85,7 +85,7 @@ Public Class ResourceHelper
    Public Shared Function GetEmbeddedResourceContent(ByVal resourceName As String) As String
 
       Try
-         Dim assembly = Assembly.GetAssembly(GetType(ResourceHelper))
+         Dim assembly = System.Reflection.Assembly.GetAssembly(GetType(ResourceHelper))
          Using lstrm = assembly.GetManifestResourceStream(assembly.GetName().Name & "." & resourceName)
 
             If lstrm Is Nothing Then
@@ -112,7 +112,7 @@ Public Class ResourceHelper
    Public Shared Function GetEmbeddedResourceStream(ByVal resourceName As String) As Stream
 
       Try
-         Dim assembly = Assembly.GetAssembly(GetType(ResourceHelper))
+         Dim assembly = System.Reflection.Assembly.GetAssembly(GetType(ResourceHelper))
          Dim objStrm = assembly.GetManifestResourceStream(assembly.GetName().Name & "." & resourceName)
 
          If objStrm Is Nothing Then

@@ -32,7 +32,7 @@ Public Class TransactionEditExpenseStd
     End Sub
 
     Private Sub FenlaBexEditForm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        FormHeader.Title = "Income Transaction"
+        FormHeader.Title = "Expense Transaction"
         FormHeader.DetailText = ""
     End Sub
 
