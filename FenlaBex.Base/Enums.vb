@@ -84,7 +84,7 @@ Namespace FenlaBex.Base
         Private Sub New()
         End Sub
 
-        Public Shared ReadOnly GroupKey As New DataColumn("Grp", GetType(String))
+        Public Shared ReadOnly GroupKey As New DataColumn("GroupKey", GetType(String))
         Public Shared ReadOnly Visible As New DataColumn("Visible", GetType(Boolean))
         Public Shared ReadOnly Developer As New DataColumn("Developer", GetType(Boolean))
     End Class

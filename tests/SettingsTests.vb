@@ -1,5 +1,7 @@
 Imports System.IO
 Imports FenlaBex.Base
+Imports MicroFour.StrataFrame.Data
+Imports MicroFour.StrataFrame.Messaging
 Imports Xunit
 
 Namespace FenlaBex.Tests
@@ -85,6 +87,43 @@ Namespace FenlaBex.Tests
                 AppSettings.SingleDatabase = oldSingle
                 AppSettings.DataMdbFilePath = oldPath
                 If File.Exists(dataFile) Then File.Delete(dataFile)
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub StartOpensTheOwnFileInSingleModeAndTheChosenFileInAccountantMode()
+            Dim oldAccountant As Boolean = AppSettings.AccountantMode
+            Dim oldSingle As Boolean = AppSettings.SingleDatabase
+            Dim oldPath As String = BaseSettings.Default.DataMdbFilePath
+            Dim oldSource As DataSourceItem = If(DataLayer.DataSources.Contains(""), DataLayer.DataSources(""), Nothing)
+            Dim chosen As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".mdb")
+            MessageForm.TestResponder = Function(key As String) MessageFunctionType.No
+            Try
+                ' Single mode, as Main leaves it: the stored path cleared.
+                AppSettings.AccountantMode = False
+                AppSettings.SingleDatabase = True
+                AppSettings.DataMdbFilePath = ""
+                AppMain.InitializeDataSources()
+                Assert.Equal(AppSettings.DefaultMdbFilePath, AppSettings.DataMdbFilePath)
+                Assert.True(File.Exists(AppSettings.DefaultMdbFilePath))
+                Assert.Contains(AppSettings.DefaultMdbFilePath, DataLayer.DataSources("").ConnectionString)
+
+                ' Accountant mode: the file chosen in an earlier run.
+                ResourceHelper.WriteEmbeddedResourceFile(AppSettings.DefaultMdbFileName, chosen)
+                AppSettings.AccountantMode = True
+                AppSettings.SingleDatabase = False
+                AppSettings.DataMdbFilePath = chosen
+                AppMain.InitializeDataSources()
+                Assert.Equal(chosen, AppSettings.DataMdbFilePath)
+                Assert.Contains(chosen, DataLayer.DataSources("").ConnectionString)
+            Finally
+                MessageForm.TestResponder = Nothing
+                AppSettings.AccountantMode = oldAccountant
+                AppSettings.SingleDatabase = oldSingle
+                AppSettings.DataMdbFilePath = oldPath
+                DataLayer.DataSources.Remove("")
+                If oldSource IsNot Nothing Then DataLayer.DataSources.Add(oldSource)
+                If File.Exists(chosen) Then File.Delete(chosen)
             End Try
         End Sub
 

@@ -31,7 +31,6 @@ Partial Public Class MainForm
 
             ' Set the number format on the money columns.
             Dim moneyColumns As New Collection
-            moneyColumns.Add(TransactionFields.DateOfTransaction)
             moneyColumns.Add(TransactionFields.Amount)
             moneyColumns.Add(TransactionFields.GstAmount)
             moneyColumns.Add(TransactionFields.CapitalPurchase)
@@ -67,7 +66,6 @@ Partial Public Class MainForm
 
             ' Set the number format on the money columns.
             moneyColumns.Clear()
-            moneyColumns.Add(TransactionFields.DateOfTransaction)
             moneyColumns.Add(TransactionFields.WithholdingTax)
             moneyColumns.Add(TransactionFields.CapitalPurchaseGst)
 

@@ -57,7 +57,7 @@ Partial Class MainForm
         Me.uxSelectionThemedGroupBox = New MicroFour.StrataFrame.UI.Windows.Forms.ThemedGroupBox
         Me.uxCurrentTaxYear = New MicroFour.StrataFrame.UI.Windows.Forms.ComboBox
         Me.Label1 = New System.Windows.Forms.Label
-        Me.uxPeriodSelectionGroup = New MicroFour.StrataFrame.UI.Windows.Forms.RadioButtonGroup
+        Me.uxPeriodSelectionGroup = New FenlaBex.RadioButtonGroup
         Me.uxPeriodMonthChoice = New MicroFour.StrataFrame.UI.Windows.Forms.RadioButton
         Me.uxPeriodQuarterChoice = New MicroFour.StrataFrame.UI.Windows.Forms.RadioButton
         Me.uxPeriodYearChoice = New MicroFour.StrataFrame.UI.Windows.Forms.RadioButton

@@ -32,9 +32,14 @@ Namespace Janus.Windows.GridEX
             End Get
         End Property
 
-        ''' <summary>The data source item shown by the row (a DataRowView for a DataView source).</summary>
+        ''' <summary>The data source item shown by the row; a source that hands out its rows as
+        ''' business objects (GetBusinessObjectAt) gives the row's business object.</summary>
         Public ReadOnly Property DataRow As Object
             Get
+                Dim source As Object = _grid.DataSource
+                If _dataRow IsNot Nothing AndAlso TypeOf source Is IList AndAlso source.GetType().GetMethod("GetBusinessObjectAt") IsNot Nothing Then
+                    Return CallByName(source, "GetBusinessObjectAt", CallType.Method, CType(source, IList).IndexOf(_dataRow))
+                End If
                 Return _dataRow
             End Get
         End Property

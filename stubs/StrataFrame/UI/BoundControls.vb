@@ -110,7 +110,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
 
         Private Sub ReadFromBusinessObject()
             If _autoAdjustMaxLength Then AdjustMaxLength()
-            Me.Text = BindingHelper.FormatValue(_binding.GetValue(), _bindingFormat)
+            Me.Text = FieldValues.FormatValue(_binding.GetValue(), _bindingFormat)
         End Sub
 
         Private Sub AdjustMaxLength()
@@ -125,7 +125,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         End Sub
 
         Private Function ValueFromText() As Object
-            Return BindingHelper.ParseText(Me.Text, _binding.GetFieldType())
+            Return FieldValues.ParseText(Me.Text, _binding.GetFieldType())
         End Function
 
         Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
@@ -241,12 +241,12 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         End Property
 
         Private Sub ReadFromBusinessObject()
-            Me.Text = BindingHelper.FormatValue(_binding.GetValue(), "")
+            Me.Text = FieldValues.FormatValue(_binding.GetValue(), "")
         End Sub
 
         ''' <summary>The text as the TextMaskFormat gives it (e.g. without literals).</summary>
         Private Function ValueFromText() As Object
-            Return BindingHelper.ParseText(Me.Text, _binding.GetFieldType())
+            Return FieldValues.ParseText(Me.Text, _binding.GetFieldType())
         End Function
 
         Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
@@ -350,7 +350,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
                 Return Me.Value
             End Get
             Set(ByVal value As Object)
-                value = BindingHelper.NullToNothing(value)
+                value = FieldValues.NullToNothing(value)
                 If TypeOf value Is DateTime Then
                     _binding.WriteNow(value)
                     ShowDate(CDate(value))
@@ -481,7 +481,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         End Sub
 
         Private Function ValueFromControl() As Object
-            Return BindingHelper.ConvertTo(Me.Checked, _binding.GetFieldType())
+            Return FieldValues.ConvertTo(Me.Checked, _binding.GetFieldType())
         End Function
 
         Protected Overrides Sub OnCheckedChanged(ByVal e As EventArgs)
@@ -656,7 +656,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         End Sub
 
         Private Function ValueFromControl() As Object
-            Return BindingHelper.ConvertTo(_value, _binding.GetFieldType())
+            Return FieldValues.ConvertTo(_value, _binding.GetFieldType())
         End Function
 
         Private Sub ReadFromBusinessObject()
@@ -775,7 +775,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         End Property
 
         Private Sub ReadFromBusinessObject()
-            Me.Text = BindingHelper.FormatValue(_binding.GetValue(), _bindingFormat)
+            Me.Text = FieldValues.FormatValue(_binding.GetValue(), _bindingFormat)
         End Sub
 
         Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)

@@ -338,7 +338,7 @@ Namespace MicroFour.StrataFrame.UI
         Private Shared Function ReadField(ByVal item As Object, ByVal field As String) As Object
             Dim drv As DataRowView = TryCast(item, DataRowView)
             If drv IsNot Nothing AndAlso Not drv.Row.Table.Columns.Contains(field) Then Return Nothing
-            Return Windows.Forms.BindingHelper.GetFieldValue(item, field)
+            Return Windows.Forms.FieldValues.GetFieldValue(item, field)
         End Function
 
         Private Shared Sub AddItem(ByVal table As DataTable, ByVal item As Object, ByVal settings As ListPopulationSettings, _
@@ -363,7 +363,7 @@ Namespace MicroFour.StrataFrame.UI
             End If
             Dim parts As New List(Of String)
             For Each v As Object In values
-                parts.Add(Windows.Forms.BindingHelper.FormatValue(v, format))
+                parts.Add(Windows.Forms.FieldValues.FormatValue(v, format))
             Next
             Return String.Join(" ", parts.ToArray())
         End Function
@@ -693,7 +693,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             Dim view As DataView = TryCast(Me.DataSource, DataView)
             If view Is Nothing OrElse String.IsNullOrEmpty(Me.ValueMember) OrElse Not view.Table.Columns.Contains(Me.ValueMember) Then Return -1
             For i As Integer = 0 To view.Count - 1
-                If BindingHelper.ValuesEqual(view(i)(Me.ValueMember), value) Then Return i
+                If FieldValues.ValuesEqual(view(i)(Me.ValueMember), value) Then Return i
             Next
             Return -1
         End Function
@@ -703,10 +703,10 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             If Me.SelectedIndex >= 0 Then
                 value = Me.SelectedValue
             ElseIf Me.DropDownStyle <> System.Windows.Forms.ComboBoxStyle.DropDownList Then
-                Return BindingHelper.ParseText(Me.Text, _binding.GetFieldType())
+                Return FieldValues.ParseText(Me.Text, _binding.GetFieldType())
             End If
             Try
-                Return BindingHelper.ConvertTo(value, _binding.GetFieldType())
+                Return FieldValues.ConvertTo(value, _binding.GetFieldType())
             Catch ex As Exception
                 Return FieldBinding.NoValue
             End Try

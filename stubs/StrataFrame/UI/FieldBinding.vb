@@ -134,13 +134,13 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             If Not IsBound Then Return
             If _updateMode = System.Windows.Forms.DataSourceUpdateMode.Never Then Return
             If value Is NoValue Then Return
-            If Not BindingHelper.HasCurrentRow(_businessObject) Then Return
+            If Not FieldValues.HasCurrentRow(_businessObject) Then Return
             _changedByUser = False
-            Dim current As Object = BindingHelper.GetFieldValue(_businessObject, _bindingField)
-            If BindingHelper.ValuesEqual(current, value) Then Return
+            Dim current As Object = FieldValues.GetFieldValue(_businessObject, _bindingField)
+            If FieldValues.ValuesEqual(current, value) Then Return
             _writing = True
             Try
-                BindingHelper.SetFieldValue(_businessObject, _bindingField, value)
+                FieldValues.SetFieldValue(_businessObject, _bindingField, value)
             Finally
                 _writing = False
             End Try
@@ -150,13 +150,13 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         ''' <summary>The field's current value (Nothing when the BO has no current row).</summary>
         Public Function GetValue() As Object
             If Not IsBound Then Return Nothing
-            Return BindingHelper.GetFieldValue(_businessObject, _bindingField)
+            Return FieldValues.GetFieldValue(_businessObject, _bindingField)
         End Function
 
         ''' <summary>The type of the field (Object when unknown).</summary>
         Public Function GetFieldType() As Type
             If Not IsBound Then Return GetType(Object)
-            Return BindingHelper.GetFieldType(_businessObject, _bindingField)
+            Return FieldValues.GetFieldType(_businessObject, _bindingField)
         End Function
 
         ''' <summary>Marks a text that cannot be turned into the field's type: nothing is written.</summary>
@@ -167,7 +167,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
     ''' <summary>
     ''' Reads, writes, converts and formats business object fields.
     ''' </summary>
-    Friend NotInheritable Class BindingHelper
+    Friend NotInheritable Class FieldValues
 
         Private Sub New()
         End Sub

@@ -813,6 +813,12 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             Me.Invalidate()
         End Sub
 
+        ' Also after scaling, which moves the buttons with the rest of the controls.
+        Protected Overrides Sub OnLayout(ByVal levent As LayoutEventArgs)
+            MyBase.OnLayout(levent)
+            Me.LayoutButtons()
+        End Sub
+
         Private Sub LayoutButtons()
             If _finishButton Is Nothing Then Return
             Dim top As Integer = Me.ClientSize.Height - FooterHeight + (FooterHeight - _finishButton.Height) \ 2
