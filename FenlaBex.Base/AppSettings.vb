@@ -160,7 +160,7 @@ Namespace FenlaBex.Base
             End Set
         End Property
 
-        ''' <summary>Folder the data file dialogs open in (the documents folder until one is chosen).</summary>
+        ''' <summary>Folder the data file dialogs open in (the documents folder until one is chosen, or when it is gone).</summary>
         Public Shared Property DefaultFileOpenFolder As String
             Get
                 Return FolderOrDocuments(BaseSettings.Default.DefaultFileOpenFolder)
@@ -194,7 +194,7 @@ Namespace FenlaBex.Base
         End Property
 
         Private Shared Function FolderOrDocuments(ByVal folder As String) As String
-            If String.IsNullOrEmpty(folder) Then Return Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
+            If String.IsNullOrEmpty(folder) OrElse Not Directory.Exists(folder) Then Return Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
             Return folder
         End Function
 

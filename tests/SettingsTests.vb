@@ -127,6 +127,44 @@ Namespace FenlaBex.Tests
             End Try
         End Sub
 
+        <Fact>
+        Public Sub SettingsChangedOnTheSettingsScreenAreThereAfterARestart()
+            Dim oldAccountant As Boolean = AppSettings.AccountantMode
+            Dim oldSingle As Boolean = AppSettings.SingleDatabase
+            Dim oldPath As String = BaseSettings.Default.DataMdbFilePath
+            Dim oldMode As Integer = BaseSettings.Default.DatabaseSelectionMode
+            Dim dataFile As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".mdb")
+            Dim newMode As Integer = If(oldMode = 0, 1, 0)
+            Try
+                ResourceHelper.WriteEmbeddedResourceFile(AppSettings.DefaultMdbFileName, dataFile)
+                AppSettings.AccountantMode = False
+                AppSettings.SingleDatabase = False
+                AppSettings.DataMdbFilePath = dataFile
+                DataLayer.DataSources.Add(New AccessDataSourceItem("", AppSettings.DataConnectionString))
+
+                Using screen As New SettingsMaintenance
+                    screen.Show()
+                    screen.SettingsBO1.CompanyName = "Harbour Supplies"
+                    screen.UserSettingsBO1.BackupOnExit = True
+                    screen.uxDatabaseSelectionMode.SelectedValue = newMode
+                    screen.uxOkButton.PerformClick()
+                End Using
+
+                ' A restart: a new settings file instance, the settings read again from the data file.
+                Assert.Equal(newMode, New BaseSettings().DatabaseSelectionMode)
+                UserSettings.LoadAllSettings()
+                Assert.Equal("Harbour Supplies", UserSettings.CompanyName)
+                Assert.True(UserSettings.BackupOnExit)
+            Finally
+                DataLayer.DataSources.Remove("")
+                AppSettings.AccountantMode = oldAccountant
+                AppSettings.SingleDatabase = oldSingle
+                AppSettings.DataMdbFilePath = oldPath
+                AppSettings.DatabaseSelectionMode = CType(oldMode, DatabaseSelectionMode)
+                If File.Exists(dataFile) Then File.Delete(dataFile)
+            End Try
+        End Sub
+
     End Class
 
 End Namespace

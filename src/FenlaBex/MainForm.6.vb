@@ -363,10 +363,11 @@ Partial Public Class MainForm
 
 
     Friend Sub RegisterDataSource(ByVal h As FenlaBexDataMdbControl)
-        ' The existing "FenlaBex.Data" entry is removed before it is re-added, so switching data
-        ' files replaces the registration instead of adding a second one with the same key.
-        DataLayer.DataSources.Remove("FenlaBex.Data")
-        DataLayer.DataSources.Add(New AccessDataSourceItem("FenlaBex.Data", AppSettings.DataConnectionString))
+        ' The existing "" entry (the business objects' data source) is removed before it is
+        ' re-added, so switching data files replaces the registration instead of adding a second
+        ' one with the same key.
+        DataLayer.DataSources.Remove("")
+        DataLayer.DataSources.Add(New AccessDataSourceItem("", AppSettings.DataConnectionString))
 
         ' The post-conversion step runs only after the new data source is registered.
         If h.Converted Then

@@ -192,12 +192,42 @@ Namespace MicroFour.StrataFrame.Messaging
             If String.IsNullOrEmpty(caption) Then caption = System.Windows.Forms.Application.ProductName
             Dim owner As System.Windows.Forms.IWin32Window = System.Windows.Forms.Form.ActiveForm
             Dim result As System.Windows.Forms.DialogResult
-            If owner IsNot Nothing Then
+            If buttons.Contains("=") Then
+                result = ShowWithNamedButtons(owner, text, caption, buttons)
+            ElseIf owner IsNot Nothing Then
                 result = System.Windows.Forms.MessageBox.Show(owner, text, caption, ParseButtons(buttons), ParseIcon(icon))
             Else
                 result = System.Windows.Forms.MessageBox.Show(text, caption, ParseButtons(buttons), ParseIcon(icon))
             End If
             Return ToFunctionType(result)
+        End Function
+
+        ''' <summary>
+        ''' Shows the text with buttons of its own labels, given as "Answer=Label|Answer=Label"
+        ''' (Answer a DialogResult name, e.g. "Cancel=Back Up and Close|Ignore=Close|No=Stay").
+        ''' </summary>
+        Private Shared Function ShowWithNamedButtons(ByVal owner As System.Windows.Forms.IWin32Window, ByVal text As String, _
+                                                     ByVal caption As String, ByVal buttons As String) As System.Windows.Forms.DialogResult
+            Using dialog As New System.Windows.Forms.Form
+                dialog.Text = caption
+                dialog.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+                dialog.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+                dialog.MinimizeBox = False
+                dialog.MaximizeBox = False
+                dialog.AutoSize = True
+                dialog.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
+                Dim bar As New System.Windows.Forms.FlowLayoutPanel With {.Dock = System.Windows.Forms.DockStyle.Bottom, .AutoSize = True, _
+                                                                        .Padding = New System.Windows.Forms.Padding(8)}
+                For Each part As String In buttons.Split("|"c)
+                    Dim pair() As String = part.Split("="c)
+                    bar.Controls.Add(New System.Windows.Forms.Button With {.Text = pair(1).Trim(), .AutoSize = True, _
+                        .DialogResult = CType([Enum].Parse(GetType(System.Windows.Forms.DialogResult), pair(0).Trim(), True), System.Windows.Forms.DialogResult)})
+                Next
+                dialog.Controls.Add(New System.Windows.Forms.Label With {.Text = text, .AutoSize = True, .Dock = System.Windows.Forms.DockStyle.Top, _
+                                                                          .MaximumSize = New System.Drawing.Size(420, 0), .Padding = New System.Windows.Forms.Padding(12)})
+                dialog.Controls.Add(bar)
+                Return dialog.ShowDialog(owner)
+            End Using
         End Function
 
         Private Shared Function FormatText(ByVal text As String, ByVal args() As Object) As String

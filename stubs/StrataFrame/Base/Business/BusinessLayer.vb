@@ -1138,7 +1138,7 @@ Namespace MicroFour.StrataFrame.Business
             copy.BeginBulkChange()
             Try
                 For Each column As DataColumn In _table.Columns
-                    copy._table.Columns.Add(column.ColumnName, column.DataType)
+                    If Not copy._table.Columns.Contains(column.ColumnName) Then copy._table.Columns.Add(column.ColumnName, column.DataType)
                 Next
                 copy._table.ImportRow(_table.DefaultView(rowIndex).Row)
             Finally

@@ -481,7 +481,6 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
                 AddHandler CType(control, ComboBox).SelectedIndexChanged, raise
             ElseIf TypeOf control Is DateTimePicker Then
                 AddHandler CType(control, DateTimePicker).ValueChanged, raise
-                AddHandler CType(control, DateTimePicker).EnabledChanged, raise
             Else
                 AddHandler control.TextChanged, raise
             End If
