@@ -12,12 +12,16 @@ Namespace FenlaBex.Business
         Inherits FenlaBexBusinessObject
 
 #Region " Enums "
+        ''' <summary>
+        ''' Purchase and Sale are other names of Expense and Income: the main form's grid methods
+        ''' take them for the transactions the edit dialogs name Expense and Income.
+        ''' </summary>
         Public Enum FenlaBexTransactionTypes As Integer
             Expense = 0
             Income = 1
             Tax = 2
-            Purchase = 3
-            Sale = 4
+            Purchase = Expense
+            Sale = Income
             ImportedPurchase = 5
         End Enum
 #End Region

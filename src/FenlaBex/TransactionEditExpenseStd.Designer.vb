@@ -309,7 +309,7 @@ Partial Class TransactionEditExpenseStd
         '
         Me.uxTaxAmtText.BindingEditable = True
         Me.uxTaxAmtText.BindingField = "TaxAmt"
-        Me.uxTaxAmtText.BindingFormat = "0.00%"
+        Me.uxTaxAmtText.BindingFormat = "#,##0.00"
         Me.uxTaxAmtText.BusinessObject = Me.TransactionBO1
         Me.uxTaxAmtText.BusinessObjectEvaluated = True
         Me.uxTaxAmtText.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -361,7 +361,7 @@ Partial Class TransactionEditExpenseStd
         '
         Me.uxInclTaxAmtText.BindingEditable = True
         Me.uxInclTaxAmtText.BindingField = "InclTaxAmt"
-        Me.uxInclTaxAmtText.BindingFormat = "0.00%"
+        Me.uxInclTaxAmtText.BindingFormat = "#,##0.00"
         Me.uxInclTaxAmtText.BusinessObject = Me.TransactionBO1
         Me.uxInclTaxAmtText.BusinessObjectEvaluated = True
         Me.uxInclTaxAmtText.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
