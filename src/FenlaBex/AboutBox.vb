@@ -25,7 +25,7 @@ Public Class AboutBox
 
 
         ' The end year comes from today's date, so the range advances each year without a rebuild.
-        Dim copyrightYear As String = My.Application.Info.Copyright & " (2010-" & System.DateTime.Today.Year.ToString()
+        Dim copyrightYear As String = My.Application.Info.Copyright & " (2010-" & System.DateTime.Today.Year.ToString() & ")"
 
         Me.uxCopyrightInfo.Text = copyrightYear
         Me.uxEmailLink.Text = "suporte@company.example"
