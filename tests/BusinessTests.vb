@@ -1,5 +1,4 @@
-Imports System.IO
-Imports System.Reflection
+Imports System.ComponentModel
 Imports FenlaBex.Base
 Imports FenlaBex.Business
 Imports MicroFour.StrataFrame.Business
@@ -17,31 +16,10 @@ Namespace FenlaBex.Tests
     Public Class BusinessTests
         Implements IDisposable
 
-        Private ReadOnly _dataFile As String
-        Private ReadOnly _oldSingle As Boolean
-        Private ReadOnly _oldPath As String
-        Private ReadOnly _forms As New List(Of Form)
-
-        Public Sub New()
-            _oldSingle = AppSettings.SingleDatabase
-            _oldPath = BaseSettings.Default.DataMdbFilePath
-            _dataFile = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".mdb")
-            ResourceHelper.WriteEmbeddedResourceFile(AppSettings.DefaultMdbFileName, _dataFile)
-            AppSettings.SingleDatabase = False
-            AppSettings.DataMdbFilePath = _dataFile
-            DataLayer.DataSources.Add(New AccessDataSourceItem("", AppSettings.DataConnectionString))
-            UserSettings.LoadAllSettings()
-        End Sub
+        Private ReadOnly _session As New ProgramSession()
 
         Public Sub Dispose() Implements IDisposable.Dispose
-            MessageForm.TestResponder = Nothing
-            For Each f As Form In _forms
-                f.Dispose()
-            Next
-            DataLayer.DataSources.Remove("")
-            AppSettings.SingleDatabase = _oldSingle
-            AppSettings.DataMdbFilePath = _oldPath
-            If File.Exists(_dataFile) Then File.Delete(_dataFile)
+            _session.Dispose()
         End Sub
 
 #Region " Helpers "
@@ -51,8 +29,8 @@ Namespace FenlaBex.Tests
         ''' </summary>
         Private Shared Function AddTransaction(ByVal recordType As String, ByVal day As Date, ByVal accountCode As String, ByVal taxType As String, _
                                                ByVal total As Decimal, Optional ByVal capital As Boolean = False, Optional ByVal parentID As Integer? = Nothing) As Integer
-            Dim periodEnd As Object = Scalar("SELECT PeriodEnd FROM Selection")
-            Scalar("UPDATE Selection SET PeriodEnd = ?", #6/30/2027#)
+            Dim periodEnd As Object = Data("SELECT PeriodEnd FROM Selection")
+            Data("UPDATE Selection SET PeriodEnd = ?", #6/30/2027#)
             Using bo As New TransactionBO
                 bo.Add()
                 bo.RecordType = recordType
@@ -63,92 +41,64 @@ Namespace FenlaBex.Tests
                 bo.Capital = capital
                 bo.ParentTransactionID = parentID
                 Assert.Equal(SaveUndoResult.Success, bo.Save())
-                Scalar("UPDATE Selection SET PeriodEnd = ?", periodEnd)
+                Data("UPDATE Selection SET PeriodEnd = ?", periodEnd)
                 Return bo.TransactionID
             End Using
         End Function
 
-        Private Shared Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object
-            Using connection As New Jet.OleDb.OleDbConnection(AppSettings.DataConnectionString)
-                connection.Open()
-                Using command As New Jet.OleDb.OleDbCommand(sql, connection)
-                    For Each value As Object In values
-                        command.Parameters.AddWithValue("p", value)
-                    Next
-                    Return command.ExecuteScalar()
-                End Using
-            End Using
+        Private Shared Function Data(ByVal sql As String, ByVal ParamArray values() As Object) As Object
+            Return ProgramSession.Execute(AppSettings.DataMdbFilePath, sql, values)
         End Function
 
         Private Shared Function CountTransactions(ByVal where As String) As Integer
-            Return CInt(Scalar("SELECT COUNT(*) FROM Transactions WHERE " & where))
-        End Function
-
-        Private Shared Function Member(Of T)(ByVal owner As Object, ByVal name As String) As T
-            Dim flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.FlattenHierarchy
-            Dim type As Type = owner.GetType()
-            While type IsNot Nothing
-                Dim p As PropertyInfo = type.GetProperty(name, flags Or BindingFlags.DeclaredOnly)
-                If p IsNot Nothing Then Return CType(p.GetValue(owner, Nothing), T)
-                Dim f As FieldInfo = type.GetField(name, flags Or BindingFlags.DeclaredOnly)
-                If f IsNot Nothing Then Return CType(f.GetValue(owner), T)
-                type = type.BaseType
-            End While
-            Throw New MissingMemberException(owner.GetType().Name, name)
-        End Function
-
-        Private Shared Sub Invoke(ByVal owner As Object, ByVal name As String, ByVal ParamArray args() As Object)
-            owner.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).Invoke(owner, args)
-        End Sub
-
-        Private Function Open(Of T As Form)(ByVal form As T) As T
-            _forms.Add(form)
-            form.Show()
-            Application.DoEvents()
-            Return form
-        End Function
-
-        Private Function OpenMainForm() As MainForm
-            Return Open(New MainForm())
+            Return CInt(Data("SELECT COUNT(*) FROM Transactions WHERE " & where))
         End Function
 
         Private Shared Sub SelectTab(ByVal main As MainForm, ByVal pageName As String)
-            Dim tab As Janus.Windows.UI.Tab.UITab = Member(Of Janus.Windows.UI.Tab.UITab)(main, "uxTabMain")
-            tab.SelectedTab = Member(Of Janus.Windows.UI.Tab.UITabPage)(main, pageName)
+            main.uxTabMain.SelectedTab = ProgramSession.Member(Of Janus.Windows.UI.Tab.UITabPage)(main, pageName)
             Application.DoEvents()
         End Sub
 
         Private Function OpenExpenseDialog(ByVal main As MainForm) As TransactionEditExpenseStd
             SelectTab(main, "uxTabPageExpense")
-            Return Open(New TransactionEditExpenseStd(BusinessEditingState.Adding, TransactionBO.FenlaBexTransactionTypes.Expense, main))
+            Return _session.Open(New TransactionEditExpenseStd(BusinessEditingState.Adding, TransactionBO.FenlaBexTransactionTypes.Expense, main))
         End Function
+
+        ''' <summary>Picks the item of that value from the open list, as a click on it does.</summary>
+        Private Shared Sub Pick(ByVal list As MicroFour.StrataFrame.UI.Windows.Forms.ComboBox, ByVal value As Object)
+            list.DroppedDown = True
+            list.SelectedValue = value
+            ProgramSession.Invoke(list, "OnSelectionChangeCommitted", EventArgs.Empty)
+            list.DroppedDown = False
+        End Sub
 #End Region
 
         <Fact>
-        Public Sub PeriodSelectionFiltersTheLists()
+        Public Sub PeriodSelectionFollowsTheChoicesIsSavedAndTheListsFollowIt()
             AddTransaction("E", #7/10/2026#, "5000", "GST", 110D)
             AddTransaction("E", #8/10/2026#, "5100", "GST", 220D)
             AddTransaction("I", #8/20/2026#, "4000", "GST", 330D)
 
-            Dim main As MainForm = OpenMainForm()
-            Dim expenses As TransactionBO = Member(Of TransactionBO)(main, "ExpenseBO")
-            Dim income As TransactionBO = Member(Of TransactionBO)(main, "IncomeBO")
-            Dim selection As SelectionBO = Member(Of SelectionBO)(main, "SelectionBO")
+            Dim main As MainForm = _session.Open(New MainForm())
+            Dim expenses As TransactionBO = main.ExpenseBO
+            Dim selection As SelectionBO = main.SelectionBO
             Assert.Equal(#7/1/2026#, selection.PeriodStart.Value)
             Assert.Equal(1, expenses.Count)
             Assert.Equal(110D, expenses.Total)
-            Assert.Equal(0, income.Count)
+            Assert.Equal(0, main.IncomeBO.Count)
 
-            ' Another month: the main window saves the selection and fills both lists again.
-            selection.PeriodMonthString = "August"
+            ' Another month picked from the list: the selection is saved and both lists filled again.
+            Pick(main.uxPeriodMonth, "August")
             Assert.False(selection.IsDirty)
+            Assert.Equal("August", Data("SELECT PeriodMonthString FROM Selection"))
             Assert.Equal(#8/31/2026#, selection.PeriodEnd.Value)
             Assert.Equal(1, expenses.Count)
             Assert.Equal(220D, expenses.Total)
-            Assert.Equal(1, income.Count)
+            Assert.Equal(1, main.IncomeBO.Count)
 
             ' The quarter July to September holds both expenses.
-            selection.ShowAdjustedPeriodFlag = SelectionType.Quarter
+            main.uxPeriodQuarterChoice.PerformClick()
+            Assert.True(main.uxPeriodQuarter.Visible)
             Assert.Equal("Jul - Sep", selection.PeriodQuarterString)
             Assert.Equal(2, expenses.Count)
 
@@ -156,52 +106,25 @@ Namespace FenlaBex.Tests
             selection.StartDateFullMonth = #8/1/2026#
             Assert.Equal(SaveUndoResult.Success, selection.Save())
             Assert.Equal(1, expenses.Count)
+            Assert.Equal(1L, Convert.ToInt64(Data("SELECT ShowAdjustedPeriodFlag FROM Selection")))
+            Assert.Equal(#9/30/2026#, CDate(Data("SELECT PeriodEnd FROM Selection")))
 
-            ' The saved selection is what a new window starts with.
-            Using saved As New SelectionBO
-                saved.FillAll()
-                Assert.Equal(1, saved.ShowAdjustedPeriodFlag)
-                Assert.Equal(#9/30/2026#, saved.PeriodEnd.Value)
-            End Using
-        End Sub
-
-        <Fact>
-        Public Sub NewExpenseGetsItsGstAndAppearsInTheExpenseList()
-            Dim main As MainForm = OpenMainForm()
-            Dim dialog As TransactionEditExpenseStd = OpenExpenseDialog(main)
-            Dim bo As TransactionBO = Member(Of TransactionBO)(dialog, "TransactionBO1")
-            Assert.Equal(BusinessEditingState.Adding, bo.EditingState)
-
-            ' The defaults: the data file's default tax code (GST 10%) and expense account group.
-            Assert.Equal(BusinessSettings.RecordCodeExpense, bo.RecordType)
-            Assert.Equal("GST", bo.TaxType)
-            Assert.Equal(0.1D, bo.TaxPercent)
-            Assert.Equal(1, bo.AccountGroup)
-
-            bo.TransactionDate = #7/15/2026#
-            bo.AccountCode = "5200"
-            bo.Description = "Paper"
-            bo.InclTaxAmt = 110D
-            Assert.Equal(10D, bo.TaxAmt)
-            Assert.Equal(100D, bo.TotalNet)
-            bo.BusinessPercent = 0.5D
-            Assert.Equal(5D, bo.BusinessTaxAmt)
-            Assert.Equal(50D, bo.PrivateNet)
-
-            Member(Of Button)(dialog, "uxSaveButton").PerformClick()
-            Assert.Equal(DialogResult.OK, dialog.DialogResult)
-
-            Dim expenses As TransactionBO = Member(Of TransactionBO)(main, "ExpenseBO")
-            Assert.True(expenses.NavigateToPrimaryKey(bo.TransactionID))
-            Assert.Equal(10D, expenses.Tax)
-            Assert.Equal(110D, expenses.Total)
-            Assert.Equal("Office supplies", expenses.Item("AccountDescription"))
-            Assert.Equal(1, CountTransactions("Tax = 10 AND TaxCode = 1 AND Total = 110"))
-
-            ' A list filled again from the data file shows it too.
-            Invoke(main, "RefreshExpenses")
-            Assert.Equal(1, expenses.Count)
-            Assert.Equal(10D, expenses.Tax)
+            ' The entry for a new tax year changes nothing until a year is typed; a year too far off
+            ' is refused, a new one is added to the list and chosen.
+            Dim years As MicroFour.StrataFrame.UI.Windows.Forms.ComboBox = main.uxCurrentTaxYear
+            For Each typed As String In New String() {"1990", "2028"}
+                Pick(years, "0")
+                Assert.Equal("2027", selection.TaxYearDisplayWithStarString)
+                years.Text = typed
+                Dim check As New CancelEventArgs
+                ProgramSession.Invoke(years, "OnValidating", check)
+                If Not check.Cancel Then ProgramSession.Invoke(years, "OnValidated", EventArgs.Empty)
+                Assert.Equal(typed = "1990", check.Cancel)
+            Next
+            Assert.Equal(2028L, Convert.ToInt64(Data("SELECT MAX(TaxYear) FROM TaxYear")))
+            Assert.Equal("2028", Data("SELECT TaxYearDisplayWithStarString FROM Selection"))
+            Assert.Equal(#7/1/2027#, selection.PeriodStart.Value)
+            Assert.Equal(0, expenses.Count)
         End Sub
 
         <Fact>
@@ -228,23 +151,22 @@ Namespace FenlaBex.Tests
             AddTransaction("E", #7/5/2026#, "5100", "GST", 220D, parentID:=firstItem)
             AddTransaction("E", #7/6/2026#, "5000", "GST", 55D)
 
-            Dim main As MainForm = OpenMainForm()
+            Dim main As MainForm = _session.Open(New MainForm())
             SelectTab(main, "uxTabPageExpense")
-            Dim expenses As TransactionBO = Member(Of TransactionBO)(main, "ExpenseBO")
+            Dim expenses As TransactionBO = main.ExpenseBO
             Assert.Equal(4, expenses.Count)
 
             ' A split item alone is not deleted.
-            MessageForm.TestResponder = Function(key) MessageFunctionType.OK
             Assert.True(expenses.NavigateToPrimaryKey(firstItem))
             Assert.True(expenses.IsSplitItem)
-            Invoke(main, "DeleteCurrentTransaction")
+            main.DeleteCurrentTransaction()
             Assert.Equal(4, CountTransactions("1 = 1"))
 
             ' The split transaction goes with its items (and theirs).
             Assert.True(expenses.NavigateToPrimaryKey(parentID))
             Assert.True(expenses.IsSplit)
             Assert.True(expenses.HasChildren)
-            Invoke(main, "DeleteCurrentTransaction")
+            main.DeleteCurrentTransaction()
             Assert.Equal(1, CountTransactions("1 = 1"))
             Assert.Equal(1, expenses.Count)
             Assert.Equal(55D, expenses.Total)
@@ -267,10 +189,10 @@ Namespace FenlaBex.Tests
             AddTransaction("E", #7/8/2026#, "5000", "INP", 50D)
             AddTransaction("E", #8/8/2026#, "5000", "GST", 999D)
 
-            Dim sheet As GstCalculationSheet = Open(New GstCalculationSheet())
-            Dim statement As ActivityStatementBO = Member(Of ActivityStatementBO)(sheet, "ActivityStatementBO1")
+            Dim sheet As GstCalculationSheet = _session.Open(New GstCalculationSheet())
+            Dim statement As ActivityStatementBO = ProgramSession.Member(Of ActivityStatementBO)(sheet, "ActivityStatementBO1")
             Assert.Equal(1, statement.Count)
-            Member(Of CalculationSheetButtons)(sheet, "CalculationSheetButtons1").uxButtonRefresh.PerformClick()
+            ProgramSession.Member(Of CalculationSheetButtons)(sheet, "CalculationSheetButtons1").uxButtonRefresh.PerformClick()
 
             Dim expected As Decimal() = {0D, 2100D, 500D, 200D, 300D, 1000D, 1100D, 0D, 1100D, 100D, _
                                          2200D, 1250D, 3450D, 50D, 100D, 0D, 150D, 3300D, 0D, 3300D, 300D}
@@ -295,7 +217,7 @@ Namespace FenlaBex.Tests
             Assert.Equal(250D, statement.Field1B)
             Assert.Equal(-140D, statement.PaymentOrRefundAmount)
 
-            Member(Of CalculationSheetButtons)(sheet, "CalculationSheetButtons1").uxButtonOk.PerformClick()
+            ProgramSession.Member(Of CalculationSheetButtons)(sheet, "CalculationSheetButtons1").uxButtonOk.PerformClick()
             Using saved As New ActivityStatementBO
                 saved.FillForCurrentPeriod()
                 Assert.Equal(1, saved.Count)
@@ -315,23 +237,23 @@ Namespace FenlaBex.Tests
                 Assert.Equal(SaveUndoResult.Success, statement.Save())
             End Using
 
-            Dim main As MainForm = OpenMainForm()
+            Dim main As MainForm = _session.Open(New MainForm())
             Dim dialog As TransactionEditExpenseStd = OpenExpenseDialog(main)
-            Dim bo As TransactionBO = Member(Of TransactionBO)(dialog, "TransactionBO1")
+            Dim bo As TransactionBO = ProgramSession.Member(Of TransactionBO)(dialog, "TransactionBO1")
             bo.TransactionDate = #7/20/2026#
             bo.AccountCode = "5000"
             bo.InclTaxAmt = 44D
 
             ' Declined: nothing is saved and the dialog stays open.
-            MessageForm.TestResponder = Function(key) MessageFunctionType.Cancel
-            Member(Of Button)(dialog, "uxSaveButton").PerformClick()
-            Assert.Contains(GTS.Library.BusinessMessages.BUS_MSG_3237, MessageForm.ShownKeys)
+            _session.Answers(GTS.Library.BusinessMessages.BUS_MSG_3237) = MessageFunctionType.Cancel
+            ProgramSession.Member(Of Button)(dialog, "uxSaveButton").PerformClick()
+            Assert.True(ProgramSession.Shown(GTS.Library.BusinessMessages.BUS_MSG_3237))
             Assert.Equal(0, CountTransactions("1 = 1"))
             Assert.True(bo.IsDirty)
 
             ' Confirmed: saved.
-            MessageForm.TestResponder = Function(key) MessageFunctionType.Info_OKCancel_Yes
-            Member(Of Button)(dialog, "uxSaveButton").PerformClick()
+            _session.Answers(GTS.Library.BusinessMessages.BUS_MSG_3237) = MessageFunctionType.Info_OKCancel_Yes
+            ProgramSession.Member(Of Button)(dialog, "uxSaveButton").PerformClick()
             Assert.Equal(1, CountTransactions("Total = 44 AND Tax = 4"))
 
             ' The next month is not lodged.

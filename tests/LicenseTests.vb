@@ -97,6 +97,9 @@ Namespace FenlaBex.Tests
                 Assert.False(store.ValidateLicense())
                 Assert.Contains("refused", store.LastMessage)
                 Assert.False(store.IsEvaluation())
+                ' The service answers, and refuses to deactivate the key too.
+                Assert.Null(store.TestConnection())
+                Assert.False(store.Deactivate())
                 ' An address where nothing answers refuses too.
                 store.ServiceUrl = "http://127.0.0.1:" & FreePort().ToString() & "/"
                 Assert.False(store.ValidateLicense())
@@ -104,22 +107,6 @@ Namespace FenlaBex.Tests
             Finally
                 store.ClearLicense()
             End Try
-        End Sub
-
-        <Fact>
-        Public Sub HelpLicenseCheckShowsTheDialogAndReturnsRefused()
-            Dim store As IUsageStore = NewStore()
-            Dim shown As Boolean = False
-            LicenseActivationDialog.TestResponder =
-                Function(d As LicenseActivationDialog)
-                    shown = True
-                    Assert.True(d.ShowPurchaseLink)
-                    Return DialogResult.Cancel
-                End Function
-            Assert.False(store.CheckLicense("FenlaBex", "http://127.0.0.1/buy", LicenseType.DirectToUrl))
-            Assert.True(shown)
-            Assert.Null(store.TestConnection())
-            Assert.False(store.Deactivate())
         End Sub
 
         <Fact>

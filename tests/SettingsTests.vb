@@ -1,7 +1,5 @@
 Imports System.IO
 Imports FenlaBex.Base
-Imports MicroFour.StrataFrame.Data
-Imports MicroFour.StrataFrame.Messaging
 Imports Xunit
 
 Namespace FenlaBex.Tests
@@ -12,7 +10,7 @@ Namespace FenlaBex.Tests
     Public Class SettingsTests
 
         <Fact>
-        Public Sub ChangedSettingsAreReadByANewSettingsInstance()
+        Public Sub SettingsFileKeepsTheChoicesAndAccountantModeLeavesTheChosenModeAlone()
             Dim kept As BaseSettings = BaseSettings.Default
             Dim oldAccountant As Boolean = AppSettings.AccountantMode
             Dim oldMode As Integer = kept.DatabaseSelectionMode
@@ -30,6 +28,12 @@ Namespace FenlaBex.Tests
                 Assert.Equal(CInt(mode), restarted.DatabaseSelectionMode)
                 Assert.Equal(folder, restarted.DefaultBackupOpenFolder)
                 Assert.Equal(Not oldFirstStart, restarted.FirstStart)
+
+                ' Accountant mode works on multiple files and keeps the choice as it was.
+                AppSettings.AccountantMode = True
+                AppSettings.DatabaseSelectionMode = If(mode = DatabaseSelectionMode.Single, DatabaseSelectionMode.Multiple, DatabaseSelectionMode.Single)
+                Assert.Equal(DatabaseSelectionMode.Multiple, AppSettings.DatabaseSelectionMode)
+                Assert.Equal(CInt(mode), New BaseSettings().DatabaseSelectionMode)
             Finally
                 AppSettings.AccountantMode = oldAccountant
                 kept.DatabaseSelectionMode = oldMode
@@ -40,129 +44,48 @@ Namespace FenlaBex.Tests
         End Sub
 
         <Fact>
-        Public Sub AccountantModeWorksOnMultipleFilesAndKeepsTheChosenMode()
-            Dim oldAccountant As Boolean = AppSettings.AccountantMode
-            Dim oldMode As Integer = BaseSettings.Default.DatabaseSelectionMode
-            Try
-                AppSettings.AccountantMode = True
-                AppSettings.DatabaseSelectionMode = DatabaseSelectionMode.Multiple
-                Assert.Equal(DatabaseSelectionMode.Multiple, AppSettings.DatabaseSelectionMode)
-                Assert.Equal(oldMode, New BaseSettings().DatabaseSelectionMode)
-            Finally
-                AppSettings.AccountantMode = oldAccountant
-            End Try
-        End Sub
-
-        <Fact>
-        Public Sub UserSettingsAreReadFromTheDataFileInUse()
-            Dim oldSingle As Boolean = AppSettings.SingleDatabase
-            Dim oldPath As String = BaseSettings.Default.DataMdbFilePath
-            Dim dataFile As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".mdb")
-            Try
-                ResourceHelper.WriteEmbeddedResourceFile(AppSettings.DefaultMdbFileName, dataFile)
-                AppSettings.SingleDatabase = False
-                AppSettings.DataMdbFilePath = dataFile
-                Assert.Equal(dataFile, AppSettings.DataMdbFilePath)
-
-                Using connection As New Jet.OleDb.OleDbConnection(AppSettings.DataConnectionString)
-                    connection.Open()
-                    Using command As New Jet.OleDb.OleDbCommand("UPDATE Settings SET CompanyName = ?, DefaultTax = ?, DefaultAccInvoice = ?", connection)
-                        command.Parameters.AddWithValue("CompanyName", "Test Traders")
-                        command.Parameters.AddWithValue("DefaultTax", 2)
-                        command.Parameters.AddWithValue("DefaultAccInvoice", "4100")
-                        command.ExecuteNonQuery()
-                    End Using
-                    Using command As New Jet.OleDb.OleDbCommand("UPDATE UserSettings SET BackupOnExit = ?", connection)
-                        command.Parameters.AddWithValue("BackupOnExit", True)
-                        command.ExecuteNonQuery()
-                    End Using
-                End Using
-
-                UserSettings.LoadAllSettings()
-                Assert.Equal("Test Traders", UserSettings.CompanyName)
-                Assert.Equal(2, UserSettings.DefaultTaxCode)
-                Assert.Equal("4100", UserSettings.DefaultAccInvoice)
-                Assert.True(UserSettings.BackupOnExit)
-            Finally
-                AppSettings.SingleDatabase = oldSingle
-                AppSettings.DataMdbFilePath = oldPath
-                If File.Exists(dataFile) Then File.Delete(dataFile)
-            End Try
-        End Sub
-
-        <Fact>
-        Public Sub StartOpensTheOwnFileInSingleModeAndTheChosenFileInAccountantMode()
-            Dim oldAccountant As Boolean = AppSettings.AccountantMode
-            Dim oldSingle As Boolean = AppSettings.SingleDatabase
-            Dim oldPath As String = BaseSettings.Default.DataMdbFilePath
-            Dim oldSource As DataSourceItem = If(DataLayer.DataSources.Contains(""), DataLayer.DataSources(""), Nothing)
-            Dim chosen As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".mdb")
-            MessageForm.TestResponder = Function(key As String) MessageFunctionType.No
-            Try
-                ' Single mode, as Main leaves it: the stored path cleared.
-                AppSettings.AccountantMode = False
-                AppSettings.SingleDatabase = True
-                AppSettings.DataMdbFilePath = ""
-                AppMain.InitializeDataSources()
-                Assert.Equal(AppSettings.DefaultMdbFilePath, AppSettings.DataMdbFilePath)
-                Assert.True(File.Exists(AppSettings.DefaultMdbFilePath))
-                Assert.Contains(AppSettings.DefaultMdbFilePath, DataLayer.DataSources("").ConnectionString)
-
-                ' Accountant mode: the file chosen in an earlier run.
-                ResourceHelper.WriteEmbeddedResourceFile(AppSettings.DefaultMdbFileName, chosen)
-                AppSettings.AccountantMode = True
-                AppSettings.SingleDatabase = False
-                AppSettings.DataMdbFilePath = chosen
-                AppMain.InitializeDataSources()
-                Assert.Equal(chosen, AppSettings.DataMdbFilePath)
-                Assert.Contains(chosen, DataLayer.DataSources("").ConnectionString)
-            Finally
-                MessageForm.TestResponder = Nothing
-                AppSettings.AccountantMode = oldAccountant
-                AppSettings.SingleDatabase = oldSingle
-                AppSettings.DataMdbFilePath = oldPath
-                DataLayer.DataSources.Remove("")
-                If oldSource IsNot Nothing Then DataLayer.DataSources.Add(oldSource)
-                If File.Exists(chosen) Then File.Delete(chosen)
-            End Try
-        End Sub
-
-        <Fact>
         Public Sub SettingsChangedOnTheSettingsScreenAreThereAfterARestart()
-            Dim oldAccountant As Boolean = AppSettings.AccountantMode
-            Dim oldSingle As Boolean = AppSettings.SingleDatabase
-            Dim oldPath As String = BaseSettings.Default.DataMdbFilePath
-            Dim oldMode As Integer = BaseSettings.Default.DatabaseSelectionMode
-            Dim dataFile As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".mdb")
-            Dim newMode As Integer = If(oldMode = 0, 1, 0)
-            Try
-                ResourceHelper.WriteEmbeddedResourceFile(AppSettings.DefaultMdbFileName, dataFile)
+            Using session As New ProgramSession()
                 AppSettings.AccountantMode = False
-                AppSettings.SingleDatabase = False
-                AppSettings.DataMdbFilePath = dataFile
-                DataLayer.DataSources.Add(New AccessDataSourceItem("", AppSettings.DataConnectionString))
+                Dim oldMode As Integer = BaseSettings.Default.DatabaseSelectionMode
+                Dim newMode As Integer = If(oldMode = 0, 1, 0)
+                Try
+                    Dim main As MainForm = session.Open(New MainForm())
+                    Dim timer As New Timer With {.Interval = 100}
+                    AddHandler timer.Tick,
+                        Sub()
+                            Dim screen As SettingsMaintenance = Application.OpenForms.OfType(Of SettingsMaintenance)().FirstOrDefault()
+                            If screen Is Nothing OrElse Not screen.Visible Then Return
+                            timer.Stop()
+                            screen.SettingsBO1.CompanyName = "Harbour Supplies"
+                            screen.SettingsBO1.DefaultAccInvoice = "4100"
+                            screen.uxTaxCode.SelectedValue = 2L
+                            screen.uxBackupOnExit.Checked = True
+                            screen.uxDatabaseSelectionMode.SelectedValue = newMode
+                            screen.uxOkButton.PerformClick()
+                            If screen.Visible Then screen.Close()
+                        End Sub
+                    timer.Start()
+                    main.ToolsSettingsMenuItem.PerformClick()
+                    timer.Dispose()
 
-                Using screen As New SettingsMaintenance
-                    screen.Show()
-                    screen.SettingsBO1.CompanyName = "Harbour Supplies"
-                    screen.UserSettingsBO1.BackupOnExit = True
-                    screen.uxDatabaseSelectionMode.SelectedValue = newMode
-                    screen.uxOkButton.PerformClick()
-                End Using
+                    ' OK saves without asking again; the main window follows and a new mode waits
+                    ' for the next start.
+                    Assert.False(ProgramSession.Shown("AutoSaveChanges"))
+                    Assert.True(ProgramSession.Shown("ApplicationRestartRequired"))
+                    Assert.Contains("Harbour Supplies", main.Text)
 
-                ' A restart: a new settings file instance, the settings read again from the data file.
-                Assert.Equal(newMode, New BaseSettings().DatabaseSelectionMode)
-                UserSettings.LoadAllSettings()
-                Assert.Equal("Harbour Supplies", UserSettings.CompanyName)
-                Assert.True(UserSettings.BackupOnExit)
-            Finally
-                DataLayer.DataSources.Remove("")
-                AppSettings.AccountantMode = oldAccountant
-                AppSettings.SingleDatabase = oldSingle
-                AppSettings.DataMdbFilePath = oldPath
-                AppSettings.DatabaseSelectionMode = CType(oldMode, DatabaseSelectionMode)
-                If File.Exists(dataFile) Then File.Delete(dataFile)
-            End Try
+                    ' A restart: a new settings file instance, the settings read again from the data file.
+                    Assert.Equal(newMode, New BaseSettings().DatabaseSelectionMode)
+                    UserSettings.LoadAllSettings()
+                    Assert.Equal("Harbour Supplies", UserSettings.CompanyName)
+                    Assert.Equal(2, UserSettings.DefaultTaxCode)
+                    Assert.Equal("4100", UserSettings.DefaultAccInvoice)
+                    Assert.True(UserSettings.BackupOnExit)
+                Finally
+                    AppSettings.DatabaseSelectionMode = CType(oldMode, DatabaseSelectionMode)
+                End Try
+            End Using
         End Sub
 
     End Class

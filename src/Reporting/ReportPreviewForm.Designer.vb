@@ -78,7 +78,7 @@ Partial Class ReportPreviewForm
         Me.Name = "ReportPreviewForm"
         Me.ShowIcon = False
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Print Preview"
         Me.uxToolStrip.ResumeLayout(False)
         Me.uxToolStrip.PerformLayout()

@@ -45,6 +45,8 @@ Namespace Janus.Windows.GridEX
         Private _viewPending As Boolean
         Private _syncing As Boolean
         Private _building As Boolean
+        ' Column of the current cell, kept over a rebuild of the view.
+        Private _currentColumn As Integer = -1
 
         Public Event LoadingRow As EventHandler(Of RowLoadEventArgs)
         Public Event RowDoubleClick As EventHandler(Of RowActionEventArgs)
@@ -540,6 +542,7 @@ Namespace Janus.Windows.GridEX
 
         ''' <summary>Fills the view from the data source: records, new-record line and total row.</summary>
         Private Sub BuildView()
+            If _view.CurrentCell IsNot Nothing Then _currentColumn = _view.CurrentCell.ColumnIndex
             _viewDirty = False
             Dim wasSyncing As Boolean = _syncing
             _syncing = True
@@ -612,7 +615,9 @@ Namespace Janus.Windows.GridEX
             If index < 0 OrElse index >= _view.Rows.Count Then Return
             If _view.CurrentCell IsNot Nothing AndAlso _view.CurrentCell.RowIndex = index Then Return
             Dim columnIndex As Integer = -1
+            If _currentColumn >= 0 AndAlso _currentColumn < _view.Columns.Count AndAlso _view.Columns(_currentColumn).Visible Then columnIndex = _currentColumn
             For i As Integer = 0 To _view.Columns.Count - 1
+                If columnIndex >= 0 Then Exit For
                 If _view.Columns(i).Visible Then
                     columnIndex = i
                     Exit For
@@ -672,6 +677,9 @@ Namespace Janus.Windows.GridEX
             _commitPending = False
             If _newRow Is Nothing OrElse _enteredKeys.Count = 0 Then Return
             Dim row As GridEXRow = _newRow
+            ' The record the user moved to, when leaving the new-record line for it
+            Dim movedTo As GridEXRow = Nothing
+            If Not IsNewRowLine(_view.CurrentRow) AndAlso _view.CurrentRow IsNot Nothing Then movedTo = TryCast(_view.CurrentRow.Tag, GridEXRow)
             Dim countBefore As Integer = If(_source Is Nothing, 0, _source.Count)
             Dim args As New CancelEventArgs()
             _addingRecord = True
@@ -700,6 +708,10 @@ Namespace Janus.Windows.GridEX
             End If
             CancelNewRow()
             RaiseEvent RecordAdded(Me, EventArgs.Empty)
+            If movedTo IsNot Nothing AndAlso _source IsNot Nothing Then
+                Dim position As Integer = IndexOfItem(movedTo.Item)
+                If position >= 0 Then _source.Position = position
+            End If
             InvalidateData()
         End Sub
 
@@ -722,7 +734,7 @@ Namespace Janus.Windows.GridEX
             Dim args As New RowActionCancelEventArgs(row)
             RaiseEvent DeletingRecord(Me, args)
             If args.Cancel Then Return
-            Dim position As Integer = IndexOfItem(row.DataRow)
+            Dim position As Integer = IndexOfItem(row.Item)
             If position >= 0 Then _source.RemoveAt(position)
             InvalidateData()
         End Sub
@@ -786,8 +798,8 @@ Namespace Janus.Windows.GridEX
                     target(column.DataMember) = value
                 End If
             Else
-                SetFieldValue(row.DataRow, column.DataMember, value)
-                Dim editable As IEditableObject = TryCast(row.DataRow, IEditableObject)
+                SetFieldValue(row.Item, column.DataMember, value)
+                Dim editable As IEditableObject = TryCast(row.Item, IEditableObject)
                 If editable IsNot Nothing Then editable.EndEdit()
             End If
         End Sub

@@ -44,6 +44,13 @@ Namespace Janus.Windows.GridEX
             End Get
         End Property
 
+        ''' <summary>The data source item itself (a DataRowView for a DataView source).</summary>
+        Friend ReadOnly Property Item As Object
+            Get
+                Return _dataRow
+            End Get
+        End Property
+
         Public ReadOnly Property Cells As GridEXCellCollection
             Get
                 Return _cells

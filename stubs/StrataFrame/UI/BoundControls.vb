@@ -24,6 +24,19 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             _binding = New FieldBinding(Me, AddressOf ReadFromBusinessObject)
         End Sub
 
+        ''' <summary>
+        ''' The text. A derived box may override it, e.g. to give Nothing when empty; the text box's
+        ''' own workings go on reading the plain text, which is never Nothing.
+        ''' </summary>
+        Public Overridable Shadows Property Text() As String
+            Get
+                Return MyBase.Text
+            End Get
+            Set(ByVal value As String)
+                MyBase.Text = value
+            End Set
+        End Property
+
         Public Property BusinessObject() As BusinessLayer
             Get
                 Return _binding.BusinessObject
@@ -546,6 +559,16 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End Set
         End Property
 
+        ''' <summary>
+        ''' In a see-through group the button shows what lies beneath the group (Mono paints a
+        ''' button's transparent background with the group's, which may be none).
+        ''' </summary>
+        Protected Overrides Sub OnPaint(ByVal pevent As System.Windows.Forms.PaintEventArgs)
+            Dim group As RadioButtonGroup = TryCast(Me.Parent, RadioButtonGroup)
+            If group IsNot Nothing AndAlso Me.BackColor.A < 255 Then group.PaintBeneath(pevent.Graphics, Me.Bounds)
+            MyBase.OnPaint(pevent)
+        End Sub
+
     End Class
 
 #End Region
@@ -678,6 +701,36 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             If rb IsNot Nothing Then AddHandler rb.CheckedChanged, AddressOf OnRadioCheckedChanged
         End Sub
 
+        ''' <summary>
+        ''' A group with a transparent back colour shows what lies beneath it, painted after each
+        ''' paint: Mono has no WS_EX_TRANSPARENT, and a group that paints nothing (as the
+        ''' program's own does) would show black.
+        ''' </summary>
+        Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
+            MyBase.WndProc(m)
+            If m.Msg = &HF AndAlso Me.BackColor.A < 255 AndAlso Me.IsHandleCreated Then
+                Using g As System.Drawing.Graphics = Me.CreateGraphics()
+                    PaintBeneath(g, Me.ClientRectangle)
+                End Using
+            End If
+        End Sub
+
+        ''' <summary>Paints the parent's background and picture beneath the area (in this group's coordinates).</summary>
+        Friend Sub PaintBeneath(ByVal g As System.Drawing.Graphics, ByVal area As System.Drawing.Rectangle)
+            If Me.Parent Is Nothing Then Return
+            Dim state As System.Drawing.Drawing2D.GraphicsState = g.Save()
+            Try
+                g.TranslateTransform(-(Me.Left + area.X), -(Me.Top + area.Y))
+                Dim beneath As New System.Drawing.Rectangle(Me.Left + area.X, Me.Top + area.Y, area.Width, area.Height)
+                Using e As New System.Windows.Forms.PaintEventArgs(g, beneath)
+                    Me.InvokePaintBackground(Me.Parent, e)
+                    Me.InvokePaint(Me.Parent, e)
+                End Using
+            Finally
+                g.Restore(state)
+            End Try
+        End Sub
+
         Protected Overrides Sub OnControlRemoved(ByVal e As System.Windows.Forms.ControlEventArgs)
             Dim rb As RadioButton = TryCast(e.Control, RadioButton)
             If rb IsNot Nothing Then RemoveHandler rb.CheckedChanged, AddressOf OnRadioCheckedChanged
@@ -798,6 +851,27 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         Inherits System.Windows.Forms.Button
 
         Private _parentContainer As IContainerControl
+
+        ''' <summary>
+        ''' A button with a DialogResult on a modal form gives the form its result after the Click
+        ''' handlers ran, so the form closes (and asks about unsaved changes) after them. Mono
+        ''' closes a modal form as soon as its result is set, which would be before them.
+        ''' </summary>
+        Protected Overrides Sub OnClick(ByVal e As EventArgs)
+            Dim result As System.Windows.Forms.DialogResult = Me.DialogResult
+            Dim form As System.Windows.Forms.Form = Me.FindForm()
+            If result = System.Windows.Forms.DialogResult.None OrElse form Is Nothing OrElse Not form.Modal Then
+                MyBase.OnClick(e)
+                Return
+            End If
+            Me.DialogResult = System.Windows.Forms.DialogResult.None
+            Try
+                MyBase.OnClick(e)
+            Finally
+                Me.DialogResult = result
+            End Try
+            If form.DialogResult = System.Windows.Forms.DialogResult.None Then form.DialogResult = result
+        End Sub
 
         Public Property ParentContainer() As IContainerControl
             Get

@@ -450,12 +450,15 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         Private ReadOnly _columns As New List(Of MultiColumnItem)
         Private _populated As Boolean
         Private _populating As Boolean
+        Private _pickPending As Boolean
 
         ''' <summary>Raised before the population method runs, to set its parameters.</summary>
         Public Event ListPopulating As UI.ListPopulatingEventHandler
 
         Public Sub New()
             _binding = New FieldBinding(Me, AddressOf ReadFromBusinessObject)
+            ' A pick from the list is written at once.
+            _binding.UpdateMode = System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged
         End Sub
 
 #Region " Binding properties "
@@ -713,8 +716,32 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         End Function
 
         Protected Overrides Sub OnSelectedValueChanged(ByVal e As EventArgs)
-            If Not _populating Then _binding.NotifyControlChanged(AddressOf ValueFromControl)
+            ' A pick from the open list is passed on once SelectionChangeCommitted has been
+            ' handled (Mono raises that after the change of value), so its handlers may first
+            ' change how the pick is written.
+            If _populating Then
+            ElseIf Me.DroppedDown Then
+                _pickPending = True
+            Else
+                _binding.NotifyControlChanged(AddressOf ValueFromControl)
+            End If
             MyBase.OnSelectedValueChanged(e)
+        End Sub
+
+        Protected Overrides Sub OnSelectionChangeCommitted(ByVal e As EventArgs)
+            MyBase.OnSelectionChangeCommitted(e)
+            PassOnPick()
+        End Sub
+
+        Protected Overrides Sub OnDropDownClosed(ByVal e As EventArgs)
+            PassOnPick()
+            MyBase.OnDropDownClosed(e)
+        End Sub
+
+        Private Sub PassOnPick()
+            If Not _pickPending Then Return
+            _pickPending = False
+            _binding.NotifyControlChanged(AddressOf ValueFromControl)
         End Sub
 
         Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)

@@ -211,21 +211,27 @@ Namespace MicroFour.StrataFrame.Messaging
             Using dialog As New System.Windows.Forms.Form
                 dialog.Text = caption
                 dialog.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
-                dialog.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+                dialog.StartPosition = If(owner Is Nothing, System.Windows.Forms.FormStartPosition.CenterScreen, System.Windows.Forms.FormStartPosition.CenterParent)
                 dialog.MinimizeBox = False
                 dialog.MaximizeBox = False
-                dialog.AutoSize = True
-                dialog.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
-                Dim bar As New System.Windows.Forms.FlowLayoutPanel With {.Dock = System.Windows.Forms.DockStyle.Bottom, .AutoSize = True, _
-                                                                        .Padding = New System.Windows.Forms.Padding(8)}
+                Dim bar As New System.Windows.Forms.FlowLayoutPanel With {.AutoSize = True, .Padding = New System.Windows.Forms.Padding(8)}
                 For Each part As String In buttons.Split("|"c)
                     Dim pair() As String = part.Split("="c)
                     bar.Controls.Add(New System.Windows.Forms.Button With {.Text = pair(1).Trim(), .AutoSize = True, _
                         .DialogResult = CType([Enum].Parse(GetType(System.Windows.Forms.DialogResult), pair(0).Trim(), True), System.Windows.Forms.DialogResult)})
                 Next
-                dialog.Controls.Add(New System.Windows.Forms.Label With {.Text = text, .AutoSize = True, .Dock = System.Windows.Forms.DockStyle.Top, _
-                                                                          .MaximumSize = New System.Drawing.Size(420, 0), .Padding = New System.Windows.Forms.Padding(12)})
+                ' Laid out by hand (Mono gives an AutoSize form no width): the text, wrapped at 420
+                ' pixels, above the buttons.
+                Dim label As New System.Windows.Forms.Label With {.Text = text, .Padding = New System.Windows.Forms.Padding(12)}
+                Dim textSize As System.Drawing.Size = System.Windows.Forms.TextRenderer.MeasureText(text, label.Font, _
+                    New System.Drawing.Size(420, 0), System.Windows.Forms.TextFormatFlags.WordBreak)
+                Dim barSize As System.Drawing.Size = bar.GetPreferredSize(System.Drawing.Size.Empty)
+                Dim width As Integer = Math.Max(textSize.Width + 24, barSize.Width)
+                label.SetBounds(0, 0, width, textSize.Height + 24)
+                bar.Location = New System.Drawing.Point((width - barSize.Width) \ 2, label.Height)
+                dialog.Controls.Add(label)
                 dialog.Controls.Add(bar)
+                dialog.ClientSize = New System.Drawing.Size(width, label.Height + barSize.Height)
                 Return dialog.ShowDialog(owner)
             End Using
         End Function

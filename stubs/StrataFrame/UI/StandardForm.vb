@@ -206,8 +206,33 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
 
 #Region " Loading "
 
-        ''' <summary>Raises ParentFormLoading on the form's business objects, then Load.</summary>
+        Private _designScaleDimensions As System.Drawing.SizeF = System.Drawing.SizeF.Empty
+
+        ''' <summary>
+        ''' The dimensions the designer laid the form out for. A form derived from another designed
+        ''' form sets them in the designer code of each; for such a form they take effect when it
+        ''' loads, so the form and the controls of both parts are scaled once.
+        ''' </summary>
+        Public Shadows Property AutoScaleDimensions() As System.Drawing.SizeF
+            Get
+                If _designScaleDimensions.IsEmpty Then Return MyBase.AutoScaleDimensions
+                Return _designScaleDimensions
+            End Get
+            Set(ByVal value As System.Drawing.SizeF)
+                If Me.GetType().BaseType Is GetType(StandardForm) Then
+                    MyBase.AutoScaleDimensions = value
+                Else
+                    _designScaleDimensions = value
+                End If
+            End Set
+        End Property
+
+        ''' <summary>Scales the form, raises ParentFormLoading on its business objects, then Load.</summary>
         Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+            If Not _designScaleDimensions.IsEmpty Then
+                MyBase.AutoScaleDimensions = _designScaleDimensions
+                _designScaleDimensions = System.Drawing.SizeF.Empty
+            End If
             If Not Me.DesignMode Then
                 For Each bo As BusinessLayer In Me.BusinessObjects
                     If Not _alertHooked.Contains(bo) Then

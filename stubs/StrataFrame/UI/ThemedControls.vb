@@ -197,6 +197,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End Get
             Set(ByVal value As Integer)
                 _titleHeight = value
+                Me.PerformLayout()
                 Me.Invalidate()
             End Set
         End Property
@@ -268,6 +269,15 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         Public Sub EndInit() Implements ISupportInitialize.EndInit
             Me.ResumeLayout(False)
         End Sub
+
+        ''' <summary>Docked children fill the body below the title band, inside the border.</summary>
+        Public Overrides ReadOnly Property DisplayRectangle() As Rectangle
+            Get
+                Dim r As Rectangle = MyBase.DisplayRectangle
+                Dim top As Integer = Math.Min(Me.TitleHeight, Math.Max(0, r.Height))
+                Return New Rectangle(r.X + 2, r.Y + top, Math.Max(0, r.Width - 4), Math.Max(0, r.Height - top - 2))
+            End Get
+        End Property
 
         Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
             MyBase.OnPaint(e)

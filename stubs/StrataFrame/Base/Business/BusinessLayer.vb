@@ -419,6 +419,11 @@ Namespace MicroFour.StrataFrame.Business
         ''' </summary>
         Protected Function GetDataTable(ByVal sql As String, ByVal ParamArray parameters() As Object) As DataTable
             Dim result As New DataTable(TableName)
+            ' No constraints: a column of the query may hold nulls where its source column holds
+            ' none (an outer join).
+            Dim holder As New DataSet()
+            holder.EnforceConstraints = False
+            holder.Tables.Add(result)
             Using connection As DbConnection = OpenConnection()
                 Using command As DbCommand = CreateCommand(connection, sql, parameters)
                     Using reader As DbDataReader = command.ExecuteReader()
@@ -699,8 +704,10 @@ Namespace MicroFour.StrataFrame.Business
                     If column IsNot keyColumn Then row(column) = EmptyValue(column.DataType)
                 Next
             End If
-            If keyColumn IsNot Nothing AndAlso _primaryKeyIsAutoIncremented AndAlso IsNumericType(keyColumn.DataType) Then
-                ' Stands for the key until the insert reads the real one back.
+            If raiseEvents AndAlso keyColumn IsNot Nothing AndAlso _primaryKeyIsAutoIncremented AndAlso IsNumericType(keyColumn.DataType) Then
+                ' Stands for the key until the insert reads the real one back. A row made only to
+                ' hold values set on an empty object gets none, so a copy of its fields carries no
+                ' temporary key.
                 row(keyColumn) = Convert.ChangeType(_nextTemporaryKey, keyColumn.DataType, CultureInfo.InvariantCulture)
                 _nextTemporaryKey -= 1
             End If
@@ -939,10 +946,11 @@ Namespace MicroFour.StrataFrame.Business
             Finally
                 _updating -= 1
             End Try
-            SetEditingState(BusinessEditingState.Idle)
             UpdateIsDirty()
             OnNavigated()
+            ' AfterSave handlers still see the editing state the save ended (Adding or Editing).
             RaiseEvent AfterSave(New AfterSaveUndoEventArgs(SaveUndoResult.Success))
+            SetEditingState(BusinessEditingState.Idle)
             Return SaveUndoResult.Success
         End Function
 
