@@ -63,7 +63,6 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
     Public Class DefaultApplicationTheme
         Inherits Component
 
-        Private _synchronizingObject As ISynchronizeInvoke
 
         Public Sub New()
         End Sub
@@ -72,14 +71,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             If container IsNot Nothing Then container.Add(Me)
         End Sub
 
-        Public Property SynchronizingObject() As ISynchronizeInvoke
-            Get
-                Return _synchronizingObject
-            End Get
-            Set(ByVal value As ISynchronizeInvoke)
-                _synchronizingObject = value
-            End Set
-        End Property
+        Public Property SynchronizingObject As ISynchronizeInvoke
 
         ''' <summary>Selects the application-wide theme.</summary>
         Public Property Theme() As ApplicationThemeName

@@ -14,7 +14,6 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
 
         Private ReadOnly _binding As FieldBinding
         Private _bindingFormat As String = ""
-        Private _bindingEditable As Boolean = True
         Private _businessObjectEvaluated As Boolean
         Private _ignoreManageReadOnlyState As Boolean
         Private _autoAdjustMaxLength As Boolean
@@ -75,14 +74,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End Set
         End Property
 
-        Public Property BindingEditable() As Boolean
-            Get
-                Return _bindingEditable
-            End Get
-            Set(ByVal value As Boolean)
-                _bindingEditable = value
-            End Set
-        End Property
+        Public Property BindingEditable As Boolean = True
 
         Public Property BusinessObjectEvaluated() As Boolean
             Get
@@ -173,8 +165,6 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         Private ReadOnly _binding As FieldBinding
         Private _businessObjectEvaluated As Boolean
         Private _ignoreManageReadOnlyState As Boolean
-        Private _disabledBackColor As Color = SystemColors.Control
-        Private _disabledForeColor As Color = SystemColors.GrayText
         Private _parentContainer As IContainerControl
 
         Public Sub New()
@@ -226,23 +216,9 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End Set
         End Property
 
-        Public Property DisabledBackColor() As Color
-            Get
-                Return _disabledBackColor
-            End Get
-            Set(ByVal value As Color)
-                _disabledBackColor = value
-            End Set
-        End Property
+        Public Property DisabledBackColor As Color = SystemColors.Control
 
-        Public Property DisabledForeColor() As Color
-            Get
-                Return _disabledForeColor
-            End Get
-            Set(ByVal value As Color)
-                _disabledForeColor = value
-            End Set
-        End Property
+        Public Property DisabledForeColor As Color = SystemColors.GrayText
 
         Public Property ParentContainer() As IContainerControl
             Get

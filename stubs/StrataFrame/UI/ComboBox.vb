@@ -378,7 +378,6 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
     Public Class MultiColumnItem
 
         Private _name As String = ""
-        Private _width As Integer = 100
 
         Public Property Name() As String
             Get
@@ -389,14 +388,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End Set
         End Property
 
-        Public Property Width() As Integer
-            Get
-                Return _width
-            End Get
-            Set(ByVal value As Integer)
-                _width = value
-            End Set
-        End Property
+        Public Property Width As Integer = 100
 
     End Class
 
@@ -408,7 +400,6 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
     Public Class TopMostItemSettings
 
         Private _topMostDescription As String = ""
-        Private _topMostValue As Object
 
         Public Property TopMostDescription() As String
             Get
@@ -419,14 +410,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End Set
         End Property
 
-        Public Property TopMostValue() As Object
-            Get
-                Return _topMostValue
-            End Get
-            Set(ByVal value As Object)
-                _topMostValue = value
-            End Set
-        End Property
+        Public Property TopMostValue As Object
 
     End Class
 
@@ -438,9 +422,6 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         Inherits System.Windows.Forms.ComboBox
 
         Private ReadOnly _binding As FieldBinding
-        Private _businessObjectEvaluated As Boolean
-        Private _ignoreManageReadOnlyState As Boolean
-        Private _parentContainer As IContainerControl
         Private _populationType As UI.ListPopulationType = UI.ListPopulationType.None
         Private _populationSettings As New UI.ListPopulationSettings
         Private _populationEnumName As String = ""
@@ -490,32 +471,11 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End Set
         End Property
 
-        Public Property BusinessObjectEvaluated() As Boolean
-            Get
-                Return _businessObjectEvaluated
-            End Get
-            Set(ByVal value As Boolean)
-                _businessObjectEvaluated = value
-            End Set
-        End Property
+        Public Property BusinessObjectEvaluated As Boolean
 
-        Public Property IgnoreManageReadOnlyState() As Boolean
-            Get
-                Return _ignoreManageReadOnlyState
-            End Get
-            Set(ByVal value As Boolean)
-                _ignoreManageReadOnlyState = value
-            End Set
-        End Property
+        Public Property IgnoreManageReadOnlyState As Boolean
 
-        Public Property ParentContainer() As IContainerControl
-            Get
-                Return _parentContainer
-            End Get
-            Set(ByVal value As IContainerControl)
-                _parentContainer = value
-            End Set
-        End Property
+        Public Property ParentContainer As IContainerControl
 
 #End Region
 

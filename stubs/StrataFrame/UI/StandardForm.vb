@@ -21,29 +21,19 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         Private _autoShowBrokenRulesAlert As Boolean = True
         Private _autoShowDeleteConfirmation As Boolean = True
         Private _autoShowSaveChangesMessage As Boolean = True
-        Private _autoShowSavingErrors As Boolean = True
         Private _autoDeleteMessage As String = "This record will be deleted. Are you sure you want to delete this record?"
         Private _autoDeleteTitle As String = "Delete Record"
         Private _autoSaveChangesMessage As String = "The information has changed. Do you want to save it?"
         Private _autoSaveChangesTitle As String = "Save Changes"
         Private _brokenRulesAlertText As String = "Please correct the following before continuing."
-        Private _brokenRulesAlertTextAdditionalRows As String = ""
         Private _brokenRulesAlertTitle As String = "Broken Rules"
-        Private _errorProviderBlinkStyle As System.Windows.Forms.ErrorBlinkStyle = System.Windows.Forms.ErrorBlinkStyle.BlinkIfDifferentError
-        Private _errorProviderIconAlignment As System.Windows.Forms.ErrorIconAlignment = System.Windows.Forms.ErrorIconAlignment.MiddleRight
-        Private _errorProviderIconPadding As Integer
-        Private _errorProviderRequiredFieldDesc As String = ""
-        Private _errorProviderRequiredFieldDescKey As String = ""
-        Private _useErrorProvider As Boolean = True
         Private _focusControlOnAdd As System.Windows.Forms.Control
         Private _focusControlOnEdit As System.Windows.Forms.Control
         Private _includeInFormAddType As IncludeInFormTypeOptions = IncludeInFormTypeOptions.FormsThatIncludeBusinessObject
         Private _includeInFormDeleteType As IncludeInFormTypeOptions = IncludeInFormTypeOptions.FormsThatIncludeBusinessObject
         Private _includeInFormEditType As IncludeInFormTypeOptions = IncludeInFormTypeOptions.FormsThatIncludeBusinessObject
-        Private _includeInFormNavigateType As IncludeInFormTypeOptions = IncludeInFormTypeOptions.FormsThatIncludeBusinessObject
         Private _includeInFormSaveType As IncludeInFormTypeOptions = IncludeInFormTypeOptions.FormsThatIncludeBusinessObject
         Private _includeInFormUndoType As IncludeInFormTypeOptions = IncludeInFormTypeOptions.FormsThatIncludeBusinessObject
-        Private _rememberFormMaximizedState As Boolean = True
 
         ''' <summary>Raised after Save has saved the form's business objects.</summary>
         Public Event AfterSave As AfterSaveUndoByFormEventHandler
@@ -310,14 +300,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End Set
         End Property
 
-        Public Property AutoShowSavingErrors() As Boolean
-            Get
-                Return _autoShowSavingErrors
-            End Get
-            Set(ByVal value As Boolean)
-                _autoShowSavingErrors = value
-            End Set
-        End Property
+        Public Property AutoShowSavingErrors As Boolean = True
 
         Public Property AutoDeleteMessage() As String
             Get
@@ -364,14 +347,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End Set
         End Property
 
-        Public Property BrokenRulesAlertTextAdditionalRows() As String
-            Get
-                Return _brokenRulesAlertTextAdditionalRows
-            End Get
-            Set(ByVal value As String)
-                _brokenRulesAlertTextAdditionalRows = value
-            End Set
-        End Property
+        Public Property BrokenRulesAlertTextAdditionalRows As String = ""
 
         Public Property BrokenRulesAlertTitle() As String
             Get
@@ -382,59 +358,17 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End Set
         End Property
 
-        Public Property ErrorProviderBlinkStyle() As System.Windows.Forms.ErrorBlinkStyle
-            Get
-                Return _errorProviderBlinkStyle
-            End Get
-            Set(ByVal value As System.Windows.Forms.ErrorBlinkStyle)
-                _errorProviderBlinkStyle = value
-            End Set
-        End Property
+        Public Property ErrorProviderBlinkStyle As System.Windows.Forms.ErrorBlinkStyle = System.Windows.Forms.ErrorBlinkStyle.BlinkIfDifferentError
 
-        Public Property ErrorProviderIconAlignment() As System.Windows.Forms.ErrorIconAlignment
-            Get
-                Return _errorProviderIconAlignment
-            End Get
-            Set(ByVal value As System.Windows.Forms.ErrorIconAlignment)
-                _errorProviderIconAlignment = value
-            End Set
-        End Property
+        Public Property ErrorProviderIconAlignment As System.Windows.Forms.ErrorIconAlignment = System.Windows.Forms.ErrorIconAlignment.MiddleRight
 
-        Public Property ErrorProviderIconPadding() As Integer
-            Get
-                Return _errorProviderIconPadding
-            End Get
-            Set(ByVal value As Integer)
-                _errorProviderIconPadding = value
-            End Set
-        End Property
+        Public Property ErrorProviderIconPadding As Integer
 
-        Public Property ErrorProviderRequiredFieldDesc() As String
-            Get
-                Return _errorProviderRequiredFieldDesc
-            End Get
-            Set(ByVal value As String)
-                _errorProviderRequiredFieldDesc = value
-            End Set
-        End Property
+        Public Property ErrorProviderRequiredFieldDesc As String = ""
 
-        Public Property ErrorProviderRequiredFieldDescKey() As String
-            Get
-                Return _errorProviderRequiredFieldDescKey
-            End Get
-            Set(ByVal value As String)
-                _errorProviderRequiredFieldDescKey = value
-            End Set
-        End Property
+        Public Property ErrorProviderRequiredFieldDescKey As String = ""
 
-        Public Property UseErrorProvider() As Boolean
-            Get
-                Return _useErrorProvider
-            End Get
-            Set(ByVal value As Boolean)
-                _useErrorProvider = value
-            End Set
-        End Property
+        Public Property UseErrorProvider As Boolean = True
 
         Public Property FocusControlOnAdd() As System.Windows.Forms.Control
             Get
@@ -481,14 +415,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End Set
         End Property
 
-        Public Property IncludeInFormNavigateType() As IncludeInFormTypeOptions
-            Get
-                Return _includeInFormNavigateType
-            End Get
-            Set(ByVal value As IncludeInFormTypeOptions)
-                _includeInFormNavigateType = value
-            End Set
-        End Property
+        Public Property IncludeInFormNavigateType As IncludeInFormTypeOptions = IncludeInFormTypeOptions.FormsThatIncludeBusinessObject
 
         Public Property IncludeInFormSaveType() As IncludeInFormTypeOptions
             Get
@@ -508,14 +435,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End Set
         End Property
 
-        Public Property RememberFormMaximizedState() As Boolean
-            Get
-                Return _rememberFormMaximizedState
-            End Get
-            Set(ByVal value As Boolean)
-                _rememberFormMaximizedState = value
-            End Set
-        End Property
+        Public Property RememberFormMaximizedState As Boolean = True
 
 #End Region
 

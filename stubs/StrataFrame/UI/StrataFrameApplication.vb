@@ -8,7 +8,6 @@ Namespace MicroFour.StrataFrame.Application
         Inherits EventArgs
 
         Private _exception As Exception
-        Private _handled As Boolean
 
         Public Sub New(ByVal unhandledException As Exception)
             _exception = unhandledException
@@ -21,34 +20,19 @@ Namespace MicroFour.StrataFrame.Application
         End Property
 
         ''' <summary>Set by the handler when it has dealt with the exception.</summary>
-        Public Property Handled() As Boolean
-            Get
-                Return _handled
-            End Get
-            Set(ByVal value As Boolean)
-                _handled = value
-            End Set
-        End Property
+        Public Property Handled As Boolean
 
     End Class
 
     Public Class ShowGatewayEventArgs
         Inherits EventArgs
 
-        Private _showGatewayAfterMainFormClose As Boolean = True
 
         ''' <summary>
         ''' Whether a gateway form should follow the main form. Read after the event; the
         ''' program has no gateway form, so closing the main form ends it either way.
         ''' </summary>
-        Public Property ShowGatewayAfterMainFormClose() As Boolean
-            Get
-                Return _showGatewayAfterMainFormClose
-            End Get
-            Set(ByVal value As Boolean)
-                _showGatewayAfterMainFormClose = value
-            End Set
-        End Property
+        Public Property ShowGatewayAfterMainFormClose As Boolean = True
 
     End Class
 

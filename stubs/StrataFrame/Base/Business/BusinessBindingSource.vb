@@ -12,7 +12,6 @@ Namespace MicroFour.StrataFrame.Business
         Inherits BindingSource
 
         Private WithEvents _businessObject As BusinessLayer
-        Private _parentForm As Form
         Private _synchronizing As Boolean
         Private _columnCount As Integer
 
@@ -39,14 +38,7 @@ Namespace MicroFour.StrataFrame.Business
             End Set
         End Property
 
-        Public Property ParentForm() As Form
-            Get
-                Return _parentForm
-            End Get
-            Set(ByVal value As Form)
-                _parentForm = value
-            End Set
-        End Property
+        Public Property ParentForm As Form
 
         ''' <summary>
         ''' The business object standing on a row of this list (a copy of that row).

@@ -26,20 +26,10 @@ Namespace MicroFour.StrataFrame.Business
         Private _dataSourceColumns As List(Of String)
         Private ReadOnly _brokenRules As New BrokenRules()
         Private _dataSourceKey As String = ""
-        Private _parentContainer As ContainerControl
-        Private _synchronizingObject As ISynchronizeInvoke
-        Private _includeInFormSave As Boolean = True
-        Private _includeInFormAdd As Boolean = True
-        Private _includeInFormEdit As Boolean = True
-        Private _includeInFormDelete As Boolean = True
-        Private _includeInFormNavigate As Boolean = True
-        Private _includeInFormUndo As Boolean = True
         Private _setDirtyOnEdit As Boolean
         Private _primaryKeyIsAutoIncremented As Boolean = True
         Private _primaryKeyIsUpdatable As Boolean
         Private _allowNullValuesOnNewRow As Boolean
-        Private _deleteChildrenConfirmed As Boolean
-        Private _manageUIReadOnlyState As Boolean = True
 #End Region
 
 #Region " Events "
@@ -110,77 +100,21 @@ Namespace MicroFour.StrataFrame.Business
 #End Region
 
 #Region " Designer Properties "
-        Public Property ParentContainer() As ContainerControl
-            Get
-                Return _parentContainer
-            End Get
-            Set(ByVal value As ContainerControl)
-                _parentContainer = value
-            End Set
-        End Property
+        Public Property ParentContainer As ContainerControl
 
-        Public Property SynchronizingObject() As ISynchronizeInvoke
-            Get
-                Return _synchronizingObject
-            End Get
-            Set(ByVal value As ISynchronizeInvoke)
-                _synchronizingObject = value
-            End Set
-        End Property
+        Public Property SynchronizingObject As ISynchronizeInvoke
 
-        Public Property IncludeInFormSave() As Boolean
-            Get
-                Return _includeInFormSave
-            End Get
-            Set(ByVal value As Boolean)
-                _includeInFormSave = value
-            End Set
-        End Property
+        Public Property IncludeInFormSave As Boolean = True
 
-        Public Property IncludeInFormAdd() As Boolean
-            Get
-                Return _includeInFormAdd
-            End Get
-            Set(ByVal value As Boolean)
-                _includeInFormAdd = value
-            End Set
-        End Property
+        Public Property IncludeInFormAdd As Boolean = True
 
-        Public Property IncludeInFormEdit() As Boolean
-            Get
-                Return _includeInFormEdit
-            End Get
-            Set(ByVal value As Boolean)
-                _includeInFormEdit = value
-            End Set
-        End Property
+        Public Property IncludeInFormEdit As Boolean = True
 
-        Public Property IncludeInFormDelete() As Boolean
-            Get
-                Return _includeInFormDelete
-            End Get
-            Set(ByVal value As Boolean)
-                _includeInFormDelete = value
-            End Set
-        End Property
+        Public Property IncludeInFormDelete As Boolean = True
 
-        Public Property IncludeInFormNavigate() As Boolean
-            Get
-                Return _includeInFormNavigate
-            End Get
-            Set(ByVal value As Boolean)
-                _includeInFormNavigate = value
-            End Set
-        End Property
+        Public Property IncludeInFormNavigate As Boolean = True
 
-        Public Property IncludeInFormUndo() As Boolean
-            Get
-                Return _includeInFormUndo
-            End Get
-            Set(ByVal value As Boolean)
-                _includeInFormUndo = value
-            End Set
-        End Property
+        Public Property IncludeInFormUndo As Boolean = True
 
         ''' <summary>
         ''' When True, Edit marks the current row as changed.
@@ -230,26 +164,12 @@ Namespace MicroFour.StrataFrame.Business
             End Set
         End Property
 
-        Public Property DeleteChildrenConfirmed() As Boolean
-            Get
-                Return _deleteChildrenConfirmed
-            End Get
-            Set(ByVal value As Boolean)
-                _deleteChildrenConfirmed = value
-            End Set
-        End Property
+        Public Property DeleteChildrenConfirmed As Boolean
 
         ''' <summary>
         ''' When True, bound controls are read-only while the object is Idle.
         ''' </summary>
-        Public Property ManageUIReadOnlyState() As Boolean
-            Get
-                Return _manageUIReadOnlyState
-            End Get
-            Set(ByVal value As Boolean)
-                _manageUIReadOnlyState = value
-            End Set
-        End Property
+        Public Property ManageUIReadOnlyState As Boolean = True
 #End Region
 
 #Region " Rows "

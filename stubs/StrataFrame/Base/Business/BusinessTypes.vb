@@ -58,16 +58,8 @@ Namespace MicroFour.StrataFrame.Business
     Public Class BeforeDeleteEventArgs
         Inherits EventArgs
 
-        Private _cancel As Boolean
 
-        Public Property Cancel() As Boolean
-            Get
-                Return _cancel
-            End Get
-            Set(ByVal value As Boolean)
-                _cancel = value
-            End Set
-        End Property
+        Public Property Cancel As Boolean
     End Class
 
     ''' <summary>

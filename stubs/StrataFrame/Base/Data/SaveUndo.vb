@@ -17,16 +17,8 @@ Namespace MicroFour.StrataFrame.Data
     Public Class BeforeSaveUndoEventArgs
         Inherits EventArgs
 
-        Private _cancel As Boolean
 
-        Public Property Cancel() As Boolean
-            Get
-                Return _cancel
-            End Get
-            Set(ByVal value As Boolean)
-                _cancel = value
-            End Set
-        End Property
+        Public Property Cancel As Boolean
     End Class
 
     ''' <summary>

@@ -28,17 +28,12 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
 
 #Region " Private Fields "
 
-        Private _advancedOptions As Boolean = False
-        Private _allowHideResults As Boolean = False
-        Private _allowSearchFieldsButton As Boolean = False
         Private _browseResultsLayout As New BrowseResultsPopulationSettings
-        Private _businessObjectToPopulate As BusinessLayer
         Private _businessObjectType As String = String.Empty
         Private _formLayout As New BrowseDialogLayoutSettings
         Private _headerTitle As String = "Search"
         Private _orderBy As String = String.Empty
         Private _resultsStatusText As String = "{0}"
-        Private _returnSelectedRecordOnly As Boolean = True
         Private _searchFields As New SearchFieldItemCollection
 
 #End Region
@@ -96,32 +91,11 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         ''' <summary>
         ''' Lets the user pick the comparison of each field (fields with AllowAdvanced).
         ''' </summary>
-        Public Property AdvancedOptions() As Boolean
-            Get
-                Return _advancedOptions
-            End Get
-            Set(ByVal value As Boolean)
-                _advancedOptions = value
-            End Set
-        End Property
+        Public Property AdvancedOptions As Boolean = False
 
-        Public Property AllowHideResults() As Boolean
-            Get
-                Return _allowHideResults
-            End Get
-            Set(ByVal value As Boolean)
-                _allowHideResults = value
-            End Set
-        End Property
+        Public Property AllowHideResults As Boolean = False
 
-        Public Property AllowSearchFieldsButton() As Boolean
-            Get
-                Return _allowSearchFieldsButton
-            End Get
-            Set(ByVal value As Boolean)
-                _allowSearchFieldsButton = value
-            End Set
-        End Property
+        Public Property AllowSearchFieldsButton As Boolean = False
 
         <DesignerSerializationVisibility(DesignerSerializationVisibility.Content)> _
         Public Property BrowseResultsLayout() As BrowseResultsPopulationSettings
@@ -136,14 +110,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         ''' <summary>
         ''' Receives the chosen row when the dialog closes with OK.
         ''' </summary>
-        Public Property BusinessObjectToPopulate() As BusinessLayer
-            Get
-                Return _businessObjectToPopulate
-            End Get
-            Set(ByVal value As BusinessLayer)
-                _businessObjectToPopulate = value
-            End Set
-        End Property
+        Public Property BusinessObjectToPopulate As BusinessLayer
 
         ''' <summary>
         ''' "Namespace.Type, Assembly" of the business object whose table is searched.
@@ -204,14 +171,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         ''' True: BusinessObjectToPopulate receives only the chosen row; False: every result, on
         ''' the chosen row.
         ''' </summary>
-        Public Property ReturnSelectedRecordOnly() As Boolean
-            Get
-                Return _returnSelectedRecordOnly
-            End Get
-            Set(ByVal value As Boolean)
-                _returnSelectedRecordOnly = value
-            End Set
-        End Property
+        Public Property ReturnSelectedRecordOnly As Boolean = True
 
         <DesignerSerializationVisibility(DesignerSerializationVisibility.Content)> _
         Public ReadOnly Property SearchFields() As SearchFieldItemCollection

@@ -64,43 +64,19 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
     <TypeConverter(GetType(ExpandableObjectConverter))> _
     Public Class SearchFieldItem
 
-        Private _allowAdvanced As Boolean = True
-        Private _defaultSearchStyle As MicroFour.StrataFrame.UI.BrowseDialogAllSearchTypes = MicroFour.StrataFrame.UI.BrowseDialogAllSearchTypes.IsEqualTo
         Private _enumType As String = String.Empty
         Private _fieldLabelText As String = String.Empty
         Private _fieldMask As String = String.Empty
         Private _fieldName As String = String.Empty
-        Private _fieldType As DbType = DbType.AnsiString
-        Private _ignoreInitialValueIfNotVisible As Boolean = True
-        Private _initiallyEnabled As Boolean = True
         Private _initialValue As String = String.Empty
         Private _key As String = String.Empty
-        Private _overrideFieldType As Boolean = False
-        Private _populationDataSourceSettings As MicroFour.StrataFrame.UI.ListPopulationSettings
         Private _securityKey As String = String.Empty
-        Private _textMaskFormat As MaskFormat = MaskFormat.ExcludePromptAndLiterals
-        Private _timeAction As MicroFour.StrataFrame.UI.BrowseDialogDateTimeAction = MicroFour.StrataFrame.UI.BrowseDialogDateTimeAction.Default
         Private _topMostText As String = String.Empty
         Private _topMostValue As String = String.Empty
-        Private _visible As Boolean = True
 
-        Public Property AllowAdvanced() As Boolean
-            Get
-                Return _allowAdvanced
-            End Get
-            Set(ByVal value As Boolean)
-                _allowAdvanced = value
-            End Set
-        End Property
+        Public Property AllowAdvanced As Boolean = True
 
-        Public Property DefaultSearchStyle() As MicroFour.StrataFrame.UI.BrowseDialogAllSearchTypes
-            Get
-                Return _defaultSearchStyle
-            End Get
-            Set(ByVal value As MicroFour.StrataFrame.UI.BrowseDialogAllSearchTypes)
-                _defaultSearchStyle = value
-            End Set
-        End Property
+        Public Property DefaultSearchStyle As MicroFour.StrataFrame.UI.BrowseDialogAllSearchTypes = MicroFour.StrataFrame.UI.BrowseDialogAllSearchTypes.IsEqualTo
 
         ''' <summary>
         ''' "Namespace.Type, Assembly" of an enum whose members the field lists.
@@ -148,32 +124,11 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         ''' The type of the value; only used when OverrideFieldType is True (otherwise the type
         ''' of the business object's field is used).
         ''' </summary>
-        Public Property FieldType() As DbType
-            Get
-                Return _fieldType
-            End Get
-            Set(ByVal value As DbType)
-                _fieldType = value
-            End Set
-        End Property
+        Public Property FieldType As DbType = DbType.AnsiString
 
-        Public Property IgnoreInitialValueIfNotVisible() As Boolean
-            Get
-                Return _ignoreInitialValueIfNotVisible
-            End Get
-            Set(ByVal value As Boolean)
-                _ignoreInitialValueIfNotVisible = value
-            End Set
-        End Property
+        Public Property IgnoreInitialValueIfNotVisible As Boolean = True
 
-        Public Property InitiallyEnabled() As Boolean
-            Get
-                Return _initiallyEnabled
-            End Get
-            Set(ByVal value As Boolean)
-                _initiallyEnabled = value
-            End Set
-        End Property
+        Public Property InitiallyEnabled As Boolean = True
 
         ''' <summary>
         ''' The value the field starts with when the dialog opens.
@@ -196,26 +151,12 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End Set
         End Property
 
-        Public Property OverrideFieldType() As Boolean
-            Get
-                Return _overrideFieldType
-            End Get
-            Set(ByVal value As Boolean)
-                _overrideFieldType = value
-            End Set
-        End Property
+        Public Property OverrideFieldType As Boolean = False
 
         ''' <summary>
         ''' When set, the field is a list filled from a business object.
         ''' </summary>
-        Public Property PopulationDataSourceSettings() As MicroFour.StrataFrame.UI.ListPopulationSettings
-            Get
-                Return _populationDataSourceSettings
-            End Get
-            Set(ByVal value As MicroFour.StrataFrame.UI.ListPopulationSettings)
-                _populationDataSourceSettings = value
-            End Set
-        End Property
+        Public Property PopulationDataSourceSettings As MicroFour.StrataFrame.UI.ListPopulationSettings
 
         Public Property SecurityKey() As String
             Get
@@ -226,23 +167,9 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End Set
         End Property
 
-        Public Property TextMaskFormat() As MaskFormat
-            Get
-                Return _textMaskFormat
-            End Get
-            Set(ByVal value As MaskFormat)
-                _textMaskFormat = value
-            End Set
-        End Property
+        Public Property TextMaskFormat As MaskFormat = MaskFormat.ExcludePromptAndLiterals
 
-        Public Property TimeAction() As MicroFour.StrataFrame.UI.BrowseDialogDateTimeAction
-            Get
-                Return _timeAction
-            End Get
-            Set(ByVal value As MicroFour.StrataFrame.UI.BrowseDialogDateTimeAction)
-                _timeAction = value
-            End Set
-        End Property
+        Public Property TimeAction As MicroFour.StrataFrame.UI.BrowseDialogDateTimeAction = MicroFour.StrataFrame.UI.BrowseDialogDateTimeAction.Default
 
         ''' <summary>
         ''' Text of the first list entry, which means "do not filter on this field".
@@ -268,14 +195,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End Set
         End Property
 
-        Public Property Visible() As Boolean
-            Get
-                Return _visible
-            End Get
-            Set(ByVal value As Boolean)
-                _visible = value
-            End Set
-        End Property
+        Public Property Visible As Boolean = True
 
         Public Overrides Function ToString() As String
             Return If(_fieldLabelText.Length > 0, _fieldLabelText, _key)
@@ -322,11 +242,6 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
     Public Class BrowseColumnItem
 
         Private _columnHeaderText As String = String.Empty
-        Private _columnHeaderWidth As Integer = 100
-        Private _columnTextAlignment As HorizontalAlignment = HorizontalAlignment.Left
-        Private _defaultSort As SortOrder = SortOrder.None
-        Private _formatString As String
-        Private _populationType As MicroFour.StrataFrame.UI.ListViewColumnPopulationType = MicroFour.StrataFrame.UI.ListViewColumnPopulationType.DiscoverData
         Private _regExPattern As String = String.Empty
         Private _regExReplacementValue As String = String.Empty
 
@@ -339,56 +254,21 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End Set
         End Property
 
-        Public Property ColumnHeaderWidth() As Integer
-            Get
-                Return _columnHeaderWidth
-            End Get
-            Set(ByVal value As Integer)
-                _columnHeaderWidth = value
-            End Set
-        End Property
+        Public Property ColumnHeaderWidth As Integer = 100
 
-        Public Property ColumnTextAlignment() As HorizontalAlignment
-            Get
-                Return _columnTextAlignment
-            End Get
-            Set(ByVal value As HorizontalAlignment)
-                _columnTextAlignment = value
-            End Set
-        End Property
+        Public Property ColumnTextAlignment As HorizontalAlignment = HorizontalAlignment.Left
 
         ''' <summary>
         ''' Sorts the results on this column when set.
         ''' </summary>
-        Public Property DefaultSort() As SortOrder
-            Get
-                Return _defaultSort
-            End Get
-            Set(ByVal value As SortOrder)
-                _defaultSort = value
-            End Set
-        End Property
+        Public Property DefaultSort As SortOrder = SortOrder.None
 
         ''' <summary>
         ''' A format for the value ("d-MMM-yyyy") or, with "{0}", a composite format.
         ''' </summary>
-        Public Property FormatString() As String
-            Get
-                Return _formatString
-            End Get
-            Set(ByVal value As String)
-                _formatString = value
-            End Set
-        End Property
+        Public Property FormatString As String
 
-        Public Property PopulationType() As MicroFour.StrataFrame.UI.ListViewColumnPopulationType
-            Get
-                Return _populationType
-            End Get
-            Set(ByVal value As MicroFour.StrataFrame.UI.ListViewColumnPopulationType)
-                _populationType = value
-            End Set
-        End Property
+        Public Property PopulationType As MicroFour.StrataFrame.UI.ListViewColumnPopulationType = MicroFour.StrataFrame.UI.ListViewColumnPopulationType.DiscoverData
 
         ''' <summary>
         ''' When set, matches in the column text are replaced by RegExReplacementValue.
@@ -461,33 +341,11 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
     <TypeConverter(GetType(ExpandableObjectConverter))> _
     Public Class BrowseDialogLayoutSettings
 
-        Private _allowFormResize As Boolean = True
-        Private _bottomPanelContents As MicroFour.StrataFrame.UI.BrowseDialogLayoutType = MicroFour.StrataFrame.UI.BrowseDialogLayoutType.Button
         Private _formSize As New Size(640, 560)
-        Private _leftSplitterDistance As Integer = 250
-        Private _showBottomPanel As Boolean = True
-        Private _showSidePanel As Boolean = False
-        Private _sidePanelContents As MicroFour.StrataFrame.UI.BrowseDialogLayoutType = MicroFour.StrataFrame.UI.BrowseDialogLayoutType.BrowseResults
-        Private _sideSplitterDistance As Integer = 450
-        Private _topPanelContents As MicroFour.StrataFrame.UI.BrowseDialogLayoutType = MicroFour.StrataFrame.UI.BrowseDialogLayoutType.SearchFields
 
-        Public Property AllowFormResize() As Boolean
-            Get
-                Return _allowFormResize
-            End Get
-            Set(ByVal value As Boolean)
-                _allowFormResize = value
-            End Set
-        End Property
+        Public Property AllowFormResize As Boolean = True
 
-        Public Property BottomPanelContents() As MicroFour.StrataFrame.UI.BrowseDialogLayoutType
-            Get
-                Return _bottomPanelContents
-            End Get
-            Set(ByVal value As MicroFour.StrataFrame.UI.BrowseDialogLayoutType)
-                _bottomPanelContents = value
-            End Set
-        End Property
+        Public Property BottomPanelContents As MicroFour.StrataFrame.UI.BrowseDialogLayoutType = MicroFour.StrataFrame.UI.BrowseDialogLayoutType.Button
 
         Public Property FormSize() As Size
             Get
@@ -501,59 +359,17 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         ''' <summary>
         ''' Height of the search field area above the results.
         ''' </summary>
-        Public Property LeftSplitterDistance() As Integer
-            Get
-                Return _leftSplitterDistance
-            End Get
-            Set(ByVal value As Integer)
-                _leftSplitterDistance = value
-            End Set
-        End Property
+        Public Property LeftSplitterDistance As Integer = 250
 
-        Public Property ShowBottomPanel() As Boolean
-            Get
-                Return _showBottomPanel
-            End Get
-            Set(ByVal value As Boolean)
-                _showBottomPanel = value
-            End Set
-        End Property
+        Public Property ShowBottomPanel As Boolean = True
 
-        Public Property ShowSidePanel() As Boolean
-            Get
-                Return _showSidePanel
-            End Get
-            Set(ByVal value As Boolean)
-                _showSidePanel = value
-            End Set
-        End Property
+        Public Property ShowSidePanel As Boolean = False
 
-        Public Property SidePanelContents() As MicroFour.StrataFrame.UI.BrowseDialogLayoutType
-            Get
-                Return _sidePanelContents
-            End Get
-            Set(ByVal value As MicroFour.StrataFrame.UI.BrowseDialogLayoutType)
-                _sidePanelContents = value
-            End Set
-        End Property
+        Public Property SidePanelContents As MicroFour.StrataFrame.UI.BrowseDialogLayoutType = MicroFour.StrataFrame.UI.BrowseDialogLayoutType.BrowseResults
 
-        Public Property SideSplitterDistance() As Integer
-            Get
-                Return _sideSplitterDistance
-            End Get
-            Set(ByVal value As Integer)
-                _sideSplitterDistance = value
-            End Set
-        End Property
+        Public Property SideSplitterDistance As Integer = 450
 
-        Public Property TopPanelContents() As MicroFour.StrataFrame.UI.BrowseDialogLayoutType
-            Get
-                Return _topPanelContents
-            End Get
-            Set(ByVal value As MicroFour.StrataFrame.UI.BrowseDialogLayoutType)
-                _topPanelContents = value
-            End Set
-        End Property
+        Public Property TopPanelContents As MicroFour.StrataFrame.UI.BrowseDialogLayoutType = MicroFour.StrataFrame.UI.BrowseDialogLayoutType.SearchFields
 
     End Class
 

@@ -345,13 +345,11 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         Private _layoutValid As Boolean = False
 
         Private _backgroundStyle As BackgroundStyles
-        Private _themeSupport As ApplicationThemeSupport
         Private _itemBackNormalBackground As Boolean = False
         Private _itemHeight As Integer = 21
         Private _itemRenderStyle As LinkMenuItemRenderStyle = LinkMenuItemRenderStyle.Classic
         Private _itemRowPaddingY As Integer = 1
         Private _itemTextPaddingX As Integer = 24
-        Private _linkedPanelManager As Object
         Private _separatorHeight As Integer = 0
         Private _showBorder As Boolean = False
         Private _subItemBackgroundGradientBegin As Color = Color.Empty
@@ -413,14 +411,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End Set
         End Property
 
-        Public Property ThemeSupport() As ApplicationThemeSupport
-            Get
-                Return _themeSupport
-            End Get
-            Set(ByVal value As ApplicationThemeSupport)
-                _themeSupport = value
-            End Set
-        End Property
+        Public Property ThemeSupport As ApplicationThemeSupport
 
         Public Property ItemBackNormalBackground() As Boolean
             Get
@@ -472,14 +463,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End Set
         End Property
 
-        Public Property LinkedPanelManager() As Object
-            Get
-                Return _linkedPanelManager
-            End Get
-            Set(ByVal value As Object)
-                _linkedPanelManager = value
-            End Set
-        End Property
+        Public Property LinkedPanelManager As Object
 
         Public Property SeparatorHeight() As Integer
             Get

@@ -33,7 +33,6 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
 
         Private _currentPage As WizardPage
         Private _nextPageToLoad As WizardPage
-        Private _cancelNavigation As Boolean = False
 
         Public Sub New(ByVal currentPage As WizardPage, ByVal nextPageToLoad As WizardPage)
             _currentPage = currentPage
@@ -64,14 +63,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         ''' <summary>
         ''' Set to True to stay on the current page.
         ''' </summary>
-        Public Property CancelNavigation() As Boolean
-            Get
-                Return _cancelNavigation
-            End Get
-            Set(ByVal value As Boolean)
-                _cancelNavigation = value
-            End Set
-        End Property
+        Public Property CancelNavigation As Boolean = False
 
     End Class
 
@@ -446,8 +438,6 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         Private _parentContainer As IContainerControl
         Private _separatorGradientBegin As Color = Color.White
         Private _separatorGradientEnd As Color = SystemColors.ControlDark
-        Private _showHelpButton As Boolean = False
-        Private _showPageNumbersInDesigner As Boolean = False
 
         Private WithEvents _backButton As Global.System.Windows.Forms.Button
         Private WithEvents _nextButton As Global.System.Windows.Forms.Button
@@ -641,23 +631,9 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End Set
         End Property
 
-        Public Property ShowHelpButton() As Boolean
-            Get
-                Return _showHelpButton
-            End Get
-            Set(ByVal value As Boolean)
-                _showHelpButton = value
-            End Set
-        End Property
+        Public Property ShowHelpButton As Boolean = False
 
-        Public Property ShowPageNumbersInDesigner() As Boolean
-            Get
-                Return _showPageNumbersInDesigner
-            End Get
-            Set(ByVal value As Boolean)
-                _showPageNumbersInDesigner = value
-            End Set
-        End Property
+        Public Property ShowPageNumbersInDesigner As Boolean = False
 
 #End Region
 
