@@ -14,10 +14,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
 
         Private ReadOnly _binding As FieldBinding
         Private _bindingFormat As String = ""
-        Private _businessObjectEvaluated As Boolean
-        Private _ignoreManageReadOnlyState As Boolean
         Private _autoAdjustMaxLength As Boolean
-        Private _parentContainer As IContainerControl
 
         Public Sub New()
             _binding = New FieldBinding(Me, AddressOf ReadFromBusinessObject)
@@ -76,23 +73,9 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
 
         Public Property BindingEditable As Boolean = True
 
-        Public Property BusinessObjectEvaluated() As Boolean
-            Get
-                Return _businessObjectEvaluated
-            End Get
-            Set(ByVal value As Boolean)
-                _businessObjectEvaluated = value
-            End Set
-        End Property
+        Public Property BusinessObjectEvaluated As Boolean
 
-        Public Property IgnoreManageReadOnlyState() As Boolean
-            Get
-                Return _ignoreManageReadOnlyState
-            End Get
-            Set(ByVal value As Boolean)
-                _ignoreManageReadOnlyState = value
-            End Set
-        End Property
+        Public Property IgnoreManageReadOnlyState As Boolean
 
         ''' <summary>When True, MaxLength follows the length of a text column of the business object.</summary>
         Public Property AutoAdjustMaxLength() As Boolean
@@ -104,14 +87,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End Set
         End Property
 
-        Public Property ParentContainer() As IContainerControl
-            Get
-                Return _parentContainer
-            End Get
-            Set(ByVal value As IContainerControl)
-                _parentContainer = value
-            End Set
-        End Property
+        Public Property ParentContainer As IContainerControl
 
         Private Sub ReadFromBusinessObject()
             If _autoAdjustMaxLength Then AdjustMaxLength()
@@ -163,9 +139,6 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         Inherits System.Windows.Forms.MaskedTextBox
 
         Private ReadOnly _binding As FieldBinding
-        Private _businessObjectEvaluated As Boolean
-        Private _ignoreManageReadOnlyState As Boolean
-        Private _parentContainer As IContainerControl
 
         Public Sub New()
             _binding = New FieldBinding(Me, AddressOf ReadFromBusinessObject)
@@ -198,36 +171,15 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End Set
         End Property
 
-        Public Property BusinessObjectEvaluated() As Boolean
-            Get
-                Return _businessObjectEvaluated
-            End Get
-            Set(ByVal value As Boolean)
-                _businessObjectEvaluated = value
-            End Set
-        End Property
+        Public Property BusinessObjectEvaluated As Boolean
 
-        Public Property IgnoreManageReadOnlyState() As Boolean
-            Get
-                Return _ignoreManageReadOnlyState
-            End Get
-            Set(ByVal value As Boolean)
-                _ignoreManageReadOnlyState = value
-            End Set
-        End Property
+        Public Property IgnoreManageReadOnlyState As Boolean
 
         Public Property DisabledBackColor As Color = SystemColors.Control
 
         Public Property DisabledForeColor As Color = SystemColors.GrayText
 
-        Public Property ParentContainer() As IContainerControl
-            Get
-                Return _parentContainer
-            End Get
-            Set(ByVal value As IContainerControl)
-                _parentContainer = value
-            End Set
-        End Property
+        Public Property ParentContainer As IContainerControl
 
         Private Sub ReadFromBusinessObject()
             Me.Text = FieldValues.FormatValue(_binding.GetValue(), "")
@@ -268,9 +220,6 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         Inherits System.Windows.Forms.DateTimePicker
 
         Private ReadOnly _binding As FieldBinding
-        Private _businessObjectEvaluated As Boolean
-        Private _ignoreManageReadOnlyState As Boolean
-        Private _parentContainer As IContainerControl
 
         Public Sub New()
             _binding = New FieldBinding(Me, AddressOf ReadFromBusinessObject)
@@ -303,32 +252,11 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End Set
         End Property
 
-        Public Property BusinessObjectEvaluated() As Boolean
-            Get
-                Return _businessObjectEvaluated
-            End Get
-            Set(ByVal value As Boolean)
-                _businessObjectEvaluated = value
-            End Set
-        End Property
+        Public Property BusinessObjectEvaluated As Boolean
 
-        Public Property IgnoreManageReadOnlyState() As Boolean
-            Get
-                Return _ignoreManageReadOnlyState
-            End Get
-            Set(ByVal value As Boolean)
-                _ignoreManageReadOnlyState = value
-            End Set
-        End Property
+        Public Property IgnoreManageReadOnlyState As Boolean
 
-        Public Property ParentContainer() As IContainerControl
-            Get
-                Return _parentContainer
-            End Get
-            Set(ByVal value As IContainerControl)
-                _parentContainer = value
-            End Set
-        End Property
+        Public Property ParentContainer As IContainerControl
 
         ''' <summary>
         ''' The value as the business object sees it. Setting it shows the date and writes it to the
@@ -392,9 +320,6 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         Inherits System.Windows.Forms.CheckBox
 
         Private ReadOnly _binding As FieldBinding
-        Private _businessObjectEvaluated As Boolean
-        Private _ignoreManageReadOnlyState As Boolean
-        Private _parentContainer As IContainerControl
 
         Public Sub New()
             _binding = New FieldBinding(Me, AddressOf ReadFromBusinessObject)
@@ -429,32 +354,11 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End Set
         End Property
 
-        Public Property BusinessObjectEvaluated() As Boolean
-            Get
-                Return _businessObjectEvaluated
-            End Get
-            Set(ByVal value As Boolean)
-                _businessObjectEvaluated = value
-            End Set
-        End Property
+        Public Property BusinessObjectEvaluated As Boolean
 
-        Public Property IgnoreManageReadOnlyState() As Boolean
-            Get
-                Return _ignoreManageReadOnlyState
-            End Get
-            Set(ByVal value As Boolean)
-                _ignoreManageReadOnlyState = value
-            End Set
-        End Property
+        Public Property IgnoreManageReadOnlyState As Boolean
 
-        Public Property ParentContainer() As IContainerControl
-            Get
-                Return _parentContainer
-            End Get
-            Set(ByVal value As IContainerControl)
-                _parentContainer = value
-            End Set
-        End Property
+        Public Property ParentContainer As IContainerControl
 
         Private Sub ReadFromBusinessObject()
             Dim value As Object = _binding.GetValue()
@@ -505,7 +409,6 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
 
         Private _myValue As Integer
         Private _myValueInitialized As Boolean
-        Private _parentContainer As IContainerControl
 
         Public Property MyValue() As Integer
             Get
@@ -526,14 +429,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End Set
         End Property
 
-        Public Property ParentContainer() As IContainerControl
-            Get
-                Return _parentContainer
-            End Get
-            Set(ByVal value As IContainerControl)
-                _parentContainer = value
-            End Set
-        End Property
+        Public Property ParentContainer As IContainerControl
 
         ''' <summary>
         ''' In a see-through group the button shows what lies beneath the group (Mono paints a
@@ -562,9 +458,6 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         Private ReadOnly _binding As FieldBinding
         Private _value As Integer
         Private _settingValue As Boolean
-        Private _businessObjectEvaluated As Boolean
-        Private _ignoreManageReadOnlyState As Boolean
-        Private _parentContainer As IContainerControl
 
         ''' <summary>Raised when Value changes.</summary>
         Public Event PropertyChanged As PropertyChangedEventHandler Implements INotifyPropertyChanged.PropertyChanged
@@ -601,32 +494,11 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End Set
         End Property
 
-        Public Property BusinessObjectEvaluated() As Boolean
-            Get
-                Return _businessObjectEvaluated
-            End Get
-            Set(ByVal value As Boolean)
-                _businessObjectEvaluated = value
-            End Set
-        End Property
+        Public Property BusinessObjectEvaluated As Boolean
 
-        Public Property IgnoreManageReadOnlyState() As Boolean
-            Get
-                Return _ignoreManageReadOnlyState
-            End Get
-            Set(ByVal value As Boolean)
-                _ignoreManageReadOnlyState = value
-            End Set
-        End Property
+        Public Property IgnoreManageReadOnlyState As Boolean
 
-        Public Property ParentContainer() As IContainerControl
-            Get
-                Return _parentContainer
-            End Get
-            Set(ByVal value As IContainerControl)
-                _parentContainer = value
-            End Set
-        End Property
+        Public Property ParentContainer As IContainerControl
 
         ''' <summary>The MyValue of the checked radio button; setting it checks that button.</summary>
         Public Property Value() As Integer
@@ -741,8 +613,6 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
 
         Private ReadOnly _binding As FieldBinding
         Private _bindingFormat As String = ""
-        Private _ignoreManageReadOnlyState As Boolean
-        Private _parentContainer As IContainerControl
 
         Public Sub New()
             _binding = New FieldBinding(Me, AddressOf ReadFromBusinessObject)
@@ -785,23 +655,9 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End Set
         End Property
 
-        Public Property IgnoreManageReadOnlyState() As Boolean
-            Get
-                Return _ignoreManageReadOnlyState
-            End Get
-            Set(ByVal value As Boolean)
-                _ignoreManageReadOnlyState = value
-            End Set
-        End Property
+        Public Property IgnoreManageReadOnlyState As Boolean
 
-        Public Property ParentContainer() As IContainerControl
-            Get
-                Return _parentContainer
-            End Get
-            Set(ByVal value As IContainerControl)
-                _parentContainer = value
-            End Set
-        End Property
+        Public Property ParentContainer As IContainerControl
 
         Private Sub ReadFromBusinessObject()
             Me.Text = FieldValues.FormatValue(_binding.GetValue(), _bindingFormat)
@@ -826,7 +682,6 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
     Public Class Button
         Inherits System.Windows.Forms.Button
 
-        Private _parentContainer As IContainerControl
 
         ''' <summary>
         ''' A button with a DialogResult on a modal form gives the form its result after the Click
@@ -849,30 +704,15 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             If form.DialogResult = System.Windows.Forms.DialogResult.None Then form.DialogResult = result
         End Sub
 
-        Public Property ParentContainer() As IContainerControl
-            Get
-                Return _parentContainer
-            End Get
-            Set(ByVal value As IContainerControl)
-                _parentContainer = value
-            End Set
-        End Property
+        Public Property ParentContainer As IContainerControl
 
     End Class
 
     Public Class TabPage
         Inherits System.Windows.Forms.TabPage
 
-        Private _parentContainer As IContainerControl
 
-        Public Property ParentContainer() As IContainerControl
-            Get
-                Return _parentContainer
-            End Get
-            Set(ByVal value As IContainerControl)
-                _parentContainer = value
-            End Set
-        End Property
+        Public Property ParentContainer As IContainerControl
 
     End Class
 

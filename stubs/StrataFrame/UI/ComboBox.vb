@@ -377,16 +377,8 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
     ''' <summary>A column of a multi-column drop-down.</summary>
     Public Class MultiColumnItem
 
-        Private _name As String = ""
 
-        Public Property Name() As String
-            Get
-                Return _name
-            End Get
-            Set(ByVal value As String)
-                _name = value
-            End Set
-        End Property
+        Public Property Name As String = ""
 
         Public Property Width As Integer = 100
 

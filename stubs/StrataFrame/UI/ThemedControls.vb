@@ -159,7 +159,6 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         Private _baseBackgroundColor As Color = Color.Transparent
         Private _backgroundOpacity As Integer = 100
         Private _themeSupport As ApplicationThemeSupport = ApplicationThemeSupport.None
-        Private _parentContainer As IContainerControl
 
         Public Sub New()
             Me.SetStyle(System.Windows.Forms.ControlStyles.AllPaintingInWmPaint Or System.Windows.Forms.ControlStyles.OptimizedDoubleBuffer _
@@ -252,14 +251,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End Set
         End Property
 
-        Public Property ParentContainer() As IContainerControl
-            Get
-                Return _parentContainer
-            End Get
-            Set(ByVal value As IContainerControl)
-                _parentContainer = value
-            End Set
-        End Property
+        Public Property ParentContainer As IContainerControl
 
         ''' <summary>Layout is held back while the designer code sets the group box up.</summary>
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
@@ -357,7 +349,6 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         Private _imageLeft As Integer = 8
         Private _imageTop As Integer = 8
         Private _propertyToLocalize As String = ""
-        Private _parentContainer As IContainerControl
 
         Public Sub New()
             Me.SetStyle(System.Windows.Forms.ControlStyles.AllPaintingInWmPaint Or System.Windows.Forms.ControlStyles.OptimizedDoubleBuffer _
@@ -443,14 +434,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End Set
         End Property
 
-        Public Property ParentContainer() As IContainerControl
-            Get
-                Return _parentContainer
-            End Get
-            Set(ByVal value As IContainerControl)
-                _parentContainer = value
-            End Set
-        End Property
+        Public Property ParentContainer As IContainerControl
 
         ''' <summary>The title as shown.</summary>
         Public ReadOnly Property DisplayTitle() As String

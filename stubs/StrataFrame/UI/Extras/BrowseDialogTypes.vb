@@ -383,16 +383,8 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
     Public Class BrowseDialogSearchingEventArgs
         Inherits EventArgs
 
-        Private _cancel As Boolean = False
 
-        Public Property Cancel() As Boolean
-            Get
-                Return _cancel
-            End Get
-            Set(ByVal value As Boolean)
-                _cancel = value
-            End Set
-        End Property
+        Public Property Cancel As Boolean = False
 
     End Class
 
@@ -404,7 +396,6 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         Inherits EventArgs
 
         Private _queryInfo As QueryInformation
-        Private _cancel As Boolean = False
 
         Public Sub New(ByVal queryInfo As QueryInformation)
             _queryInfo = queryInfo
@@ -416,14 +407,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End Get
         End Property
 
-        Public Property Cancel() As Boolean
-            Get
-                Return _cancel
-            End Get
-            Set(ByVal value As Boolean)
-                _cancel = value
-            End Set
-        End Property
+        Public Property Cancel As Boolean = False
 
     End Class
 

@@ -104,7 +104,6 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         Private _pageDescription As String = String.Empty
         Private _pageType As MicroFour.StrataFrame.UI.WizardPageType = MicroFour.StrataFrame.UI.WizardPageType.Standard
         Private _navigationType As MicroFour.StrataFrame.UI.WizardPageNavigationType = MicroFour.StrataFrame.UI.WizardPageNavigationType.Next
-        Private _parentContainer As IContainerControl
         Private _propertyToLocalize As String = String.Empty
         Private _separatorGradientBegin As Color = Color.White
         Private _separatorGradientEnd As Color = SystemColors.ControlDark
@@ -233,14 +232,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         End Property
 
         <Browsable(False)> _
-        Public Property ParentContainer() As IContainerControl
-            Get
-                Return _parentContainer
-            End Get
-            Set(ByVal value As IContainerControl)
-                _parentContainer = value
-            End Set
-        End Property
+        Public Property ParentContainer As IContainerControl
 
         Public Property PropertyToLocalize() As String
             Get
@@ -435,7 +427,6 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         Private _headerImageLeft As Integer = 5
         Private _headerImageLocation As HeaderImagePosition = HeaderImagePosition.TopLeft
         Private _headerTitleFont As New Font("Tahoma", 9.75!, FontStyle.Bold)
-        Private _parentContainer As IContainerControl
         Private _separatorGradientBegin As Color = Color.White
         Private _separatorGradientEnd As Color = SystemColors.ControlDark
 
@@ -602,14 +593,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         End Property
 
         <Browsable(False)> _
-        Public Property ParentContainer() As IContainerControl
-            Get
-                Return _parentContainer
-            End Get
-            Set(ByVal value As IContainerControl)
-                _parentContainer = value
-            End Set
-        End Property
+        Public Property ParentContainer As IContainerControl
 
         Public Property SeparatorGradientBegin() As Color
             Get
