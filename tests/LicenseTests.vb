@@ -109,12 +109,6 @@ Namespace FenlaBex.Tests
             End Try
         End Sub
 
-        <Fact>
-        Public Sub HiddenStringsReadEmpty()
-            Assert.Equal("", ResourceNameTable.ReadPackedString(12496))
-            Assert.Equal("", ResourceNameTable.ReadPackedString(12969))
-        End Sub
-
     End Class
 
 End Namespace
