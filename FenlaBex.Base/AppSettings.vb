@@ -89,15 +89,15 @@ Namespace FenlaBex.Base
         End Property
 
         ''' <summary>
-        ''' The data file in use. In single mode it is always the program's own file; in multiple
-        ''' mode the last file set, or the program's own file when none was set yet. The program's
+        ''' The data file in use: the last file set, or the program's own file when none is set (as
+        ''' in single mode, where AppMain clears the stored path at start). The program's
         ''' own file is written from the template when it does not exist. Setting it keeps the
         ''' path for the next run.
         ''' </summary>
         Public Shared Property DataMdbFilePath As String
             Get
                 Dim lastFile As String = BaseSettings.Default.DataMdbFilePath
-                If SingleDatabase OrElse String.IsNullOrEmpty(lastFile) Then
+                If String.IsNullOrEmpty(lastFile) Then
                     Dim ownFile As String = DefaultMdbFilePath
                     If Not File.Exists(ownFile) Then WriteTemplate(DefaultMdbFileName, ownFile)
                     Return ownFile

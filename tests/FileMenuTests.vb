@@ -67,6 +67,20 @@ Namespace FenlaBex.Tests
         End Sub
 
         <Fact>
+        Public Sub OpenKeepsTheFileChosenAfterARefusedOne()
+            Dim refused As String = Path.Combine(_session.Folder, "refused.mdb")
+            File.WriteAllText(refused, "not a data file")
+            Dim good As String = _session.NewDataFile("good.mdb")
+            ProgramSession.Execute(good, "INSERT INTO Transactions (RecordType, TransactionDate, AccountCode, Description, Total) VALUES ('E', '2026-07-05 00:00:00', '5000', 'Pens', 11)")
+            _session.Answers("notaccessdb") = MessageFunctionType.Yes
+            ProgramSession.AnswerFileDialog(Sub() MenuItem("FileOpenMenuItem").PerformClick(), refused, good)
+
+            Assert.Equal(good, AppSettings.DataMdbFilePath)
+            Assert.Contains("good.mdb", _main.Text)
+            Assert.Equal(1, _main.uxGridExpenses.RowCount)
+        End Sub
+
+        <Fact>
         Public Sub SaveAsMakesTheCopyTheOpenFileButNeverOverwritesTheOpenFile()
             Dim original As String = AppSettings.DataMdbFilePath
             Click("FileSaveAsMenuItem", original)

@@ -28,11 +28,20 @@ Namespace FenlaBex.Tests
                 Assert.Equal(chosen, AppSettings.DataMdbFilePath)
                 Assert.Contains(chosen, DataLayer.DataSources("").ConnectionString)
 
-                ' Single mode, as Main leaves it (the stored path cleared): the program's own file.
+                ' Single mode with the program's own file refused: the file the user picks is opened.
                 AppSettings.AccountantMode = False
                 AppSettings.SingleDatabase = True
                 AppSettings.DataMdbFilePath = ""
+                File.WriteAllText(AppSettings.DefaultMdbFilePath, "not a data file")
+                session.Answers("notaccessdb") = MessageFunctionType.Yes
                 Try
+                    ProgramSession.AnswerFileDialog(AddressOf AppMain.InitializeDataSources, chosen)
+                    Assert.Contains(chosen, DataLayer.DataSources("").ConnectionString)
+
+                    ' As Main leaves it (the stored path cleared): the program's own file, written
+                    ' from the template when it is missing.
+                    File.Delete(AppSettings.DefaultMdbFilePath)
+                    AppSettings.DataMdbFilePath = ""
                     AppMain.InitializeDataSources()
                     Assert.True(File.Exists(AppSettings.DefaultMdbFilePath))
                     Assert.Equal(AppSettings.DefaultMdbFilePath, AppSettings.DataMdbFilePath)

@@ -160,6 +160,22 @@ Namespace FenlaBex.Tests
         End Sub
 
         <Fact>
+        Public Sub ListingsCountPlainTransactionsAndIndentOnlySplitItems()
+            ' The Add dialog stores a plain transaction with ParentTransactionID 0.
+            Const insert As String = "INSERT INTO Transactions (RecordType, TransactionDate, AccountCode, Description, TaxCode, TaxType, Total, Tax, Net, ParentTransactionID) VALUES ('E', '2026-07-05 00:00:00', ?, ?, 1, 'GST', 110, 10, 100, ?)"
+            For Each description As String In {"Paper", "Ink", "Pens"}
+                Data(insert, "5200", description, 0)
+            Next
+            Data(insert, BusinessSettings.SplitTransactionCode, "Split", 0)
+            Data(insert, "5000", "Item", Data("SELECT MAX(TransactionID) FROM Transactions"))
+
+            Dim listing As ReportDocument = ReportEngine.BuildReport(FenlaBexReports.ExpenseListing)
+            Assert.Equal("4 transactions", listing.Note)
+            Assert.Equal({"Item"}, From row In listing.Rows Where row(1).StartsWith(" ") Select row(2))
+            Assert.Equal("440.00", listing.Totals(6))
+        End Sub
+
+        <Fact>
         Public Sub AccountCodesAreAddedEditedAndDeletedInTheGrid()
             _session.Answers("LEAVECONFIRM") = MessageFunctionType.Cancel
             Dim keptOnCancel As Boolean

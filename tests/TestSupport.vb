@@ -52,19 +52,22 @@ Namespace FenlaBex.Tests
         End Function
 
         ''' <summary>
-        ''' Answers the next file dialog with the given path (an empty path cancels it) and gives
-        ''' back the name the dialog suggested; a prompt it raises on the way is answered Yes.
+        ''' Answers the next file dialogs with the given paths in turn (an empty path cancels one)
+        ''' and gives back the name the first suggested; a prompt they raise is answered Yes.
         ''' </summary>
-        Public Shared Function AnswerFileDialog(ByVal action As Action, ByVal fileName As String) As String
+        Public Shared Function AnswerFileDialog(ByVal action As Action, ByVal ParamArray fileNames() As String) As String
             Dim suggested As String = Nothing
+            Dim answered As New List(Of Form)
             Dim timer As New Timer With {.Interval = 100}
             AddHandler timer.Tick,
                 Sub()
                     For Each form As Form In Application.OpenForms
                         If Not form.Modal Then Continue For
                         Dim nameBox As Control = FindFileNameBox(form)
-                        If nameBox IsNot Nothing AndAlso suggested Is Nothing Then
-                            suggested = nameBox.Text
+                        If nameBox IsNot Nothing AndAlso Not answered.Contains(form) AndAlso answered.Count < fileNames.Length Then
+                            If suggested Is Nothing Then suggested = nameBox.Text
+                            Dim fileName As String = fileNames(answered.Count)
+                            answered.Add(form)
                             If fileName.Length = 0 Then
                                 form.DialogResult = DialogResult.Cancel
                             Else

@@ -175,7 +175,7 @@ Partial Public Class MainForm
             Me.Cursor = Cursors.WaitCursor
             If wizard.ValidateDataMdb(dataMdbFile) Then
                 ' Set the new data source for StrataFrame.
-                AppSettings.DataMdbFilePath = dataMdbFile
+                AppSettings.DataMdbFilePath = wizard.SourceMdbPath
                 DataLayer.DataSources.Remove("")
                 DataLayer.DataSources.Add(New AccessDataSourceItem("", AppSettings.DataConnectionString))
                 If wizard.Converted Then

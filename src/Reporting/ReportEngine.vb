@@ -99,13 +99,13 @@ Public NotInheritable Class ReportEngine
             ' Transactions that have split items in the list
             Dim parents As New HashSet(Of String)
             For Each row As DataRow In table.Rows
-                If Not IsDBNull(row("ParentTransactionID")) Then parents.Add(row("ParentTransactionID").ToString())
+                If Amount(row("ParentTransactionID")) <> 0 Then parents.Add(row("ParentTransactionID").ToString())
             Next
 
             Dim net, gst, total As Decimal
             Dim count As Integer
             For Each row As DataRow In table.Rows
-                Dim isItem As Boolean = Not IsDBNull(row("ParentTransactionID"))
+                Dim isItem As Boolean = Amount(row("ParentTransactionID")) <> 0
                 Dim account As String = Text(row("AccountCode"))
                 If Text(row("AccountDescription")).Length > 0 Then account &= " " & Text(row("AccountDescription"))
                 document.AddRow(DateText(row("TransactionDate")), If(isItem, "   ", "") & account, Text(row("Description")), _
