@@ -146,18 +146,36 @@ Namespace FenlaBex.Tests
                     defaults = bo.RecordType & " " & bo.TaxType & " " & bo.AccountGroup
                     ChooseAccount(dialog, "5200")
                     TypeInto(dialog, "uxInclTaxAmtText", "110")
-                    TypeInto(dialog, "uxBusinessPercentText", "50%")
-                    taxShown = ProgramSession.Member(Of Control)(dialog, "uxTaxAmtText").Text
+                    TypeInto(dialog, "uxBusinessPercentText", "50")
+                    taxShown = ProgramSession.Member(Of Control)(dialog, "uxTaxAmtText").Text & " " & ProgramSession.Member(Of Control)(dialog, "uxBusinessPercentText").Text
                     Save(dialog)
                     added = bo.TransactionID
                 End Sub)
 
             Assert.Equal("E GST 1", defaults)
-            Assert.Equal("10.00", taxShown)
+            Assert.Equal("10.00 50.00%", taxShown)
             Assert.Equal(added, _main.CurrentTransactionId)
             Assert.Equal(10D, _expenses.Tax)
             Assert.Equal("Office supplies", _expenses.Item("AccountDescription"))
             Assert.Equal(1, Count("TransactionID = " & added & " AND Total = 110 AND Tax = 10 AND BusinessTaxAmt = 5 AND PrivateNet = 50"))
+        End Sub
+
+        <Fact>
+        Public Sub EachAddStartsWithNoAccountChosen()
+            ShowTab("uxTabPageExpense")
+            Dim shown As New List(Of String)
+            For Each accountCode As String In {"5200", "5000"}
+                EditDialog(Of TransactionEditExpenseStd)(AddressOf _buttons.uxButtonAdd.PerformClick,
+                    Sub(dialog)
+                        shown.Add(ProgramSession.Member(Of ComboBox)(dialog, "uxAccount").Text)
+                        ChooseAccount(dialog, accountCode)
+                        TypeInto(dialog, "uxInclTaxAmtText", "110")
+                        Save(dialog)
+                    End Sub)
+            Next
+
+            Assert.Equal({"", ""}, shown)
+            Assert.Equal(1, Count("AccountCode = '5000'"))
         End Sub
 
         <Fact>

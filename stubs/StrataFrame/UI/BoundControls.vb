@@ -106,7 +106,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         End Sub
 
         Private Function ValueFromText() As Object
-            Return FieldValues.ParseText(Me.Text, _binding.GetFieldType())
+            Return FieldValues.ParseText(Me.Text, _binding.GetFieldType(), _bindingFormat)
         End Function
 
         Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)

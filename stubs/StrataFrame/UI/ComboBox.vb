@@ -617,7 +617,10 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
                 End Try
             End If
             If Me.DataSource IsNot Nothing Then
-                Me.SelectedIndex = IndexOfValue(listValue)
+                Dim index As Integer = IndexOfValue(listValue)
+                Me.SelectedIndex = index
+                ' Under Mono a single clear of a bound list may land on its first item.
+                If index < 0 Then Me.SelectedIndex = -1
                 If Me.SelectedIndex < 0 AndAlso Me.DropDownStyle <> System.Windows.Forms.ComboBoxStyle.DropDownList Then
                     Me.Text = Convert.ToString(value, CultureInfo.CurrentCulture)
                 End If

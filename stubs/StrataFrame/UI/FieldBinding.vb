@@ -320,9 +320,10 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
 
         ''' <summary>
         ''' Turns the text of a control into a value of the field's type; NoValue when it cannot.
-        ''' Empty text gives Nothing (or "" for a text field).
+        ''' Empty text gives Nothing (or "" for a text field). In a box with a percent format a number
+        ''' is a percentage whether or not "%" is typed.
         ''' </summary>
-        Public Shared Function ParseText(ByVal text As String, ByVal fieldType As Type) As Object
+        Public Shared Function ParseText(ByVal text As String, ByVal fieldType As Type, Optional ByVal format As String = "") As Object
             If text Is Nothing Then text = ""
             Dim underlying As Type = Nullable.GetUnderlyingType(fieldType)
             If underlying Is Nothing Then underlying = fieldType
@@ -336,6 +337,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
                 Dim culture As CultureInfo = CultureInfo.CurrentCulture
                 Dim isPercent As Boolean = trimmed.EndsWith(culture.NumberFormat.PercentSymbol)
                 If isPercent Then trimmed = trimmed.Substring(0, trimmed.Length - culture.NumberFormat.PercentSymbol.Length).Trim()
+                If format IsNot Nothing AndAlso format.Contains("%") Then isPercent = True
                 Dim d As Decimal
                 If Not Decimal.TryParse(trimmed, NumberStyles.Any, culture, d) Then Return FieldBinding.NoValue
                 If isPercent Then d = d / 100D
