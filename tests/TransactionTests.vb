@@ -134,6 +134,33 @@ Namespace FenlaBex.Tests
         End Sub
 
         <Fact>
+        Public Sub ExpenseTotalsSumTheComputedCapitalColumns()
+            For Each total As Decimal In {1100D, 550D}
+                Dim id As Integer = AddTransaction("E", #7/5/2026#, "5000", "GST", total, "Desk")
+                ProgramSession.Execute(AppSettings.DataMdbFilePath, "UPDATE Transactions SET Capital = 1, BusinessPercent = 1 WHERE TransactionID = ?", id)
+            Next
+            ShowTab("uxTabPageExpense")
+
+            Dim totals As Janus.Windows.GridEX.GridEXRow = _main.uxGridExpenses.GetTotalRow()
+            Assert.Equal("1,650.00 150.00", totals.Cells("TRXACT_CAP_AMT").Text & " " & totals.Cells("TRXACT_CAP_GST_AMT").Text)
+        End Sub
+
+        <Fact>
+        Public Sub ExpenseHeadersTotalsAndRowsLineUpAfterARefillWhileHidden()
+            AddTransaction("E", #7/5/2026#, "5000", "GST", 110D, "Desk")
+            ShowTab("uxTabPageExpense")
+            ShowTab("uxTabPagePeriod")
+            _main.uxPeriodQuarterChoice.PerformClick()
+            ShowTab("uxTabPageExpense")
+            Application.DoEvents()
+
+            ' The total row above the records carries the column headers.
+            Dim widths = From view As DataGridView In _main.uxGridExpenses.Controls.OfType(Of DataGridView)()
+                         Select String.Join(",", From c As DataGridViewColumn In view.Columns Where c.Visible Select c.Width)
+            Assert.Equal(widths.First(), widths.Last())
+        End Sub
+
+        <Fact>
         Public Sub AddButtonSavesANewExpenseWithItsGstAndSelectsIt()
             AddTransaction("E", #7/10/2026#, "5000", "GST", 110D, "Pens")
             ShowTab("uxTabPageExpense")

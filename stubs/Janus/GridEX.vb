@@ -247,13 +247,13 @@ Namespace Janus.Windows.GridEX
                     Dim total As Object = Nothing
                     Select Case column.AggregateFunction
                         Case AggregateFunction.Sum
-                            ' Only a field of a number type has a sum; any other column's total stays blank.
+                            ' The numbers the field holds, whatever its declared type (a computed field is of type Object).
                             Dim prop As PropertyDescriptor = ItemProperty(column.DataMember)
-                            If prop IsNot Nothing AndAlso IsNumberType(prop.PropertyType) Then
+                            If prop IsNot Nothing Then
                                 Dim sum As Decimal = 0
                                 For Each position As Integer In positions
                                     Dim value As Object = prop.GetValue(_source(position))
-                                    If value IsNot Nothing AndAlso Not TypeOf value Is DBNull Then sum += Convert.ToDecimal(value)
+                                    If value IsNot Nothing AndAlso IsNumber(value) Then sum += Convert.ToDecimal(value)
                                 Next
                                 total = sum
                             End If
@@ -889,6 +889,8 @@ Namespace Janus.Windows.GridEX
         Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
             MyBase.OnVisibleChanged(e)
             If _viewDirty Then InvalidateView()
+            ' A view built while hidden has not lined its total row up with its columns yet.
+            SyncTotals()
         End Sub
 
         Protected Overrides Sub Dispose(ByVal disposing As Boolean)
