@@ -201,6 +201,28 @@ Namespace FenlaBex.Tests
         End Sub
 
         <Fact>
+        Public Sub NewAccountCodeLineShowsTheNewRowObjectAndKeepsItsDefaults()
+            Dim shown As String = Nothing
+            WorkDialog(Of MaintenanceGridAccountCodes)(
+                Sub() ClickMenu("CodesAccountsMenuItem"),
+                Sub(dialog)
+                    Dim grid As GridEX = dialog.uxGrid
+                    AddRow(grid, "5600", "Rent")
+                    Dim view As DataGridView = GridView(grid)
+                    view.CurrentCell = view.Rows(view.Rows.Count - 1).Cells(VisibleColumns(view)(0))
+                    view.BeginEdit(True)
+                    shown = String.Join("|", From c As DataGridViewCell In view.CurrentRow.Cells Select c.Value)
+                    view.CancelEdit()
+                    AddRow(grid, "5700", "Water", Nothing, "I", "0.5")
+                    dialog.MaintenanceGridButtons1.OkButton.PerformClick()
+                End Sub)
+
+            Assert.Equal("||0|E|100.00%", shown)
+            Assert.Equal("Rent E 1.0", Data("SELECT Description || ' ' || RecordType || ' ' || BusinessPercent FROM Accounts WHERE AccountCode = '5600'"))
+            Assert.Equal("Water I 0.5", Data("SELECT Description || ' ' || RecordType || ' ' || BusinessPercent FROM Accounts WHERE AccountCode = '5700'"))
+        End Sub
+
+        <Fact>
         Public Sub TaxCodesAddedTogetherGetTheirOwnIdsAndAMoveToAnotherRowStaysThere()
             Dim movedTo As String = Nothing
             WorkDialog(Of MaintenanceGridTaxCode)(

@@ -650,16 +650,24 @@ Namespace Janus.Windows.GridEX
 
 #Region " New record and delete "
 
+        ''' <summary>
+        ''' Starts the new record. An object that GetNewRow hands in is the record the line shows and
+        ''' edits; one that makes records of its own (a business object) starts a new one, with the
+        ''' defaults it gives a new record.
+        ''' </summary>
         Private Sub StartNewRow()
-            Dim row As New GridEXRow(Me, RowType.NewRecord, -1, Nothing)
-            For Each column As GridEXColumn In _rootTable.Columns
-                row.Cells.Add(New GridEXCell(row, column, DBNull.Value, ""))
-            Next
-            _newRow = row
-            _enteredKeys.Clear()
             Dim args As New GetNewRowEventArgs()
             RaiseEvent GetNewRow(Me, args)
             _newRowObject = args.NewRow
+            Dim target As Object = _newRowObject
+            If target IsNot Nothing AndAlso target.GetType().GetMethod("NewRow", Type.EmptyTypes) IsNot Nothing Then target.NewRow()
+            Dim row As New GridEXRow(Me, RowType.NewRecord, -1, Nothing)
+            For Each column As GridEXColumn In _rootTable.Columns
+                Dim value As Object = If(target Is Nothing, DBNull.Value, target(column.DataMember))
+                row.Cells.Add(New GridEXCell(row, column, value, FormatValue(value, column.FormatString, column.FormatMode)))
+            Next
+            _newRow = row
+            _enteredKeys.Clear()
         End Sub
 
         Private Sub CancelNewRow()
@@ -762,7 +770,10 @@ Namespace Janus.Windows.GridEX
 
         Private Sub OnViewCellBeginEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs) Handles _view.CellBeginEdit
             If IsNewRowLine(_view.Rows(e.RowIndex)) Then
-                If _newRow Is Nothing Then StartNewRow()
+                If _newRow Is Nothing Then
+                    StartNewRow()
+                    _view.Rows(e.RowIndex).SetValues(CellTexts(_newRow))
+                End If
             ElseIf Not EditAllowed Then
                 e.Cancel = True
             End If
