@@ -592,8 +592,14 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             If _binding.IsBound Then
                 _binding.Refresh()
             Else
-                Me.SelectedIndex = -1
+                ClearSelection()
             End If
+        End Sub
+
+        ''' <summary>Shows no item. Under Mono a single clear of a bound list may land on its first item.</summary>
+        Private Sub ClearSelection()
+            Me.SelectedIndex = -1
+            Me.SelectedIndex = -1
         End Sub
 
 #End Region
@@ -603,7 +609,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         Private Sub ReadFromBusinessObject()
             Dim value As Object = _binding.GetValue()
             If value Is Nothing Then
-                If Me.Items.Count > 0 Then Me.SelectedIndex = -1
+                If Me.Items.Count > 0 Then ClearSelection()
                 If Me.DropDownStyle <> System.Windows.Forms.ComboBoxStyle.DropDownList Then Me.Text = ""
                 Return
             End If
@@ -618,9 +624,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             End If
             If Me.DataSource IsNot Nothing Then
                 Dim index As Integer = IndexOfValue(listValue)
-                Me.SelectedIndex = index
-                ' Under Mono a single clear of a bound list may land on its first item.
-                If index < 0 Then Me.SelectedIndex = -1
+                If index < 0 Then ClearSelection() Else Me.SelectedIndex = index
                 If Me.SelectedIndex < 0 AndAlso Me.DropDownStyle <> System.Windows.Forms.ComboBoxStyle.DropDownList Then
                     Me.Text = Convert.ToString(value, CultureInfo.CurrentCulture)
                 End If

@@ -337,7 +337,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
                 Dim culture As CultureInfo = CultureInfo.CurrentCulture
                 Dim isPercent As Boolean = trimmed.EndsWith(culture.NumberFormat.PercentSymbol)
                 If isPercent Then trimmed = trimmed.Substring(0, trimmed.Length - culture.NumberFormat.PercentSymbol.Length).Trim()
-                If format IsNot Nothing AndAlso format.Contains("%") Then isPercent = True
+                If format.Contains("%") Then isPercent = True
                 Dim d As Decimal
                 If Not Decimal.TryParse(trimmed, NumberStyles.Any, culture, d) Then Return FieldBinding.NoValue
                 If isPercent Then d = d / 100D
