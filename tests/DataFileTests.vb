@@ -104,6 +104,23 @@ Namespace FenlaBex.Tests
             Assert.Empty(Shown())
         End Sub
 
+        <Fact>
+        Public Sub TheDefaultFileIsConvertedInPlaceAndACopyOfItsTablesReportsSuccess()
+            Dim own As String = AppSettings.DataMdbFilePath
+            ProgramSession.Execute(own, "UPDATE DatabaseControl SET DatabaseVersion = ?", 4.0)
+            ProgramSession.Execute(own, "INSERT INTO Accounts (AccountCode, Description, AccountGroup, RecordType, BusinessPercent) VALUES (?, ?, ?, ?, ?)", "7777", "Old account", 1, "E", 0.5)
+            Dim control As New FenlaBexDataMdbControl
+
+            ProgramSession.Invoke(control, "ConvertDefaultDataMdb")
+            Assert.Equal(DatabaseStatus.CurrentVersion, New StatusProbe().StatusOf(own))
+            Assert.Equal("Old account", ProgramSession.Execute(own, "SELECT Description FROM Accounts WHERE AccountCode = ?", "7777"))
+
+            ' The same maps copy the tables into another blank file.
+            Dim copy As String = _session.NewDataFile("copy.mdb")
+            Assert.True(CBool(ProgramSession.Invoke(control, "CopyTableData", own, copy)))
+            Assert.Equal("Old account", ProgramSession.Execute(copy, "SELECT Description FROM Accounts WHERE AccountCode = ?", "7777"))
+        End Sub
+
     End Class
 
 End Namespace

@@ -53,7 +53,7 @@ Public MustInherit Class DataMdbControlBase
             sourceConnectionstringBuilder.Add("User ID", "<mdw-user-id>")
             sourceConnectionstringBuilder.Add("Jet OLEDB:Database Password", Common.SimpleCrypt(AppSettings.MdwPid))
             sourceConnectionstringBuilder.Add("Persist Security Info", 1)
-            Dim sourceDataConnection As New OleDbConnection(sourceConnectionstringBuilder.ConnectionString)
+            Using sourceDataConnection As New OleDbConnection(sourceConnectionstringBuilder.ConnectionString)
             sourceDataConnection.Open()
 
             Dim strSQL As String = ""
@@ -70,6 +70,8 @@ Public MustInherit Class DataMdbControlBase
                 Dim selCmd As OleDbCommand = New OleDbCommand(strSQL, sourceDataConnection)
                 Dim rowsAffected As Integer = selCmd.ExecuteNonQuery()
             Next
+            End Using
+            retArgument = True
 
 
         Catch ex As Exception
@@ -329,6 +331,7 @@ Public MustInherit Class DataMdbControlBase
             Dim res As Boolean = ResourceHelper.WriteEmbeddedResourceFile(AppSettings.BlankMdbFileName, AppSettings.BlankMdbFilePath)
         End If
 
+        mdbinfo.SourceMdbPath = AppSettings.DataMdbFilePath
         mdbinfo.ConvertedMdbPath = AppSettings.DataMdbFilePath
         mdbinfo.BlankMdbPath = AppSettings.BlankMdbFilePath
         Dim cres As Boolean = Conversion(mdbinfo)
@@ -355,6 +358,7 @@ Public MustInherit Class DataMdbControlBase
             ' first, load the collection of conversion map information. Since it is stored in the database it is best to do this
             ' before copying the databases and leave the source mdb untouched as much as possible
             bSuccess = LoadConversionInfo()
+            If Not bSuccess Then Return False
 
             ' get a temp file name from the temp folder
             sourceFilePathTemp = Path.GetTempFileName
@@ -384,7 +388,7 @@ Public MustInherit Class DataMdbControlBase
             destConnectionstringBuilder.Add("User ID", "<mdw-user-id>")
             destConnectionstringBuilder.Add("Jet OLEDB:Database Password", Common.SimpleCrypt(AppSettings.MdwPid))
             destConnectionstringBuilder.Add("Persist Security Info", 1)
-            Dim destDataConnection As New OleDbConnection(destConnectionstringBuilder.ConnectionString)
+            Using destDataConnection As New OleDbConnection(destConnectionstringBuilder.ConnectionString)
             destDataConnection.Open()
 
             Dim strSQL As String = ""
@@ -411,13 +415,14 @@ Public MustInherit Class DataMdbControlBase
             ' Closing the connection before the copy lets Jet release both temp files, so the copy
             ' reads a finished file and the Finally block can delete them.
             destDataConnection.Dispose()
+            End Using
             ' copy the updated blank mdb to the converted destMdb
             File.Copy(blankFilePathTemp, sourceMdbInfo.ConvertedMdbPath, True)
             ' PostConversion runs only after the converted file is in place. An exception from it
             ' still propagates after the temp files are deleted.
             bSuccess = PostConversion()
 
-            Return True
+            Return bSuccess
 
         Catch ex As Exception
             Throw

@@ -15,6 +15,7 @@ Public Class FenlaBexDataMdbControl
 
     Protected Overrides Function LoadConversionInfo() As Boolean
         AddConversionMaps()
+        Return True
     End Function
 
     ''' <summary>
@@ -22,10 +23,11 @@ Public Class FenlaBexDataMdbControl
     ''' and then sets the business share of expenses in that data.
     ''' </summary>
     Public Sub AfterConvertedIsConnected()
-        Dim accountBO As New AccountBO
+        Using accountBO As New AccountBO
         accountBO.AddSplitCodes()
         accountBO.SetExpenseBussinessPercent()
         accountBO.Dispose()
+        End Using
     End Sub
 
     Protected Overrides Function PostConversion() As Boolean

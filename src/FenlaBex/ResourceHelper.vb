@@ -20,7 +20,7 @@ Public Class ResourceHelper
          Dim assembly = System.Reflection.Assembly.GetAssembly(GetType(ResourceHelper))
          ' Manifest names carry the assembly name as prefix, e.g. "Reports.a.xml" in assembly
          ' "App" is looked up as "App.Reports.a.xml".
-         Dim objInput = assembly.GetManifestResourceStream(assembly.GetName().Name & "." & resourceName)
+         Using objInput = assembly.GetManifestResourceStream(assembly.GetName().Name & "." & resourceName)
 
          If objInput Is Nothing Then
             Throw New Exception("Resource """ & resourceName & """ not found in assembly.")
@@ -29,6 +29,7 @@ Public Class ResourceHelper
          ' FileMode.Create overwrites an existing file; CopyStreamContents closes it.
          Dim objOutput = File.Open(destinationFilePath, FileMode.Create)
          CopyStreamContents(objInput, objOutput)
+         End Using
          ' Failures surface as exceptions, so this never returns False.
          Return True
       Catch ex As Exception
@@ -56,13 +57,13 @@ Public Class ResourceHelper
          Throw New ArgumentException("Cannot write to objOutput stream")
       End If
 
-      ' A seekable empty input returns at once without writing.
-      If (objInput.CanSeek) AndAlso (objInput.Length = 0) Then Return
-
       Dim bBuffer = New Byte(1023) {}
       Dim nLengthToRead = bBuffer.Length
 
       Try
+         ' A seekable empty input returns at once without writing.
+         If (objInput.CanSeek) AndAlso (objInput.Length = 0) Then Return
+
          While (True)
             ' Each read's returned count becomes the next request size, so chunks never grow back
             ' after a short read; a count of 0 marks the end of the stream.
@@ -96,9 +97,8 @@ Public Class ResourceHelper
             Dim buffer = New Byte(CInt(lstrm.Length) - 1) {}
             lstrm.Position = 0
             lstrm.Read(buffer, 0, CInt(lstrm.Length))
-            ' ASCII decoding turns every byte above 127 into "?", so resources should be plain
-            ' ASCII text.
-            Return System.Text.Encoding.ASCII.GetString(buffer)
+            ' Read as UTF-8 unless a byte order mark names another encoding; the mark is dropped.
+            Return New StreamReader(New MemoryStream(buffer), System.Text.Encoding.UTF8, True).ReadToEnd()
 
          End Using
       Catch ex As Exception
@@ -138,10 +138,11 @@ Public Class ResourceHelper
          Optional ByVal xmlReadMode As XmlReadMode = XmlReadMode.ReadSchema) As DataSet
 
       Try
-         Dim XmlStream = GetEmbeddedResourceStream(xmlResourceName)
+         Using XmlStream = GetEmbeddedResourceStream(xmlResourceName)
          Dim resultDs As New DataSet
-         Dim readMode = resultDs.ReadXml(XmlStream, XmlReadMode.ReadSchema)
+         Dim readMode = resultDs.ReadXml(XmlStream, xmlReadMode)
          Return resultDs
+         End Using
       Catch ex As Exception
          Throw
       End Try
