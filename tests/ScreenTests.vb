@@ -157,6 +157,14 @@ Namespace FenlaBex.Tests
                 buttons.uxButtonPrint.PerformClick()
                 Assert.True(ProgramSession.Shown(MicroFour.StrataFrame.Tools.Common.GetEnumDisplayValue(ErrorCodes.Default)))
             End If
+
+            ' A report whose sub-group differs from its group is found through its menu item's key.
+            Dim map As DataTable = ProgramSession.Member(Of DataSet)(_main, "_dataSet").Tables(1)
+            Dim statement As DataRow = map.Select("Key = 'SOA'")(0)
+            statement("Sub") = "3"
+            Dim rows As New DataView(map)
+            Dim item As ThemedLinkMenuItem = CType(ProgramSession.Invoke(_main, "CreateMenuItem", rows(map.Rows.IndexOf(statement))), ThemedLinkMenuItem)
+            Assert.Equal("3", ProgramSession.Invoke(_main, "LookupReportValue", "ReportCode", item.Key))
         End Sub
 
         <Fact>
@@ -252,13 +260,14 @@ Namespace FenlaBex.Tests
             _session.Answers(MessageKeys.QuestionMessages.SaveBeforePrinting) = MessageFunctionType.Yes
             _session.Answers(MessageKeys.QuestionMessages.LodgeGSTReturn) = MessageFunctionType.Yes
             Dim preview As String = Nothing
-            Dim g1, g11, g7AfterUndo As Decimal, g7Locked, refreshLocked As Boolean
+            Dim g1, g11, g7AfterUndo As Decimal, g7Locked, refreshLocked, refreshedNo As Boolean
             WorkDialog(Of GstCalculationSheet)(
                 Sub() ClickMenu("ToolsGstCalculationSheetMenuItem"),
                 Sub(sheet)
                     Dim statement As ActivityStatementBO = ProgramSession.Member(Of ActivityStatementBO)(sheet, "ActivityStatementBO1")
                     Dim buttons As CalculationSheetButtons = ProgramSession.Member(Of CalculationSheetButtons)(sheet, "CalculationSheetButtons1")
                     buttons.uxButtonRefresh.PerformClick()
+                    refreshedNo = ProgramSession.Member(Of CheckBox)(sheet, "uxNoCheckBox").Checked
                     g1 = statement.G1
                     g11 = statement.G11
                     buttons.uxButtonOk.PerformClick()
@@ -284,6 +293,8 @@ Namespace FenlaBex.Tests
                 End Sub)
 
             Assert.Equal(550D, g1)
+            ' The refreshed amounts set the Yes / No boxes.
+            Assert.True(refreshedNo)
             Assert.Equal(20D, g11)
             Assert.Equal(0D, g7AfterUndo)
             Assert.Equal("Print Preview - Statement of Activity / 1", preview)

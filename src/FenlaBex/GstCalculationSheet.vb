@@ -71,9 +71,9 @@ Partial Public Class GstCalculationSheet
 
     Private Sub OnOkClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles CalculationSheetButtons1.OkButtonClicked
 
-        ' The form closes whatever Save returns.
+        ' The form closes only when the save succeeds, so a failed save keeps the edits on screen.
         Dim saveResult As SaveUndoResult = ActivityStatementBO1.Save()
-        Me.Close()
+        If saveResult = SaveUndoResult.Success Then Me.Close()
 
     End Sub
 
@@ -87,8 +87,9 @@ Partial Public Class GstCalculationSheet
     Private Sub OnRefreshClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles CalculationSheetButtons1.RefreshButtonClicked
         LoadActivityStatement()
         ' GST values are filled after the load because the load guarantees a statement row exists
-        ' to fill.
+        ' to fill; the payment label then follows the new amounts.
         ActivityStatementBO1.FillGstValuesForCurrentPeriod()
+        UpdatePaymentLabel()
     End Sub
 
     Private Sub OnUndoClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles CalculationSheetButtons1.UndoButtonClicked

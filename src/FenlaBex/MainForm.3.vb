@@ -25,9 +25,8 @@ Partial Public Class MainForm
             .ItemType = LinkMenuItemType.Item
             .GroupKey = GTS.Library.Common.NullSafeString(reportRow("Grp"), "")
             ' The key has three colon-separated parts to match the Grp,Sub,Key sort used by
-            ' FindReportRow. The middle part repeats Grp, so Grp "A" with Key "B" gives "A:A:B"
-            ' and only finds map rows whose Sub equals their Grp.
-            .Key = GTS.Library.Common.NullSafeString(reportRow("Grp"), "") & ":" & GTS.Library.Common.NullSafeString(reportRow("Grp"), "") & ":" & GTS.Library.Common.NullSafeString(reportRow("Key"), "")
+            ' FindReportRow, so Grp "A", Sub "S" and Key "B" give "A:S:B".
+            .Key = GTS.Library.Common.NullSafeString(reportRow("Grp"), "") & ":" & GTS.Library.Common.NullSafeString(reportRow("Sub"), "") & ":" & GTS.Library.Common.NullSafeString(reportRow("Key"), "")
             .Title = GTS.Library.Common.NullSafeString(reportRow("Title"), "")
             .Visible = True
             .Enabled = True
@@ -103,9 +102,9 @@ Partial Public Class MainForm
                     Next
                 End If
 
-                ' save new key. this is saved so if the report menu shows back up - it shows you were before
-                _lastSelectedIndex = SubKey
             End If
+            ' save new key. this is saved so if the report menu shows back up - it shows you were before
+            _lastSelectedIndex = SubKey
             ' highlight the new selection
             If primaryItem.SubLinks(SubKey) IsNot Nothing Then
                 ' remove highlight 
@@ -373,7 +372,7 @@ Partial Public Class MainForm
         uxPeriodQuarter.Requery()
         UpdatePeriodControlVisibility()
         UpdateButtonVisibility()
-        ' The cursor is only reset when every load step succeeds.
+        ' A failed step leaves the cursor to MainFormLoad's error handling, which resets it.
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -418,6 +417,7 @@ Partial Public Class MainForm
             _initialized = False
 
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             MessageForm.ShowMessageByKey(MicroFour.StrataFrame.Tools.Common.GetEnumDisplayValue(ErrorCodes.Default), "Error in loading form. " & ex.Message)
         End Try
     End Sub

@@ -224,7 +224,7 @@ Partial Public Class MainForm
                 grid = Me.uxGridIncome
 
             Case TransactionBO.FenlaBexTransactionTypes.ImportedPurchase
-                grid = Me.uxGridIncome
+                grid = Me.uxGridExpenses
 
             Case Else
                 grid = Nothing

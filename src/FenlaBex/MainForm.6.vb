@@ -306,6 +306,7 @@ Partial Public Class MainForm
 
                 ' A restore can replace the data file, so the title is rebuilt to match.
                 UpdateFormTitle()
+                Return True
 
             End If
         End Using
