@@ -40,11 +40,11 @@ Namespace FenlaBex.Business
         End Sub
 
         ''' <summary>
-        ''' The saved period selection: its first and last date and the first date of the lists'
-        ''' date filter. False when the data file has no selection row.
+        ''' The saved period selection: its first and last date and the first and last date of the
+        ''' lists' date filter. False when the data file has no selection row.
         ''' </summary>
-        Protected Function GetSelectedPeriod(ByRef periodStart As Date, ByRef periodEnd As Date, ByRef filterFrom As Date?) As Boolean
-            Dim table As DataTable = GetDataTable("SELECT PeriodStart, PeriodEnd, StartDateFullMonth FROM Selection ORDER BY SelectionID")
+        Protected Function GetSelectedPeriod(ByRef periodStart As Date, ByRef periodEnd As Date, ByRef filterFrom As Date?, Optional ByRef filterTo As Date? = Nothing) As Boolean
+            Dim table As DataTable = GetDataTable("SELECT PeriodStart, PeriodEnd, StartDateFullMonth, EndDateFullMonth FROM Selection ORDER BY SelectionID")
             If table.Rows.Count = 0 Then Return False
             Dim startValue As Date? = ToDate(table.Rows(0)("PeriodStart"))
             Dim endValue As Date? = ToDate(table.Rows(0)("PeriodEnd"))
@@ -52,6 +52,7 @@ Namespace FenlaBex.Business
             periodStart = startValue.Value.Date
             periodEnd = endValue.Value.Date
             filterFrom = ToDate(table.Rows(0)("StartDateFullMonth"))
+            filterTo = ToDate(table.Rows(0)("EndDateFullMonth"))
             Return True
         End Function
 

@@ -69,7 +69,7 @@ Namespace FenlaBex.Business
 
         ''' <summary>
         ''' Works out the first and last date of the selected period (tax years run from July to
-        ''' June, tax year 2027 ending on 30 June 2027) and starts the date filter at the first.
+        ''' June, tax year 2027 ending on 30 June 2027) and sets the date filter to the whole period.
         ''' </summary>
         Private Sub UpdatePeriod(ByVal row As DataRow)
             Dim yearText As String = ToText(row("TaxYearDisplayWithStarString")).Trim()
@@ -114,6 +114,7 @@ Namespace FenlaBex.Business
             SetField(row, "PeriodEnd", periodEnd)
             SetField(row, "PeriodYear", periodYear)
             SetField(row, "StartDateFullMonth", periodStart)
+            SetField(row, "EndDateFullMonth", periodEnd)
         End Sub
 
         Private Function StartMonthOf(ByVal periodName As String, ByVal periodType As PeriodBO.FenlaBexPeriodTypes) As Integer
@@ -230,6 +231,18 @@ Namespace FenlaBex.Business
             End Get
             Set(ByVal value As Date?)
                 Me.Item("StartDateFullMonth") = If(value.HasValue, CObj(value.Value), Nothing)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Last date of the transaction lists' date filter.
+        ''' </summary>
+        Public Property EndDateFullMonth() As Date?
+            Get
+                Return ToDate(Me.Item("EndDateFullMonth"))
+            End Get
+            Set(ByVal value As Date?)
+                Me.Item("EndDateFullMonth") = If(value.HasValue, CObj(value.Value), Nothing)
             End Set
         End Property
 

@@ -71,18 +71,21 @@ Namespace FenlaBex.Business
 
 #Region " Fill Methods "
         ''' <summary>
-        ''' Fills the transactions of the type dated in the selected period, from the first date of
-        ''' the selection's date filter on.
+        ''' Fills the transactions of the type dated in the selected period, within the first and
+        ''' last date of the selection's date filter.
         ''' </summary>
         Public Sub FillByTypeIncludingSelection(ByVal transactionType As FenlaBexTransactionTypes, ByVal orderBy As String)
             Dim periodStart, periodEnd As Date
-            Dim filterFrom As Date? = Nothing
-            If Not GetSelectedPeriod(periodStart, periodEnd, filterFrom) Then
+            Dim filterFrom, filterTo As Date?
+            If Not GetSelectedPeriod(periodStart, periodEnd, filterFrom, filterTo) Then
                 periodStart = Date.MinValue
                 periodEnd = Date.MaxValue.Date
             End If
             If filterFrom.HasValue AndAlso filterFrom.Value.Date > periodStart AndAlso filterFrom.Value.Date <= periodEnd Then
                 periodStart = filterFrom.Value.Date
+            End If
+            If filterTo.HasValue AndAlso filterTo.Value.Date < periodEnd AndAlso filterTo.Value.Date >= periodStart Then
+                periodEnd = filterTo.Value.Date
             End If
             FillDataTable(SelectList & " WHERE t.RecordType = ? AND date(t.TransactionDate) >= date(?) AND date(t.TransactionDate) <= date(?) ORDER BY " & OrderByText(orderBy), _
                           BusinessSettings.GetRecordCodeFromTransactionType(transactionType), periodStart, periodEnd)

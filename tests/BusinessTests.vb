@@ -108,6 +108,12 @@ Namespace FenlaBex.Tests
             Assert.Equal(1, expenses.Count)
             Assert.Equal(1L, Convert.ToInt64(Data("SELECT ShowAdjustedPeriodFlag FROM Selection")))
             Assert.Equal(#9/30/2026#, CDate(Data("SELECT PeriodEnd FROM Selection")))
+            ' The To box ends the lists earlier and leaves the From date alone.
+            ProgramSession.Member(Of Control)(main, "uxFilterToExpense").Text = "15-Aug-2026"
+            main.ValidateChildren()
+            Assert.Equal(#8/1/2026#, CDate(Data("SELECT StartDateFullMonth FROM Selection")))
+            Assert.Equal(1, expenses.Count)
+            Assert.Equal(0, main.IncomeBO.Count)
 
             ' The entry for a new tax year changes nothing until a year is typed; a year too far off
             ' is refused, a new one is added to the list and chosen.

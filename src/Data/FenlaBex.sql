@@ -70,10 +70,11 @@ CREATE TABLE Selection (
     PeriodEnd DATETIME,
     PeriodYear TEXT,
     StartDateFullMonth DATETIME,
+    EndDateFullMonth DATETIME,
     LastBackupDate DATETIME,
     LastBackupFilePath TEXT
 );
-INSERT INTO Selection VALUES (1, '2027', 0, 'July', 'Jul - Sep', '2026-07-01 00:00:00', '2026-07-31 00:00:00', '2026', '2026-07-01 00:00:00', NULL, NULL);
+INSERT INTO Selection VALUES (1, '2027', 0, 'July', 'Jul - Sep', '2026-07-01 00:00:00', '2026-07-31 00:00:00', '2026', '2026-07-01 00:00:00', '2026-07-31 00:00:00', NULL, NULL);
 
 -- Tax codes (cost centres). GstClass places a transaction on the GST worksheet:
 -- GST taxable, FRE GST-free, EXP export, INP input-taxed.

@@ -658,7 +658,7 @@ Partial Class MainForm
         'uxFilterToExpense
         '
         Me.uxFilterToExpense.BindingEditable = True
-        Me.uxFilterToExpense.BindingField = "StartDateFullMonth"
+        Me.uxFilterToExpense.BindingField = "EndDateFullMonth"
         Me.uxFilterToExpense.BindingFormat = "{0:d-MMM-yyyy}"
         Me.uxFilterToExpense.BindingUpdateMode = System.Windows.Forms.DataSourceUpdateMode.OnValidation
         Me.uxFilterToExpense.BusinessObject = Me.SelectionBO
@@ -869,7 +869,7 @@ Partial Class MainForm
         'uxFilterToIncome
         '
         Me.uxFilterToIncome.BindingEditable = True
-        Me.uxFilterToIncome.BindingField = "StartDateFullMonth"
+        Me.uxFilterToIncome.BindingField = "EndDateFullMonth"
         Me.uxFilterToIncome.BindingFormat = "{0:d-MMM-yyyy}"
         Me.uxFilterToIncome.BindingUpdateMode = System.Windows.Forms.DataSourceUpdateMode.OnValidation
         Me.uxFilterToIncome.BusinessObject = Me.SelectionBO
