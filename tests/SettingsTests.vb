@@ -51,6 +51,7 @@ Namespace FenlaBex.Tests
                 Dim newMode As Integer = If(oldMode = 0, 1, 0)
                 Try
                     Dim main As MainForm = session.Open(New MainForm())
+                    Dim abnComplete As Boolean
                     Dim timer As New Timer With {.Interval = 100}
                     AddHandler timer.Tick,
                         Sub()
@@ -61,6 +62,9 @@ Namespace FenlaBex.Tests
                             screen.SettingsBO1.DefaultAccInvoice = "4100"
                             screen.uxTaxCode.SelectedValue = 2L
                             screen.uxBackupOnExit.Checked = True
+                            screen.uxAbn.Text = "51824753556"
+                            screen.ValidateChildren()
+                            abnComplete = screen.uxAbn.MaskCompleted
                             screen.uxDatabaseSelectionMode.SelectedValue = newMode
                             screen.uxOkButton.PerformClick()
                             If screen.Visible Then screen.Close()
@@ -82,6 +86,9 @@ Namespace FenlaBex.Tests
                     Assert.Equal(2, UserSettings.DefaultTaxCode)
                     Assert.Equal("4100", UserSettings.DefaultAccInvoice)
                     Assert.True(UserSettings.BackupOnExit)
+                    ' An ABN's eleven digits fill its box.
+                    Assert.True(abnComplete)
+                    Assert.Equal("51824753556", ProgramSession.Execute(AppSettings.DataMdbFilePath, "SELECT ABN FROM Settings"))
                 Finally
                     AppSettings.DatabaseSelectionMode = CType(oldMode, DatabaseSelectionMode)
                 End Try

@@ -29,7 +29,7 @@ Public Class MaintenanceGridTaxCode
 
     End Sub
 
-    Private Sub CheckBoxHelpRequested(ByVal sender As System.Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles Me.HelpRequested, Me.HelpRequested
+    Private Sub CheckBoxHelpRequested(ByVal sender As System.Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles Me.HelpRequested
         Base.Common.ShowHelp(Me.HelpProvider1.GetHelpNavigator(sender), Me.HelpProvider1.GetHelpKeyword(sender))
     End Sub
 

@@ -117,7 +117,7 @@ Partial Class SettingsMaintenance
         Me.uxDatabaseSelectionMode.Size = New System.Drawing.Size(223, 21)
         Me.uxDatabaseSelectionMode.Sorted = False
         Me.uxDatabaseSelectionMode.TabIndex = 4
-        Me.TabOrderController1.SetTabOrder(Me.uxDatabaseSelectionMode, 4.0R)
+        Me.TabOrderController1.SetTabOrder(Me.uxDatabaseSelectionMode, 7.0R)
         Me.uxDatabaseSelectionMode.ValueMemberDataType = MicroFour.StrataFrame.UI.ListValueMemberDataType.Integer
         '
         'UserSettingsBO1
@@ -324,7 +324,7 @@ Partial Class SettingsMaintenance
         Me.uxAbn.DisabledBackColor = System.Drawing.Color.White
         Me.uxAbn.DisabledForeColor = System.Drawing.Color.FromArgb(CType(CType(70, Byte), Integer), CType(CType(70, Byte), Integer), CType(CType(70, Byte), Integer))
         Me.uxAbn.Location = New System.Drawing.Point(116, 91)
-        Me.uxAbn.Mask = "00 00 000 000 000"
+        Me.uxAbn.Mask = "00 000 000 000"
         Me.uxAbn.Name = "uxAbn"
         Me.uxAbn.Size = New System.Drawing.Size(100, 20)
         Me.uxAbn.TabIndex = 2

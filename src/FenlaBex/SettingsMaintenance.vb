@@ -20,7 +20,7 @@ Public Class SettingsMaintenance
 
     End Sub
 
-    Private Sub SettingsMaintenance_HelpRequested(ByVal sender As Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles MyBase.HelpRequested, Me.HelpRequested
+    Private Sub SettingsMaintenance_HelpRequested(ByVal sender As Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles MyBase.HelpRequested
 
         Common.ShowHelp(Me.HelpProvider1.GetHelpNavigator(CType(sender, System.Windows.Forms.Control)), Me.HelpProvider1.GetHelpKeyword(CType(sender, System.Windows.Forms.Control)))
 
@@ -62,6 +62,7 @@ Public Class SettingsMaintenance
         If Me.SettingsBO1.CheckRulesOnRow(True) And Me.UserSettingsBO1.CheckRulesOnRow(True) Then
 
             Dim result As MicroFour.StrataFrame.Data.SaveUndoResult = Me.Save()
+            If result <> MicroFour.StrataFrame.Data.SaveUndoResult.Success Then Return
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
             ' Runs after Save so the reload reads the saved values.
