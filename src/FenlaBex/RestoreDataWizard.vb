@@ -130,11 +130,11 @@ Public Class RestoreDataWizard
     End Sub
 
     Private Sub uxRestoreFilePath_Validating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles uxRestoreFilePath.Validating
-        If mBackupPath.Length > 0 AndAlso Not File.Exists(mBackupPath) Then
+        If uxRestoreFilePath.Text.Length > 0 AndAlso Not File.Exists(uxRestoreFilePath.Text) Then
             ' Cancelling keeps focus in the textbox, and the cleared path makes Next reject the
             ' page.
             e.Cancel = True
-            Dim response = ShowMessageByKey(MsgKeys.UI_FILE_XXXX_DOESNT_EXIST, mBackupPath)
+            Dim response = ShowMessageByKey(MsgKeys.UI_FILE_XXXX_DOESNT_EXIST, uxRestoreFilePath.Text)
             mBackupPath = String.Empty
         End If
     End Sub

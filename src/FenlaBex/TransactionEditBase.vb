@@ -92,9 +92,9 @@ Public Class TransactionEditBase
 
     Private Sub TransactionEditBase_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         If Not IsNothing(moParentForm) Then
-            ' A null PeriodStart or PeriodEnd falls back to #1/1/0001#.
+            ' A null PeriodStart falls back to #1/1/0001# and a null PeriodEnd to the picker's last date.
             uxTransactionDate.MinDate = Common.NullSafeDate(moParentForm.SelectionBO.PeriodStart, #1/1/0001#)
-            uxTransactionDate.MaxDate = Common.NullSafeDate(moParentForm.SelectionBO.PeriodEnd, #1/1/0001#)
+            uxTransactionDate.MaxDate = Common.NullSafeDate(moParentForm.SelectionBO.PeriodEnd, System.Windows.Forms.DateTimePicker.MaximumDateTime)
 
             '*********************************************************************************************
             'remember last selected row in the grid so it can be reselected when user had finished editing
@@ -123,7 +123,7 @@ Public Class TransactionEditBase
         ' Paging keys only work in Idle, so PageUp/PageDown never move off a record being edited.
         ' Ctrl+PageUp/PageDown go to first/last, plain keys to prior/next, and Alt or Shift
         ' combinations are ignored.
-        If Me.EditMode = BusinessEditingState.Idle Then
+        If Me.EditingState = BusinessEditingState.Idle Then
             If Not e.Alt Then
                 If e.Control Then
                     Select Case e.KeyCode
@@ -154,7 +154,7 @@ Public Class TransactionEditBase
         ' After the account type changes, an account code not in the refilled list is cleared so
         ' the record can't keep an account from another type. An empty account is left alone.
         If uxAccount.Text.Length > 0 Then
-            Dim value As String = uxAccount.SelectedValue.ToString()
+            Dim value As String = Convert.ToString(uxAccount.SelectedValue)
             Dim found As Boolean = False
 
             For Each drv As DataRowView In uxAccount.Items
@@ -391,7 +391,7 @@ Public Class TransactionEditBase
     Private Sub uxTransactionDate_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles uxTransactionDate.Leave
         ' Pushes typed text into the bound value, since the binding only updates on validation.
         ' Skipped during load and in Idle, and only a non-blank, valid date is written.
-        If Not mbFirstLoad AndAlso meEditMode <> BusinessEditingState.Idle Then
+        If Not mbFirstLoad AndAlso Me.EditingState <> BusinessEditingState.Idle Then
             If Trim(uxTransactionDate.Text).Length <> 0 AndAlso IsDate(uxTransactionDate.Text) Then
                 uxTransactionDate.BindableValue = Common.NullSafeDate(uxTransactionDate.Text, #1/1/0001#)
             End If
