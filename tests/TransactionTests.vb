@@ -130,6 +130,8 @@ Namespace FenlaBex.Tests
             Assert.Equal("1,234.50", grid.GetRow(2).Cells("TRXACT_TOT_AMT").Text)
             Assert.Equal("112.23", grid.GetRow(2).Cells("TRXACT_PURCH_GST_AMT").Text)
             Assert.Equal("142.23", grid.GetTotalRow().Cells("TRXACT_PURCH_GST_AMT").Text)
+            Assert.Equal(#7/12/2026#, CDate(grid.GetRow(2).Cells(TransactionFields.DateOfTransaction).Text))
+            Assert.Equal("", grid.GetTotalRow().Cells(TransactionFields.DateOfTransaction).Text)
             Assert.Equal(Drawing.Color.Blue, grid.RootTable.FormatConditions(0).FormatStyle.ForeColor)
         End Sub
 
@@ -170,7 +172,7 @@ Namespace FenlaBex.Tests
             EditDialog(Of TransactionEditExpenseStd)(AddressOf _buttons.uxButtonAdd.PerformClick,
                 Sub(dialog)
                     Dim bo As TransactionBO = TransactionOf(dialog)
-                    defaults = bo.RecordType & " " & bo.TaxType & " " & bo.AccountGroup
+                    defaults = bo.RecordType & " " & bo.TaxType & " " & bo.AccountGroup & " " & ProgramSession.Member(Of GradientFormHeader)(dialog, "FormHeader").Title
                     ChooseAccount(dialog, "5200")
                     TypeInto(dialog, "uxInclTaxAmtText", "110")
                     TypeInto(dialog, "uxBusinessPercentText", "50")
@@ -179,7 +181,7 @@ Namespace FenlaBex.Tests
                     added = bo.TransactionID
                 End Sub)
 
-            Assert.Equal("E GST 1", defaults)
+            Assert.Equal("E GST 1 Expense Transaction", defaults)
             Assert.Equal("10.00 50.00%", taxShown)
             Assert.Equal(added, _main.CurrentTransactionId)
             Assert.Equal(10D, _expenses.Tax)
@@ -267,6 +269,7 @@ Namespace FenlaBex.Tests
                     added = TransactionOf(dialog).TransactionID
                 End Sub)
             Assert.Equal(2, _income.Count)
+            Assert.Equal(#7/12/2026#, CDate(_main.uxGridIncome.GetRow(0).Cells(TransactionFields.DateOfTransaction).Text))
             Assert.Equal(added, _main.CurrentTransactionId)
             Assert.Equal(1, Count("TransactionID = " & added & " AND RecordType = 'I' AND Total = 220 AND Tax = 20"))
 
