@@ -77,12 +77,12 @@ Partial Public Class MainForm
         If Not IsNothing(_activeChildForm) Then
 
             ' Yes, so call the search route in that form.
-            Dim result = CallByName(_activeChildForm, "SearchData", CallType.Method)
+            CallByName(_activeChildForm, "SearchData", CallType.Method)
 
         Else
 
             ' No, perform the regular search
-            Dim result As MicroFour.StrataFrame.Data.SaveUndoResult = Me.ExpenseBO.Save()
+            Me.ExpenseBO.Save()
             ' The delete is saved first and the expense list is reloaded afterwards, so the grid
             ' no longer shows the removed row.
             RefreshExpenses()
@@ -184,7 +184,7 @@ Partial Public Class MainForm
                     Dim item As New ThemedLinkMenuItem
                     item = CreateMenuItem(drv)
 
-                    Dim index As Integer = .ItemCollection.Add(item)
+                    .ItemCollection.Add(item)
 
                     ' These are the links in the menu
                     Dim group As String = item.GroupKey
@@ -200,7 +200,7 @@ Partial Public Class MainForm
                         ' Sub-links in this menu all get the blank bullet image. The setup menu
                         ' below does not set one.
                         subItem.ItemImage = Licensing.CommonIcons.bullet_blank
-                        Dim subIndex As Integer = item.SubLinks.Add(subItem)
+                        item.SubLinks.Add(subItem)
 
                     Next
 
@@ -233,7 +233,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Load the setup reports menu from information stored in an XML document
     ''' </summary>
-    Private Sub RebuildReportsMenuFromResource()
+    Private Sub LoadSetupReportsMenu()
 
         ' The setup resource is read with XmlReadMode.Auto, while the reports resource uses
         ' ReadSchema. Because this read and the table lookup are outside the Try, a failure here
@@ -261,7 +261,7 @@ Partial Public Class MainForm
                     item = CreateMenuItem(drv)
 
                     'add the item to the link menu
-                    Dim index As Integer = .ItemCollection.Add(item)
+                    .ItemCollection.Add(item)
 
                     'these are the links in the menu
                     Dim group As String = item.GroupKey
@@ -278,7 +278,7 @@ Partial Public Class MainForm
                         subItem = CreateMenuItem(subRow)
 
                         'add the subitem
-                        Dim test As Integer = item.SubLinks.Add(subItem)
+                        item.SubLinks.Add(subItem)
                     Next
                 Next
             End With

@@ -112,7 +112,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnDataFileSaveAsClick( _
+    Private Sub OnDataFileNewClick( _
         ByVal sender As System.Object, _
         ByVal e As System.EventArgs) _
             Handles FileNewMenuItem.Click
@@ -143,13 +143,13 @@ Partial Public Class MainForm
                     ' The data source under this key is removed before it is added again, so later
                     ' data access uses the connection for the new file.
                     DataLayer.DataSources.Remove("")
-                    Dim sourceIndex As Integer = DataLayer.DataSources.Add(New AccessDataSourceItem("", AppSettings.DataConnectionString))
-                    ' _initialized is set only around the LoadData call and cleared again
+                    DataLayer.DataSources.Add(New AccessDataSourceItem("", AppSettings.DataConnectionString))
+                    ' _loading is set only around the LoadData call and cleared again
                     ' afterwards.
-                    _initialized = True
+                    _loading = True
                     Me.Cursor = Cursors.WaitCursor
                     LoadData()
-                    _initialized = False
+                    _loading = False
                 End If
                 Me.Cursor = Cursors.Default
             End If
@@ -181,13 +181,13 @@ Partial Public Class MainForm
                 If wizard.Converted Then
                     ' This runs only once the converted file is registered as the data source.
                     wizard.AfterConvertedIsConnected()
-                    _initialized = True
+                    _loading = True
                     LoadData()
                     MessageForm.ShowMessageByKey("DataMdbUpgracted")
                 Else
-                    _initialized = True
+                    _loading = True
                     LoadData()
-                    _initialized = False
+                    _loading = False
                 End If
             End If
         End If
@@ -196,7 +196,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnDataFileBackupClick( _
+    Private Sub OnDataFileSaveAsClick( _
         ByVal sender As System.Object, _
         ByVal e As System.EventArgs) _
             Handles FileSaveAsMenuItem.Click
@@ -235,9 +235,9 @@ Partial Public Class MainForm
                     AppSettings.DataMdbFilePath = dataMdbFile
                     DataLayer.DataSources.Remove("")
                     DataLayer.DataSources.Add(New AccessDataSourceItem("", AppSettings.DataConnectionString))
-                    _initialized = True
+                    _loading = True
                     LoadData()
-                    _initialized = False
+                    _loading = False
                 End If
             End If
             Me.Cursor = Cursors.Default
@@ -251,8 +251,7 @@ Partial Public Class MainForm
         ByVal e As System.EventArgs) _
             Handles FileRestoreMenuItem.Click
 
-        Dim result As Boolean
-        result = RestoreData()
+        RestoreData()
 
     End Sub
 
@@ -261,8 +260,7 @@ Partial Public Class MainForm
         ByVal e As System.EventArgs) _
             Handles FileBackupMenuItem.Click
 
-        Dim result As Boolean
-        result = BackupData(False)
+        BackupData(False)
 
     End Sub
 
@@ -281,31 +279,27 @@ Partial Public Class MainForm
             Handles HelpAboutMenuItem.Click
 
         Using dialog As New AboutBox
-            Dim result As DialogResult
-            result = dialog.ShowDialog(Me)
+            dialog.ShowDialog(Me)
         End Using
 
     End Sub
 
     Private Sub OnCalculationSheetClick(sender As System.Object, e As System.EventArgs) Handles ToolsGstCalculationSheetMenuItem.Click
         Using dialog As New GstCalculationSheet
-            Dim result As DialogResult
-            result = dialog.ShowDialog()
+            dialog.ShowDialog()
         End Using
 
     End Sub
 
     Private Sub OnAccountCodesMaintenanceClick(sender As System.Object, e As System.EventArgs) Handles CodesAccountsMenuItem.Click
         Using dialog As New MaintenanceGridAccountCodes
-            Dim result As DialogResult
-            result = dialog.ShowDialog()
+            dialog.ShowDialog()
         End Using
     End Sub
 
     Private Sub OnTaxCodeMaintenanceClick(sender As System.Object, e As System.EventArgs) Handles CodesTaxMenuItem.Click
         Using dialog As New MaintenanceGridTaxCode
-            Dim result As DialogResult
-            result = dialog.ShowDialog()
+            dialog.ShowDialog()
         End Using
 
     End Sub

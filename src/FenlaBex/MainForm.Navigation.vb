@@ -74,11 +74,11 @@ Partial Public Class MainForm
 
         tabName = Me.uxTabMain.SelectedTab.Name
         If tabName = uxTabPagePeriod.Name Then
-            id = CType(HelpId.PeriodType, Base.HelpId)
+            id = HelpId.PeriodType
         ElseIf tabName = Me.uxTabPageExpense.Name OrElse tabName = Me.uxTabPageIncome.Name Then
-            id = CType(HelpId.TransactionGrid, Base.HelpId)
+            id = HelpId.TransactionGrid
         ElseIf tabName = Me.uxTabPageReport.Name Then
-            id = CType(HelpId.Reports, Base.HelpId)
+            id = HelpId.Reports
         End If
 
         helpKeyword = CStr(CInt(id))
@@ -91,13 +91,13 @@ Partial Public Class MainForm
 
 #Region " Button Bar Element Clicked "
 
-    Private Sub OnPeriodChangedRefresh(ByVal sender As Object, ByVal e As System.EventArgs) Handles uxSearchExpenses.Click, uxSearchIncome.Click
+    Private Sub OnSearchClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles uxSearchExpenses.Click, uxSearchIncome.Click
         Me.NavigateToSelectedTransaction()
     End Sub
 
-    Private Sub OnEditStateTwoClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles MainFormButtons1.AddButtonClicked
+    Private Sub OnAddClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles MainFormButtons1.AddButtonClicked
         ' Issue a new transaction.
-        EditTransaction(CType(2, BusinessEditingState))
+        EditTransaction(BusinessEditingState.Adding)
     End Sub
 
     Private Sub OnPrintPreviewClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles MainFormButtons1.PreviewButtonClicked
@@ -111,14 +111,14 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnReloadClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles MainFormButtons1.DeleteButtonClicked
+    Private Sub OnDeleteClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles MainFormButtons1.DeleteButtonClicked
         Me.DeleteCurrentTransaction()
     End Sub
 
-    Private Sub OnEditStateNoneClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles MainFormButtons1.EditButtonClicked
+    Private Sub OnEditClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles MainFormButtons1.EditButtonClicked
         ' Edit a transaction.
 
-        Me.EditTransaction(CType(0, BusinessEditingState))
+        Me.EditTransaction(BusinessEditingState.Idle)
 
     End Sub
 
@@ -128,7 +128,7 @@ Partial Public Class MainForm
 
 #End Region
 
-    Private Sub OnNoOpClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles uxTabPagePeriod.LostFocus
+    Private Sub OnPeriodTabLostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles uxTabPagePeriod.LostFocus
     End Sub
 
     Private Sub OnTabSelectionChanged(ByVal sender As Object, ByVal e As Janus.Windows.UI.Tab.TabEventArgs) Handles uxTabMain.SelectedTabChanged
@@ -152,8 +152,8 @@ Partial Public Class MainForm
                     ' sub-link and shows that link's help text. The menu must have at least one
                     ' item with at least one sub-link, or the index throws.
                     Dim menuItem As ThemedLinkMenuItem = Me.ReportsThemedLinkMenu.ItemCollection(0)
-                    menuItem.State = CType(2, LinkMenuItemState)
-                    menuItem.State = CType(1, LinkMenuItemState)
+                    menuItem.State = LinkMenuItemState.Hot
+                    menuItem.State = LinkMenuItemState.Active
                     menuItem.SubLinks(0).ItemImage = Licensing.CommonIcons.bullet_ball_glass_green
                     menuItem.SubLinks(0).GroupKey = Licensing.ResourceNameTable.ReadPackedString(12496)
                     Me.uxMenuHelp.Text = Me.LookupReportValue(Licensing.ResourceNameTable.ReadPackedString(12513), menuItem.SubLinks(0).Key)
@@ -181,10 +181,10 @@ Partial Public Class MainForm
                 ' Only the BO behind the visible tab's grid is updated, so call this while the tab
                 ' matching the edited transaction is selected; on the period or report tab nothing
                 ' happens.
-                Me.ExpenseBO.CopyDataFrom(bo, CType(0, BusinessCloneDataType))
+                Me.ExpenseBO.CopyDataFrom(bo, BusinessCloneDataType.ClearAndFillFromDefaultView)
 
             Case Me.uxTabPageIncome.Name
-                Me.IncomeBO.CopyDataFrom(bo, CType(0, BusinessCloneDataType))
+                Me.IncomeBO.CopyDataFrom(bo, BusinessCloneDataType.ClearAndFillFromDefaultView)
         End Select
     End Sub
 
@@ -234,42 +234,41 @@ Partial Public Class MainForm
             ' An empty grid is left alone. The root table must have a TRXACT_PK column for the
             ' lookup.
             If grid.RecordCount > 0 Then
-                Dim stColumn As GridEXColumn = grid.RootTable.Columns("TRXACT_PK")
-                grid.Find(stColumn, ConditionOperator.Equal, pk, -1, 1)
+                grid.Find(grid.RootTable.Columns("TRXACT_PK"), ConditionOperator.Equal, pk, -1, 1)
             End If
         End If
 
     End Sub
 
     Private Sub OnTaxYearSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles uxCurrentTaxYear.SelectionChangeCommitted
-        Dim txtBox As ComboBox = CType(sender, ComboBox)
-        If Not IsNothing(txtBox.SelectedValue) Then
+        Dim taxYearCombo As ComboBox = CType(sender, ComboBox)
+        If Not IsNothing(taxYearCombo.SelectedValue) Then
             ' An unset selection or any real year keeps the combo as a fixed list.
-            If CType(txtBox.SelectedValue, Integer) = 0 Then
+            If CType(taxYearCombo.SelectedValue, Integer) = 0 Then
                 'reset control to allow user to input alternative value
                 uxCurrentTaxYear.BindingUpdateMode = System.Windows.Forms.DataSourceUpdateMode.OnValidation
-                txtBox.DropDownStyle = ComboBoxStyle.DropDown
-                txtBox.SelectedText = String.Empty
+                taxYearCombo.DropDownStyle = ComboBoxStyle.DropDown
+                taxYearCombo.SelectedText = String.Empty
             Else
                 uxCurrentTaxYear.DropDownStyle = ComboBoxStyle.DropDownList
             End If
         Else
-            txtBox.DropDownStyle = ComboBoxStyle.DropDownList
+            taxYearCombo.DropDownStyle = ComboBoxStyle.DropDownList
         End If
     End Sub
 
     Private Sub OnTaxYearValidating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles uxCurrentTaxYear.Validating
         If uxCurrentTaxYear.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDown Then
-            Dim txtBox As ComboBox = CType(sender, ComboBox)
+            Dim taxYearCombo As ComboBox = CType(sender, ComboBox)
             Dim inputTaxYear As String
-            Dim ok_1 As Boolean
+            Dim ok As Boolean
             Dim strMessage As String = String.Empty
             Dim displayMessage As Boolean
 
-            ok_1 = True
+            ok = True
             displayMessage = True
 
-            inputTaxYear = txtBox.Text
+            inputTaxYear = taxYearCombo.Text
 
             If String.IsNullOrEmpty(inputTaxYear) Then      'user has cleared the entry
                 ' Cancelling keeps focus in the combo, so the user cannot leave it with an empty
@@ -280,23 +279,22 @@ Partial Public Class MainForm
                 ' Matches on the ValueMember column as text, so the typed text must equal the
                 ' stored value exactly; leading zeros or spaces miss the match and fall through to
                 ' the add check below.
-                For Each row As DataRowView In txtBox.Items
-                    If row(txtBox.ValueMember).ToString = inputTaxYear Then
+                For Each row As DataRowView In taxYearCombo.Items
+                    If row(taxYearCombo.ValueMember).ToString = inputTaxYear Then
                         'user has selected a tax year already present in the Tax Year selection list
-                        txtBox.Text = inputTaxYear
+                        taxYearCombo.Text = inputTaxYear
                         e.Cancel = False
                         Exit For
                     End If
                 Next
                 If e.Cancel Then
                     'entered year was not already present in the tax year selection list
-                    If ok_1 Then
+                    If ok Then
                         'add it to the tax year list if user entered a four digit year within range
-                        If IsNumeric(txtBox.Text) And txtBox.Text.Length = 4 Then
+                        If IsNumeric(taxYearCombo.Text) And taxYearCombo.Text.Length = 4 Then
                             Dim lngTax As Integer
                             Dim lngMin As Integer
                             Dim newTaxYearBO As Business.TaxYearBO
-                            Dim result As SaveUndoResult
 
                             lngTax = CInt(inputTaxYear)
                             ' Min needs at least one existing tax year; on an empty list it
@@ -312,13 +310,13 @@ Partial Public Class MainForm
                                 newTaxYearBO.NewRow()
                                 newTaxYearBO.TaxYear = CShort(lngTax)
                                 newTaxYearBO.TaxYearDesc = lngTax.ToString
-                                result = newTaxYearBO.Save()
+                                newTaxYearBO.Save()
                                 'Issue 764 code review change
                                 If TaxYearBO.Save() = SaveUndoResult.Success Then
                                     ' The combo is repopulated before its text is set, so the new
                                     ' year already exists as an item when it is selected.
-                                    txtBox.Requery(txtBox.PopulationDataSourceSettings.BusinessObjectType, CType(0, BusinessCloneDataType))
-                                    txtBox.Text = inputTaxYear
+                                    taxYearCombo.Requery(taxYearCombo.PopulationDataSourceSettings.BusinessObjectType, BusinessCloneDataType.ClearAndFillFromDefaultView)
+                                    taxYearCombo.Text = inputTaxYear
                                     e.Cancel = False
                                 Else
                                     e.Cancel = True
@@ -331,7 +329,7 @@ Partial Public Class MainForm
                             If strMessage.Length = 0 Then
                                 strMessage = Localization.RetrieveMessage(Licensing.ResourceNameTable.ReadPackedString(12917)).Text
                             End If
-                            Dim userAction As MsgBoxResult = MsgBox(strMessage, MsgBoxStyle.Exclamation, strCaption)
+                            MsgBox(strMessage, MsgBoxStyle.Exclamation, strCaption)
                         End If
 
                     End If
@@ -341,7 +339,7 @@ Partial Public Class MainForm
             ' A rejected or empty entry leaves text on screen that the business object never took;
             ' refreshing the bound field on SelectionBO brings the combo back to the stored year.
             If e.Cancel Then
-                Me.SelectionBO.Refresh(txtBox.BindingField)
+                Me.SelectionBO.Refresh(taxYearCombo.BindingField)
             End If
         End If
         ' Runs whether or not the entry was accepted, so the combo always leaves validation as a
@@ -354,7 +352,7 @@ Partial Public Class MainForm
     ''' Runs only after Validating did not cancel. It puts back the OnPropertyChanged binding that
     ''' the 0 entry switched off, so later picks from the list write through at once.
     ''' </summary>
-    Private Sub OnTaxYearEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles uxCurrentTaxYear.Validated
+    Private Sub OnTaxYearValidated(ByVal sender As Object, ByVal e As System.EventArgs) Handles uxCurrentTaxYear.Validated
         Me.uxCurrentTaxYear.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         If Me.uxCurrentTaxYear.BindingUpdateMode = System.Windows.Forms.DataSourceUpdateMode.OnValidation Then
             Me.uxCurrentTaxYear.BindingUpdateMode = System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged
@@ -372,7 +370,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub OnPeriodSelectionChanged(ByVal sender As Object, ByVal e As System.ComponentModel.PropertyChangedEventArgs) Handles uxPeriodSelectionGroup.PropertyChanged
-        If Not _initialized Then
+        If Not _loading Then
             Dim group As RadioButtonGroup = CType(sender, RadioButtonGroup)
             ' Every child of the group is cast to RadioButton, so the group must hold radio
             ' buttons only; any other control throws here.
@@ -384,15 +382,15 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnPeriodGroupNoOp(ByVal sender As Object, ByVal e As System.EventArgs) Handles uxCurrentTaxYear.SelectedValueChanged
+    Private Sub OnTaxYearSelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles uxCurrentTaxYear.SelectedValueChanged
 
-        If Not Me._initialized Then
+        If Not Me._loading Then
         End If
     End Sub
 
     Private Sub OnExpenseRowLoad(ByVal sender As Object, ByVal e As RowLoadEventArgs) Handles uxGridExpenses.LoadingRow
         Select Case e.Row.RowType
-            Case CType(0, RowType)
+            Case RowType.Record
                 ' Handle split transaction code list.
 
                 If String.Compare(GTS.Library.Common.NullSafeString(e.Row.Cells("TRXACT_TYPE_CD").Value, ""), Business.BusinessSettings.SplitTransactionCode, True) = 0 Then
@@ -408,7 +406,7 @@ Partial Public Class MainForm
                 Else
                     e.Row.Cells("TRXACT_NET_AMT").Text = Format(e.Row.Cells(Licensing.ResourceNameTable.ReadPackedString(13098)).Value, Licensing.ResourceNameTable.ReadPackedString(12969))
                 End If
-            Case CType(4, RowType)
+            Case RowType.TotalRow
                 Dim tr As Janus.Windows.GridEX.GridEXRow = Me.uxGridExpenses.GetTotalRow
                 ' The total row's net cell copies the total of the same column the ordinary rows
                 ' read their net text from, so row and total text follow one source.
@@ -423,7 +421,7 @@ Partial Public Class MainForm
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub OnGridRowAction(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.RowActionEventArgs) Handles uxGridExpenses.RowDoubleClick
-        Me.EditTransaction(CType(0, BusinessEditingState))
+        Me.EditTransaction(BusinessEditingState.Idle)
     End Sub
 End Class
 End Namespace

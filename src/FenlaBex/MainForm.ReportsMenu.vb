@@ -34,7 +34,7 @@ Partial Public Class MainForm
         Return groupMenuItem
     End Function
 
-    Private Sub ReportsMenuActiveItemChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReportsThemedLinkMenu.GotFocus
+    Private Sub ReportsMenuGotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReportsThemedLinkMenu.GotFocus
         Dim groupMenuItem As ThemedLinkMenuItem = ReportsThemedLinkMenu.ActiveItem
     End Sub
 
@@ -194,14 +194,14 @@ Partial Public Class MainForm
         Next
     End Function
 
-    Private Sub RunSelectedReport(ByVal groupMenuItem As ThemedLinkMenuItem, Optional ByVal mode As PrintModes = PrintModes.PrintToPreview)
-        If groupMenuItem Is Nothing Then Exit Sub
+    Private Sub RunSelectedReport(ByVal reportMenuItem As ThemedLinkMenuItem, Optional ByVal mode As PrintModes = PrintModes.PrintToPreview)
+        If reportMenuItem Is Nothing Then Exit Sub
 
         ' Only sub items run reports, so clicking a group header does nothing.
-        If Not groupMenuItem.IsSubItem Then Exit Sub
+        If Not reportMenuItem.IsSubItem Then Exit Sub
 
         Try
-            Dim reportCode As String = LookupReportValue("ReportCode", groupMenuItem.Key)
+            Dim reportCode As String = LookupReportValue("ReportCode", reportMenuItem.Key)
             ' An empty code, from no map row or a blank column, runs nothing. A non-numeric code
             ' makes CInt throw, which is caught below and shown as an error.
             If reportCode.Length > 0 Then
@@ -209,8 +209,8 @@ Partial Public Class MainForm
                     menuItem.ItemImage = Licensing.CommonIcons.bullet_blank
                     menuItem.GroupKey = ""
                 Next
-                groupMenuItem.ItemImage = Licensing.CommonIcons.bullet_ball_glass_green
-                groupMenuItem.GroupKey = "TopItem"
+                reportMenuItem.ItemImage = Licensing.CommonIcons.bullet_ball_glass_green
+                reportMenuItem.GroupKey = "TopItem"
                 Me.Refresh()
                 ReportsThemedLinkMenu.Cursor = Cursors.WaitCursor
                 Me.Cursor = Cursors.WaitCursor
@@ -225,7 +225,7 @@ Partial Public Class MainForm
                 ReportEngine.RunReport(CInt(reportCode), mde, Me)
             End If
         Catch ex As Exception
-            Dim dialogResult As MicroFour.StrataFrame.Messaging.MessageFunctionType = MessageForm.ShowMessageByKey(MicroFour.StrataFrame.Tools.Common.GetEnumDisplayValue(ErrorCodes.Default), "Error in running Report. " & ex.Message)
+            MessageForm.ShowMessageByKey(MicroFour.StrataFrame.Tools.Common.GetEnumDisplayValue(ErrorCodes.Default), "Error in running Report. " & ex.Message)
         Finally
             ' Runs on success and on error alike, so the wait cursor never stays set.
             ReportsThemedLinkMenu.Cursor = Cursors.Default
@@ -257,11 +257,11 @@ Partial Public Class MainForm
         End If
     End Function
 
-    Private Function LookupReportValue(ByVal caName As String, ByVal keyValue As String) As String
+    Private Function LookupReportValue(ByVal columnName As String, ByVal keyValue As String) As String
         Try
             Dim mapViewRow As DataRowView = FindReportRow(keyValue)
             If Not mapViewRow Is Nothing Then
-                Return GTS.Library.Common.NullSafeString(mapViewRow(caName), "")
+                Return GTS.Library.Common.NullSafeString(mapViewRow(columnName), "")
             Else
                 Return String.Empty
             End If
@@ -414,7 +414,7 @@ Partial Public Class MainForm
                 ' Lets the closed splash repaint away before the main form continues.
                 Application.DoEvents()
             End If
-            _initialized = False
+            _loading = False
 
         Catch ex As Exception
             Me.Cursor = Cursors.Default

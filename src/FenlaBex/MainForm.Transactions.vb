@@ -54,7 +54,7 @@ Partial Public Class MainForm
 
         If Not IsNothing(Me._activeChildForm) Then
             Me.Cursor = Cursors.WaitCursor
-            Dim dr As DialogResult = Me._activeChildForm.ShowDialog(Me)
+            Me._activeChildForm.ShowDialog(Me)
             Me.Cursor = Cursors.Default
             ' The dialog result is not used. The reference is cleared so no closed form is held
             ' after the dialog returns.
@@ -73,9 +73,9 @@ Partial Public Class MainForm
     Friend Sub DeleteCurrentTransaction()
         Select Case Me.uxTabMain.SelectedTab.Name
             Case Me.uxTabPageExpense.Name
-                Dim rowsAffected As Integer = Me.ExpenseBO.DeleteCurrentRow()
+                Me.ExpenseBO.DeleteCurrentRow()
             Case Me.uxTabPageIncome.Name
-                Dim rowsAffected As Integer = Me.IncomeBO.DeleteCurrentRow()
+                Me.IncomeBO.DeleteCurrentRow()
         End Select
     End Sub
 
@@ -86,14 +86,14 @@ Partial Public Class MainForm
     ''' </summary>
     ''' <returns>True on cancel, False if the transaction can be deleted.</returns>
     Friend Function ConfirmDeleteTransaction() As Boolean
-        Dim GridEX As GridEX
+        Dim grid As GridEX
         Dim lMessageByKey As String = MessageLoader.GetMessageTextByKey("TransactionSingleDeleteConfirm")
         Dim promptAutoCashEntries As Boolean = False
         Dim dateToCheck As DateTime = DateTime.MinValue
 
         Select Case Me.uxTabMain.SelectedTab.Name
             Case Me.uxTabPageExpense.Name
-                GridEX = Me.uxGridExpenses
+                grid = Me.uxGridExpenses
                 dateToCheck = Common.NullSafeDate(Me.ExpenseBO.TransactionDate, DateTime.MinValue)
                 ' IsSplit is checked first, so a transaction that is both a split and a split item
                 ' takes the split path and can be deleted; only a pure split item is refused
@@ -112,14 +112,14 @@ Partial Public Class MainForm
                     Return True
                 End If
             Case Me.uxTabPageIncome.Name
-                GridEX = Me.uxGridIncome
+                grid = Me.uxGridIncome
                 dateToCheck = Common.NullSafeDate(Me.IncomeBO.TransactionDate, DateTime.MinValue)
             Case Else
-                GridEX = Nothing
+                grid = Nothing
         End Select
 
-        If Not IsNothing(GridEX) Then
-            If GridEX.RowCount > 0 Then
+        If Not IsNothing(grid) Then
+            If grid.RowCount > 0 Then
                 Dim deleteTransaction As Boolean = False
                 ' A date in a lodged period swaps the usual confirmation for the lodged-period
                 ' warning, whose wording depends on whether split children will also go.
@@ -143,9 +143,9 @@ Partial Public Class MainForm
                     ' The confirmation text takes the description, category and amount from the
                     ' grid's current row, so these column keys must exist in both grids.
                     If (Me.ShowMessageByKey(lMessageByKey, _
-                                            GridEX.CurrentRow.Cells("Cas_Description").Text, _
-                                            GridEX.CurrentRow.Cells("Cat_Description").Text, _
-                                            GridEX.CurrentRow.Cells("Tra_Amount").Text) = _
+                                            grid.CurrentRow.Cells("Cas_Description").Text, _
+                                            grid.CurrentRow.Cells("Cat_Description").Text, _
+                                            grid.CurrentRow.Cells("Tra_Amount").Text) = _
                         MessageFunctionType.OK) Then
                         Application.DoEvents()
                         deleteTransaction = True
@@ -268,7 +268,7 @@ Partial Public Class MainForm
     ''' Runs when any date filter loses focus after validating. The selection is saved before both
     ''' lists are refilled, so the refill runs after the new filter values are stored.
     ''' </summary>
-    Private Sub OnSaveClick(ByVal sender As Object, ByVal e As System.EventArgs) _
+    Private Sub OnDateFilterValidated(ByVal sender As Object, ByVal e As System.EventArgs) _
                                                                         Handles _
                                                                         uxFilterToIncome.Validated, _
                                                                         uxFilterFromIncome.Validated, _
@@ -300,8 +300,7 @@ Partial Public Class MainForm
 
 
     Public Function RestoreData() As Boolean
-        Dim form As New RestoreDataWizard
-        Using form
+        Using form As New RestoreDataWizard
             If form.ShowDialog(Me) = DialogResult.OK Then
 
                 ' A restore can replace the data file, so the title is rebuilt to match.
@@ -353,8 +352,8 @@ Partial Public Class MainForm
             Catch ex As Exception
                 ' A failure in the copy, or in saving the backup record, is shown with the backup
                 ' error code and returns False.
-                Dim tmpMsgId As MessageFunctionType = MessageForm.ShowMessageByKey(MicroFour.StrataFrame.Tools.Common.GetEnumDisplayValue(FenlaBex.Base.ErrorCodes.CannotCopyBackupFile), _
-                                                                                   "Error: " & ex.Message)
+                MessageForm.ShowMessageByKey(MicroFour.StrataFrame.Tools.Common.GetEnumDisplayValue(FenlaBex.Base.ErrorCodes.CannotCopyBackupFile), _
+                                             "Error: " & ex.Message)
 
                 Return False
             End Try
@@ -363,7 +362,7 @@ Partial Public Class MainForm
     End Function
 
 
-    Friend Sub RegisterDataSource(ByVal h As FenlaBexDataMdbControl)
+    Friend Sub RegisterDataSource(ByVal dataMdbControl As FenlaBexDataMdbControl)
         ' The existing "" entry (the business objects' data source) is removed before it is
         ' re-added, so switching data files replaces the registration instead of adding a second
         ' one with the same key.
@@ -371,8 +370,8 @@ Partial Public Class MainForm
         DataLayer.DataSources.Add(New AccessDataSourceItem("", AppSettings.DataConnectionString))
 
         ' The post-conversion step runs only after the new data source is registered.
-        If h.Converted Then
-            h.AfterConvertedIsConnected()
+        If dataMdbControl.Converted Then
+            dataMdbControl.AfterConvertedIsConnected()
         End If
 
         ' Data is loaded last, against the newly registered source.

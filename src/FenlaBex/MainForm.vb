@@ -36,7 +36,7 @@ Partial Public Class MainForm
     Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
 
 #Region "Declarations"
-    Private _initialized As Boolean = True
+    Private _loading As Boolean = True
 
     Private _dataSet As DataSet
     Private _activeChildForm As Form
