@@ -286,7 +286,7 @@ Namespace FenlaBex.Tests
                     preview = PreviewOf(Sub() buttons.uxButtonPrint.PerformClick())
                     Dim lodged As CheckBox = ProgramSession.Member(Of CheckBox)(sheet, "uxLodged")
                     lodged.Checked = True
-                    ProgramSession.Invoke(sheet, "OnLodgedChanged", lodged, EventArgs.Empty)
+                    ProgramSession.Invoke(sheet, "OnLodgedClicked", lodged, EventArgs.Empty)
                     g7Locked = Not g7.Enabled
                     refreshLocked = Not buttons.uxButtonRefresh.Enabled
                     buttons.uxButtonCancel.PerformClick()

@@ -1910,6 +1910,6 @@ Partial Class GstCalculationSheet
     Friend WithEvents Label43 As MicroFour.StrataFrame.UI.Windows.Forms.Label
     Friend WithEvents HelpProviderMain As System.Windows.Forms.HelpProvider
 
-    Private _initialized As Boolean
+    Private _loading As Boolean
 End Class
 End Namespace

@@ -34,11 +34,11 @@ Partial Public Class GstCalculationSheet
     End Sub
 
     ''' <summary>
-    ''' _initialized is True only while the statement is being loaded or created, and is set back to
+    ''' _loading is True only while the statement is being loaded or created, and is set back to
     ''' False at the end.
     ''' </summary>
     Private Sub LoadActivityStatement()
-        _initialized = True
+        _loading = True
         ActivityStatementBO1.FillForCurrentPeriod()
 
         ' No statement exists yet for this period, so a new one is added. Add must come first,
@@ -55,7 +55,7 @@ Partial Public Class GstCalculationSheet
         ' read.
         UpdatePaymentLabel()
         UpdateEditableState()
-        _initialized = False
+        _loading = False
     End Sub
 
 #End Region
@@ -72,8 +72,7 @@ Partial Public Class GstCalculationSheet
     Private Sub OnOkClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles CalculationSheetButtons1.OkButtonClicked
 
         ' The form closes only when the save succeeds, so a failed save keeps the edits on screen.
-        Dim saveResult As SaveUndoResult = ActivityStatementBO1.Save()
-        If saveResult = SaveUndoResult.Success Then Me.Close()
+        If ActivityStatementBO1.Save() = SaveUndoResult.Success Then Me.Close()
 
     End Sub
 
@@ -128,15 +127,15 @@ Partial Public Class GstCalculationSheet
 
 
         If ActivityStatementBO1.Count > 0 Then
-            ' No is cleared first, so it ends up checked only when a refund or payment amount is
+            ' No is cleared first, so it ends up checked only when GST on sales or on purchases is
             ' positive and Yes is unchecked.
             uxNoCheckBox.Checked = False
 
-            Dim isRefund As Nullable(Of Boolean) = ActivityStatementBO1.G9 > 0
-            Dim isPayment As Nullable(Of Boolean) = ActivityStatementBO1.G20 > 0
+            Dim hasGstOnSales As Nullable(Of Boolean) = ActivityStatementBO1.G9 > 0
+            Dim hasGstOnPurchases As Nullable(Of Boolean) = ActivityStatementBO1.G20 > 0
 
             ' If treats a Nothing result as false, so an unknown amount leaves No unchecked.
-            If isRefund Or isPayment Then
+            If hasGstOnSales Or hasGstOnPurchases Then
                 uxNoCheckBox.Checked = Not uxYesCheckBox.Checked
             End If
 
@@ -155,7 +154,7 @@ Partial Public Class GstCalculationSheet
 
     End Sub
 
-    Private Sub OnEscapeKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
+    Private Sub OnEscapeKeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
 
         ' Escape discards pending edits but leaves the form open.
         If e.KeyCode = Keys.Escape Then
@@ -186,9 +185,9 @@ Partial Public Class GstCalculationSheet
 
 #End Region
 
-    Private Sub OnLoadingFlagRead(ByVal sender As Object, ByVal e As System.EventArgs) Handles uxLodged.CheckedChanged
+    Private Sub OnLodgedCheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles uxLodged.CheckedChanged
 
-        If Not _initialized Then
+        If Not _loading Then
         End If
 
     End Sub
@@ -197,13 +196,13 @@ Partial Public Class GstCalculationSheet
     ''' This handles Click, not CheckedChanged, so only a user click raises the lodge prompt.
     ''' Setting Checked in code, as on load, does not.
     ''' </summary>
-    Private Sub OnLodgedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles uxLodged.Click
+    Private Sub OnLodgedClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles uxLodged.Click
 
         If uxLodged.Checked Then
             If MessageForm.ShowMessageByKey(MessageKeys.QuestionMessages.LodgeGSTReturn) = MessageFunctionType.Yes Then
                 'Lodge this data as the GST return
                 If uxLodged.Checked And ActivityStatementBO1.IsDirty Then
-                    Dim saveResult As SaveUndoResult = Me.Save()
+                    Me.Save()
                 End If
             Else
                 ' Declining the prompt reverses the tick, so the fields stay editable.
@@ -227,7 +226,7 @@ Partial Public Class GstCalculationSheet
 
     End Sub
 
-    Private Sub OnSheetLoaded(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CalculationSheetButtons1.Load
+    Private Sub OnButtonsLoaded(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CalculationSheetButtons1.Load
 
     End Sub
 End Class

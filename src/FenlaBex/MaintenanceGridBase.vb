@@ -90,7 +90,7 @@ Public Class MaintenanceGridBase
                 Me._newRowBO(colColumn.DataMember) = gridRow.Cells(colColumn.DataMember).Value
             Next
 
-            Dim newIbo As Object = Me._gridBO.AddNew()
+            Me._gridBO.AddNew()
         End If
     End Sub
 
@@ -107,15 +107,14 @@ Public Class MaintenanceGridBase
     End Sub
 
     Private Sub uxGrid_RecordAdded(ByVal sender As Object, ByVal e As System.EventArgs) Handles uxGrid.RecordAdded
-        Dim ibo As Object
         ' The first add on an empty list goes through CancelEdit and clears the flag; every later
         ' add goes through AcceptChanges.
         If Me._firstNewRow Then
-            ibo = _gridBO.CancelEdit(0)
+            _gridBO.CancelEdit(0)
             Me._firstNewRow = False
         Else
             ' sets the current properties on the current record
-            ibo = _gridBO.AcceptChanges()
+            _gridBO.AcceptChanges()
         End If
         Dim propName As String
         ' Either way, the current GridBO row is then filled from _newRowBO by property name.
@@ -149,8 +148,7 @@ Public Class MaintenanceGridBase
                     vars(2) = ""
 
 
-                    Dim funcType As MessageFunctionType = Me.ShowMessageByKey("LEAVECONFIRM", vars)
-                    If funcType <> MessageFunctionType.OK Then
+                    If Me.ShowMessageByKey("LEAVECONFIRM", vars) <> MessageFunctionType.OK Then
                         result = True
                     End If
                 End If

@@ -14,7 +14,7 @@ Public Class MaintenanceGridTaxCode
         TaxCodeBO1.FillAll()
     End Sub
 
-    Private Sub MaintenanceGridCRTax_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub MaintenanceGridTaxCode_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         uxGrid.AutoSizeColumns()
 
@@ -29,7 +29,7 @@ Public Class MaintenanceGridTaxCode
 
     End Sub
 
-    Private Sub CheckBoxHelpRequested(ByVal sender As System.Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles Me.HelpRequested
+    Private Sub OnHelpRequested(ByVal sender As System.Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles Me.HelpRequested
         Base.Common.ShowHelp(Me.HelpProvider1.GetHelpNavigator(sender), Me.HelpProvider1.GetHelpKeyword(sender))
     End Sub
 
