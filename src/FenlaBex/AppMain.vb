@@ -125,10 +125,10 @@ Public NotInheritable Class AppMain
                 MessageForm.ShowMessageByKey(GetEnumDisplayValue(ErrorCodes.DatabaseUnauthorized))
             Case TypeOf e.UnhandledException Is ApplicationException
                 ' With no "ErrorCode" entry, CInt(Nothing) gives 0.
-                Dim db As ErrorCodes = CInt(e.UnhandledException.Data("ErrorCode"))
-                Select Case db
+                Dim errorCode As ErrorCodes = CInt(e.UnhandledException.Data("ErrorCode"))
+                Select Case errorCode
                     Case ErrorCodes.DatabaseUnauthorized
-                        MessageForm.ShowMessageByKey(GetEnumDisplayValue(db), e.UnhandledException.Message)
+                        MessageForm.ShowMessageByKey(GetEnumDisplayValue(errorCode), e.UnhandledException.Message)
                     Case ErrorCodes.InvalidDataDirectory
                         MessageForm.ShowMessageByKey(GetEnumDisplayValue(ErrorCodes.InvalidDataDirectory), e.UnhandledException.Message)
                         ' InvalidDataDirectory and NoFileSelected both end the program.

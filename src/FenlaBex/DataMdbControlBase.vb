@@ -182,8 +182,7 @@ Public MustInherit Class DataMdbControlBase
                             dbinfo.ConvertedMdbPath = testFilePath
                             dbinfo.BlankMdbPath = AppSettings.BlankMdbFilePath
                             dbinfo.BackupFilePath = backupres
-                            Dim bSuccess As Boolean = Me.Conversion(dbinfo)
-                            If bSuccess Then
+                            If Me.Conversion(dbinfo) Then
                                 _sourcemdb = testFilePath
                                 _alreadyconverted = True
                                 Return True
@@ -378,18 +377,18 @@ Public MustInherit Class DataMdbControlBase
                 File.Copy(sourceMdbInfo.SourceMdbPath, sourceMdbInfo.BackupFilePath, True)
             End If
 
-            Dim destConnectionstringBuilder As New OleDbConnectionStringBuilder
+            Dim sourceConnectionstringBuilder As New OleDbConnectionStringBuilder
 
             ' The connection opens the temp copy of the source, so each SELECT reads the old data
             ' and each INSERT writes into the temp blank through its IN clause.
-            destConnectionstringBuilder.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + sourceFilePathTemp
-            destConnectionstringBuilder.Add("Mode", "Share Deny None")
-            destConnectionstringBuilder.Add("Jet OLEDB:System database", AppSettings.MdwFilePath)
-            destConnectionstringBuilder.Add("User ID", "<mdw-user-id>")
-            destConnectionstringBuilder.Add("Jet OLEDB:Database Password", Common.SimpleCrypt(AppSettings.MdwPid))
-            destConnectionstringBuilder.Add("Persist Security Info", 1)
-            Using destDataConnection As New OleDbConnection(destConnectionstringBuilder.ConnectionString)
-            destDataConnection.Open()
+            sourceConnectionstringBuilder.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + sourceFilePathTemp
+            sourceConnectionstringBuilder.Add("Mode", "Share Deny None")
+            sourceConnectionstringBuilder.Add("Jet OLEDB:System database", AppSettings.MdwFilePath)
+            sourceConnectionstringBuilder.Add("User ID", "<mdw-user-id>")
+            sourceConnectionstringBuilder.Add("Jet OLEDB:Database Password", Common.SimpleCrypt(AppSettings.MdwPid))
+            sourceConnectionstringBuilder.Add("Persist Security Info", 1)
+            Using sourceDataConnection As New OleDbConnection(sourceConnectionstringBuilder.ConnectionString)
+            sourceDataConnection.Open()
 
             Dim strSQL As String = ""
             For Each map As ConversionMap In ConversionInfo()
@@ -409,12 +408,12 @@ Public MustInherit Class DataMdbControlBase
                     strSQL = map.InsertSql & " IN " +
                         Common.Quotes(blankFilePathTemp, Common.DatabaseTypes.Access) + " " + map.SelectSql
                 End If
-                Dim selCmd As OleDbCommand = New OleDbCommand(strSQL, destDataConnection)
+                Dim selCmd As OleDbCommand = New OleDbCommand(strSQL, sourceDataConnection)
                 Dim rowsAffected As Integer = selCmd.ExecuteNonQuery()
             Next
             ' Closing the connection before the copy lets Jet release both temp files, so the copy
             ' reads a finished file and the Finally block can delete them.
-            destDataConnection.Dispose()
+            sourceDataConnection.Dispose()
             End Using
             ' copy the updated blank mdb to the converted destMdb
             File.Copy(blankFilePathTemp, sourceMdbInfo.ConvertedMdbPath, True)
@@ -461,14 +460,12 @@ Public MustInherit Class DataMdbControlBase
         Using dataConnection As New OleDbConnection(connectionString)
             Try
                 dataConnection.Open()
-                Dim description As String = AppSettings.DatabaseControlTable
+                Dim controlTable As String = AppSettings.DatabaseControlTable
 
                 Dim dataTableSchema As DataTable = dataConnection.GetSchema("TABLES")
                 ' A missing control table and a schema lookup that throws both end as
                 ' InvalidStructure.
-                Dim exists As Boolean = ColumnExists(description, dataTableSchema)
-
-                If exists = True Then
+                If TableExists(controlTable, dataTableSchema) = True Then
                     Dim selCmd As OleDbCommand = New OleDbCommand("SELECT * FROM " + AppSettings.DatabaseControlTable, dataConnection)
                     Dim dataReader As OleDbDataReader = selCmd.ExecuteReader()
                     ' Only the first row of the control table is read. Any further rows never
@@ -479,8 +476,7 @@ Public MustInherit Class DataMdbControlBase
                     ' EmptyVersionTable.
                     If dataReader.HasRows Then
                         Dim schemaInfo As DataTable = dataConnection.GetSchema("COLUMNS")
-                        Dim fieldCheck As Boolean = FieldExists(AppSettings.DatabaseControlNameField, description, schemaInfo)
-                        If fieldCheck = True Then
+                        If FieldExists(AppSettings.DatabaseControlNameField, controlTable, schemaInfo) = True Then
                             ' all the required fields were found. Now get the version id number
                             ret.DatabaseName = dataReader(AppSettings.DatabaseControlNameField).ToString
                             ' The name match ignores case. A different name means the file belongs
@@ -524,9 +520,9 @@ Public MustInherit Class DataMdbControlBase
     End Function
 
     ' Determine the existance of a table structure through the passed data table schema data structure. Returns true if schema data contains the table
-    Private Function ColumnExists(tableName As String, ByVal schemaInfo As DataTable) As Boolean
-        ' Despite its name, this checks for a table. Rows are filtered to TABLE_TYPE 'TABLE', so
-        ' views and system tables never match. Any error counts as not found.
+    Private Function TableExists(tableName As String, ByVal schemaInfo As DataTable) As Boolean
+        ' Rows are filtered to TABLE_TYPE 'TABLE', so views and system tables never match. Any
+        ' error counts as not found.
         Try
             Dim view As DataView = schemaInfo.DefaultView
             ' This filter and sort are set on the passed table's DefaultView, so they stay on that
@@ -559,8 +555,7 @@ Public MustInherit Class DataMdbControlBase
     End Function
 
     Private Function CreateBackupFileName(ByVal sourcepath As String) As String
-        Dim dt As DateTime = System.DateTime.Now
-        Dim strOutput As String = dt.ToString(AppSettings.BackupDateFormat)
+        Dim strOutput As String = System.DateTime.Now.ToString(AppSettings.BackupDateFormat)
         Dim tempfileame As String = Path.GetFileNameWithoutExtension(sourcepath)
         Dim tempfolder As String = Path.GetDirectoryName(sourcepath)
         Dim tempext As String = Path.GetExtension(sourcepath)

@@ -38,15 +38,15 @@ Public Class RestoreDataWizard
 
 
         Try
-            Dim modelDey As New FenlaBexDataMdbControl
-            modelDey.ConvertIfEarlierVersion = True
-            modelDey.PromptForConversion = False
-            modelDey.PromptOpenAnotherDatabaseOnError = False
+            Dim dataMdbControl As New FenlaBexDataMdbControl
+            dataMdbControl.ConvertIfEarlierVersion = True
+            dataMdbControl.PromptForConversion = False
+            dataMdbControl.PromptOpenAnotherDatabaseOnError = False
             Dim mdbFile As String = String.Empty
 
             ' If validation fails, mdbFile stays empty and the user gets the "no selected file"
             ' message instead of a copy.
-            If modelDey.ValidateDataMdb(mBackupPath) Then
+            If dataMdbControl.ValidateDataMdb(mBackupPath) Then
                 If AppSettings.SingleDatabase Then
                     mdbFile = AppSettings.DataMdbFilePath
                 Else
@@ -57,7 +57,7 @@ Public Class RestoreDataWizard
                     If File.Exists(mdbFile) Then
                         ShowMessageByKey(MsgKeys.UI_FILE_ALREADY_XXXXXX, mdbFile)
                         ' If SaveFile returns an empty path, the copy below is skipped.
-                        mdbFile = modelDey.SaveFile(FileType.FacilityMdb, "", "", mdbFile, "", True)
+                        mdbFile = dataMdbControl.SaveFile(FileType.FacilityMdb, "", "", mdbFile, "", True)
                     End If
                 End If
             End If
@@ -68,7 +68,7 @@ Public Class RestoreDataWizard
                 ' The setting changes only after the copy succeeds, so a failed copy leaves the
                 ' old path active.
                 AppSettings.DataMdbFilePath = mdbFile
-                mMainForm.RegisterDataSource(modelDey)
+                mMainForm.RegisterDataSource(dataMdbControl)
                 If AppSettings.SingleDatabase Then
                     ShowMessageByKey(MsgKeys.UI_RESTORED_FROM_XXXX, mBackupPath)
                 Else
@@ -95,8 +95,8 @@ Public Class RestoreDataWizard
 
     Private Sub uxBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uxBrowse.Click
         ErrorProvider1.Clear()
-        Dim modelDey As New FenlaBexDataMdbControl
-        mBackupPath = modelDey.OpenFile(FileType.Backup, "", "", "")
+        Dim dataMdbControl As New FenlaBexDataMdbControl
+        mBackupPath = dataMdbControl.OpenFile(FileType.Backup, "", "", "")
         uxRestoreFilePath.Text = mBackupPath
     End Sub
 
