@@ -70,8 +70,8 @@ Public Class TransactionEditBase
         mbFirstLoad = True
 
         ToolStrip.Items(0).Image = Global.Licensing.CommonIcons.document_plain_new
-        Dim toolSep2 As New ToolStripButton()
-        With toolSep2
+        Dim newToolStripButton As New ToolStripButton()
+        With newToolStripButton
             .Name = "uxNewToolStripButton"
             .Text = "New"
             .Visible = True
@@ -82,7 +82,7 @@ Public Class TransactionEditBase
         End With
         ' Inserted right after the first toolbar item. The name is what IsDirtyChanged uses to
         ' find and enable or disable it.
-        ToolStrip.Items.Insert(1, toolSep2)
+        ToolStrip.Items.Insert(1, newToolStripButton)
 
         ToolStrip.NewButtonText = "New"
         ToolStrip.DeleteButtonText = "Delete"
@@ -92,8 +92,8 @@ Public Class TransactionEditBase
 
     Private Sub TransactionEditBase_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         If Not IsNothing(moParentForm) Then
-            ' A null PeriodStart falls back to #1/1/0001# and a null PeriodEnd to the picker's last date.
-            uxTransactionDate.MinDate = Common.NullSafeDate(moParentForm.SelectionBO.PeriodStart, #1/1/0001#)
+            ' A null PeriodStart falls back to DateTime.MinValue and a null PeriodEnd to the picker's last date.
+            uxTransactionDate.MinDate = Common.NullSafeDate(moParentForm.SelectionBO.PeriodStart, DateTime.MinValue)
             uxTransactionDate.MaxDate = Common.NullSafeDate(moParentForm.SelectionBO.PeriodEnd, System.Windows.Forms.DateTimePicker.MaximumDateTime)
 
             '*********************************************************************************************
@@ -224,11 +224,9 @@ Public Class TransactionEditBase
         'here we check if the date selected is within a lodged period
         'if it is then we prompt the user that this action is changing
         'their locked financial report
-        If moParentForm.IsDateInLodgedPeriod(Common.NullSafeDate(TransactionBO1.TransactionDate, #1/1/0001#)) Then
-            Dim iResult As MicroFour.StrataFrame.Messaging.MessageFunctionType
-            iResult = ShowMessageByKey(BusinessMessages.BUS_MSG_3237, "adding", "reinstating")
+        If moParentForm.IsDateInLodgedPeriod(Common.NullSafeDate(TransactionBO1.TransactionDate, DateTime.MinValue)) Then
             ' Any answer other than Yes cancels the save.
-            If iResult <> MicroFour.StrataFrame.Messaging.MessageFunctionType.Info_OKCancel_Yes Then
+            If ShowMessageByKey(BusinessMessages.BUS_MSG_3237, "adding", "reinstating") <> MicroFour.StrataFrame.Messaging.MessageFunctionType.Info_OKCancel_Yes Then
                 e.Cancel = True
             End If
         End If
@@ -291,7 +289,7 @@ Public Class TransactionEditBase
 
     End Sub
 
-    Private Sub TransactionEditBase_ParentFormLoading() Handles TransactionBO1.ParentFormLoading
+    Private Sub TransactionBO1_ParentFormLoading() Handles TransactionBO1.ParentFormLoading
         ' Set again here because ParentFormLoading can come before Load.
         mbFirstLoad = True
 
@@ -393,7 +391,7 @@ Public Class TransactionEditBase
         ' Skipped during load and in Idle, and only a non-blank, valid date is written.
         If Not mbFirstLoad AndAlso Me.EditingState <> BusinessEditingState.Idle Then
             If Trim(uxTransactionDate.Text).Length <> 0 AndAlso IsDate(uxTransactionDate.Text) Then
-                uxTransactionDate.BindableValue = Common.NullSafeDate(uxTransactionDate.Text, #1/1/0001#)
+                uxTransactionDate.BindableValue = Common.NullSafeDate(uxTransactionDate.Text, DateTime.MinValue)
             End If
         End If
     End Sub

@@ -23,7 +23,7 @@ Public Class TransactionEditExpenseStd
 
 #Region " Form Event Handlers "
 
-    Private Sub FenlaBexEditForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub TransactionEditExpenseStd_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
     End Sub
 
@@ -31,7 +31,7 @@ Public Class TransactionEditExpenseStd
 
     End Sub
 
-    Private Sub FenlaBexEditForm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub TransactionEditExpenseStd_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         FormHeader.Title = "Expense Transaction"
         FormHeader.DetailText = ""
     End Sub

@@ -2,7 +2,7 @@ Namespace FenlaBex
 Public Class _JanusGridDevForm
 
     Dim pLocalBusinessLayer As MicroFour.StrataFrame.Business.BusinessLayer
-    Dim pIsDeletingFromGrid As Boolean = False
+    Dim pIsFirstNewRow As Boolean = False
     Dim pParentBusinessLayer As FenlaBex.Business.TaxCodeBO
 
     Private Sub MaintenanceGridButtons1_OkButtonClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles MaintenanceGridButtons1.OkButtonClicked
@@ -10,7 +10,7 @@ Public Class _JanusGridDevForm
         If TaxCodeBO1.Save = MicroFour.StrataFrame.Data.SaveUndoResult.Success Then Me.Close()
     End Sub
 
-    Private Sub _JanusGridDevForm_ParentFormLoading() Handles TaxCodeBO1.ParentFormLoading
+    Private Sub TaxCodeBO1_ParentFormLoading() Handles TaxCodeBO1.ParentFormLoading
         Me.TaxCodeBO1.FillAll()
     End Sub
 
@@ -25,7 +25,7 @@ Public Class _JanusGridDevForm
         ' parent's only row is created here, and the flag tells RecordAdded not to add a second
         ' one.
         If pParentBusinessLayer.Count = 0 Then
-            pIsDeletingFromGrid = True
+            pIsFirstNewRow = True
             Dim xCurrentRow As Janus.Windows.GridEX.GridEXRow = CType(sender, Janus.Windows.GridEX.GridEX).CurrentRow
             For Each col As Janus.Windows.GridEX.GridEXColumn In uxGrid.RootTable.Columns
                 pLocalBusinessLayer.Item(col.DataMember) = xCurrentRow.Cells(col.DataMember).Value
@@ -44,11 +44,11 @@ Public Class _JanusGridDevForm
     End Sub
 
     Private Sub uxGrid_RecordAdded(ByVal sender As Object, ByVal e As System.EventArgs) Handles uxGrid.RecordAdded
-        If pIsDeletingFromGrid Then
+        If pIsFirstNewRow Then
             ' The row made by NewRow in AddingRecord is the only row, so select it instead of
             ' calling Add.
             pParentBusinessLayer.MoveAbsolute(0)
-            pIsDeletingFromGrid = False
+            pIsFirstNewRow = False
         Else
             pParentBusinessLayer.Add()
         End If
