@@ -25,15 +25,13 @@ Public Class AboutBox
 
 
         ' The end year comes from today's date, so the range advances each year without a rebuild.
-        Dim copyrightYear As String = My.Application.Info.Copyright & " (2010-" & System.DateTime.Today.Year.ToString() & ")"
-
-        Me.uxCopyrightInfo.Text = copyrightYear
+        Me.uxCopyrightInfo.Text = My.Application.Info.Copyright & " (2010-" & System.DateTime.Today.Year.ToString() & ")"
         Me.uxEmailLink.Text = "suporte@company.example"
         Me.uxWebsiteLink.Text = "www.company.example"
     End Sub
 
     Private Sub uxWebsiteLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles uxWebsiteLink.LinkClicked
-        Dim myProcess As System.Diagnostics.Process = Process.Start("http://www.company.example")
+        Process.Start("http://www.company.example")
     End Sub
 
     Private Sub uxEmailLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles uxEmailLink.LinkClicked

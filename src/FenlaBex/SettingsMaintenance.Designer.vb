@@ -401,7 +401,7 @@ Partial Class SettingsMaintenance
         '
         Me.GradientFormHeader1.DetailText = "Maintain Application Settings"
         Me.GradientFormHeader1.Dock = System.Windows.Forms.DockStyle.Top
-        Me.GradientFormHeader1.HeaderImage = CType(Global.Licensing.LargeIcons.gear_preferences, System.Drawing.Image)
+        Me.GradientFormHeader1.HeaderImage = Global.Licensing.LargeIcons.gear_preferences
         Me.GradientFormHeader1.HeaderImageLocation = MicroFour.StrataFrame.UI.Windows.Forms.HeaderImagePosition.Left
         Me.GradientFormHeader1.ImageLeft = 12
         Me.GradientFormHeader1.ImageTop = 12

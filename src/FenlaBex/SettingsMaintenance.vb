@@ -14,7 +14,7 @@ Public Class SettingsMaintenance
 
 #Region " Form Events "
 
-    Private Sub SettingsMaintenance_ParentFormLoading() Handles SettingsBO1.ParentFormLoading
+    Private Sub SettingsBO1_ParentFormLoading() Handles SettingsBO1.ParentFormLoading
 
         Me.SettingsBO1.FillAll()
 
@@ -49,8 +49,8 @@ Public Class SettingsMaintenance
     Private Sub CancelButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles uxCancelButton.Click
 
         'Undo any changes
-        Me.SettingsBO1.Undo(CType(0, BusinessUndoType))
-        Me.UserSettingsBO1.Undo(CType(0, BusinessUndoType))
+        Me.SettingsBO1.Undo(BusinessUndoType.CurrentRowOnly)
+        Me.UserSettingsBO1.Undo(BusinessUndoType.CurrentRowOnly)
         Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
 
     End Sub
@@ -61,8 +61,7 @@ Public Class SettingsMaintenance
         ' when the first one fails.
         If Me.SettingsBO1.CheckRulesOnRow(True) And Me.UserSettingsBO1.CheckRulesOnRow(True) Then
 
-            Dim result As MicroFour.StrataFrame.Data.SaveUndoResult = Me.Save()
-            If result <> MicroFour.StrataFrame.Data.SaveUndoResult.Success Then Return
+            If Me.Save() <> MicroFour.StrataFrame.Data.SaveUndoResult.Success Then Return
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
             ' Runs after Save so the reload reads the saved values.
