@@ -101,8 +101,7 @@ Public MustInherit Class DataMdbControlBase
                 Dim bConverted As Boolean = False
                 Dim bQuit As Boolean = False
                 _version = 0.0
-                Dim dbinfo As New DataMdbControlInfo
-                dbinfo = Me.GetDatabaseStatus(testFilePath)
+                Dim dbinfo As DataMdbControlInfo = Me.GetDatabaseStatus(testFilePath)
 
                 If dbinfo.Status = FenlaBex.Base.DatabaseStatus.CurrentVersion Then
                     _sourcemdb = testFilePath

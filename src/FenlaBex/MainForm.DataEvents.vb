@@ -181,8 +181,7 @@ Partial Public Class MainForm
                 'loop through the groups and create headings and the link items
                 For Each drv As DataRowView In view
 
-                    Dim item As New ThemedLinkMenuItem
-                    item = CreateMenuItem(drv)
+                    Dim item As ThemedLinkMenuItem = CreateMenuItem(drv)
 
                     .ItemCollection.Add(item)
 
@@ -195,8 +194,7 @@ Partial Public Class MainForm
                     'get all the subgroups for the main group
                     For Each subRow As DataRowView In subLinksView
 
-                        Dim subItem As New ThemedLinkMenuItem
-                        subItem = CreateMenuItem(subRow)
+                        Dim subItem As ThemedLinkMenuItem = CreateMenuItem(subRow)
                         ' Sub-links in this menu all get the blank bullet image. The setup menu
                         ' below does not set one.
                         subItem.ItemImage = Licensing.CommonIcons.bullet_blank
@@ -257,8 +255,7 @@ Partial Public Class MainForm
                 'loop through the groups and create headings and the link items
                 For Each drv As DataRowView In rptView
 
-                    Dim item As New ThemedLinkMenuItem
-                    item = CreateMenuItem(drv)
+                    Dim item As ThemedLinkMenuItem = CreateMenuItem(drv)
 
                     'add the item to the link menu
                     .ItemCollection.Add(item)
@@ -273,9 +270,7 @@ Partial Public Class MainForm
                     'get all the subgroups for the main group
                     For Each subRow As DataRowView In subLinksView
 
-                        Dim subItem As New ThemedLinkMenuItem
-
-                        subItem = CreateMenuItem(subRow)
+                        Dim subItem As ThemedLinkMenuItem = CreateMenuItem(subRow)
 
                         'add the subitem
                         item.SubLinks.Add(subItem)

@@ -325,7 +325,7 @@ Partial Public Class MainForm
         ReportsThemedLinkMenu.Refresh()
     End Sub
 
-    Private Sub OnAppMenuClick(sender As System.Object, e As System.EventArgs) Handles HelpLicenseMenuItem.Click
+    Private Sub OnHelpLicenseClick(sender As System.Object, e As System.EventArgs) Handles HelpLicenseMenuItem.Click
         AppMain.CheckLicense(False)
     End Sub
 
