@@ -12,7 +12,7 @@ Namespace FenlaBex.Business
         Inherits FenlaBexBusinessObject
 
         ''' <summary>
-        ''' Raised when a change of the selection moved the last date of the period.
+        ''' Raised when a change of the selection moved the first or last date of the period.
         ''' </summary>
         Public Event PeriodEndChanged As EventHandler
 
@@ -57,9 +57,10 @@ Namespace FenlaBex.Business
         Protected Overrides Sub OnFieldChanged(ByVal row As DataRow, ByVal fieldName As String)
             Select Case fieldName
                 Case "TaxYearDisplayWithStarString", "ShowAdjustedPeriodFlag", "PeriodMonthString", "PeriodQuarterString"
+                    Dim oldStart As Date? = ToDate(row("PeriodStart"))
                     Dim oldEnd As Date? = ToDate(row("PeriodEnd"))
                     UpdatePeriod(row)
-                    If Not Nullable.Equals(oldEnd, ToDate(row("PeriodEnd"))) Then
+                    If Not Nullable.Equals(oldStart, ToDate(row("PeriodStart"))) OrElse Not Nullable.Equals(oldEnd, ToDate(row("PeriodEnd"))) Then
                         ' The change is ended first, so handlers find the row changed (and may save it).
                         row.EndEdit()
                         RaiseEvent PeriodEndChanged(Me, EventArgs.Empty)

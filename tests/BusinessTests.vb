@@ -96,9 +96,12 @@ Namespace FenlaBex.Tests
             Assert.Equal(220D, expenses.Total)
             Assert.Equal(1, main.IncomeBO.Count)
 
+            ' From September to the quarter that ends with it: the quarter is saved all the same.
+            Pick(main.uxPeriodMonth, "September")
             ' The quarter July to September holds both expenses.
             main.uxPeriodQuarterChoice.PerformClick()
             Assert.True(main.uxPeriodQuarter.Visible)
+            Assert.Equal(1L, Convert.ToInt64(Data("SELECT ShowAdjustedPeriodFlag FROM Selection")))
             Assert.Equal("Jul - Sep", selection.PeriodQuarterString)
             Assert.Equal(2, expenses.Count)
 

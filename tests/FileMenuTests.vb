@@ -56,6 +56,8 @@ Namespace FenlaBex.Tests
             Assert.Equal(older, AppSettings.DataMdbFilePath)
             Assert.Equal(4.1, CDbl(ProgramSession.Execute(older, "SELECT DatabaseVersion FROM DatabaseControl")))
             Assert.Equal("Kept", ProgramSession.Execute(older, "SELECT Description FROM Accounts WHERE AccountCode = '9999'"))
+            _main.uxPeriodQuarterChoice.PerformClick()
+            Assert.True(_main.uxPeriodQuarter.Visible)
 
             Dim notData As String = Path.Combine(_session.Folder, "notes.mdb")
             File.WriteAllText(notData, "not a data file")

@@ -183,6 +183,7 @@ Partial Public Class MainForm
                     wizard.AfterConvertedIsConnected()
                     _loading = True
                     LoadData()
+                    _loading = False
                     MessageForm.ShowMessageByKey("DataMdbUpgracted")
                 Else
                     _loading = True
